@@ -1,0 +1,6 @@
+''' <summary>
+''' Has no code; the menu assigns its BackgroundImage, which is drawn stretched.
+''' </summary>
+Public Class Selector
+
+End Class
