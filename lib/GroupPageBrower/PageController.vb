@@ -40,7 +40,7 @@ Namespace GroupPageBrower
             MyBase.New()
             butt_PrevPage.Text = "上一页"
             butt_NextPage.Text = "下一页"
-            For Each oButt As TouchPro.MicroLabel In {butt_NextPage, butt_PrevPage}
+            For Each oButt As TouchPro.MicroLabel In {butt_PrevPage, butt_NextPage}
                 oButt.Dock = DockStyle.Right
                 oButt.Width = 80
                 oButt.TextAlign = ContentAlignment.MiddleCenter

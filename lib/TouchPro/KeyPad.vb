@@ -56,7 +56,7 @@ Namespace TouchPro
                 For nCol As Integer = 0 To nCount - 1
                     Dim nLeft As Integer = oArea.Left + oArea.Width * nCol \ nCount
                     Dim nRight As Integer = oArea.Left + oArea.Width * (nCol + 1) \ nCount
-                    Me.Controls(n).SetBounds(nLeft + 1, nTop + 1, nRight - nLeft - 2, nBottom - nTop - 2)
+                    If n < Me.Controls.Count Then Me.Controls(n).SetBounds(nLeft + 1, nTop + 1, nRight - nLeft - 2, nBottom - nTop - 2)
                     n += 1
                 Next
             Next

@@ -54,4 +54,15 @@ Public Class TouchToolsTests
         Assert.Equal(1, nOver)
         Assert.Equal(Color.Black, oButt.BackColor)
     End Sub
+
+    <Fact>
+    Public Sub Number_pad_types_into_its_box()
+        Using oPad As New TouchPro.NumKey, oBox As New TextBox
+            oPad.ObjMe = oBox
+            For Each sKey As String In {"1", "2", "."}
+                Touch.Press(oPad.Controls.OfType(Of Label).First(Function(o) o.Text = sKey))
+            Next
+            Assert.Equal("12.", oBox.Text)
+        End Using
+    End Sub
 End Class
