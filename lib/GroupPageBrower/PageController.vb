@@ -24,9 +24,10 @@ Namespace GroupPageBrower
         Private _bOwnFilter As Boolean = False
         Private _nRow As Integer = -1
         Private _nPage As Integer = 0
-        Private _OnePageCount As Integer = 10
         Private _MsFormat As String = "@NOWPAGE@/@ALLPAGE@"
 
+        ''' <summary>Rows on a page (at most the number of tiles).</summary>
+        Public Property OnePageCount As Integer = 10
         Public Property ItemNameBz As String = "D"
         Public Property AllCount As Integer = 0
         Public Property FilterDataSource As DataView = Nothing
@@ -64,15 +65,6 @@ Namespace GroupPageBrower
             Set(ByVal value As TouchList)
                 _TouchListControl = value
                 _oItems.Clear()
-            End Set
-        End Property
-
-        Public Property OnePageCount() As Integer
-            Get
-                Return _OnePageCount
-            End Get
-            Set(ByVal value As Integer)
-                _OnePageCount = value
             End Set
         End Property
 
@@ -247,7 +239,7 @@ Namespace GroupPageBrower
         ''' <summary>Rows on a page: OnePageCount, but no more than there are tiles.</summary>
         Private Function getPageSize() As Integer
             Dim nSize As Integer = getItems().Count
-            If _OnePageCount > 0 AndAlso _OnePageCount < nSize Then nSize = _OnePageCount
+            If OnePageCount > 0 AndAlso OnePageCount < nSize Then nSize = OnePageCount
             Return Math.Max(nSize, 1)
         End Function
 
