@@ -1,0 +1,5 @@
+Namespace VipTableInfo
+    ' Imported by PublicDim; nothing in it is used.
+    Friend Module VipTableInfoModule
+    End Module
+End Namespace
