@@ -121,4 +121,17 @@ Public Class DbFactoryTests
         oDb.Compact_Big()
         Assert.Equal("1", oDb.RunOneOne("select count(*) from xs", "N"))
     End Sub
+    <Fact>
+    Public Sub RunSqlMore_runs_every_row_or_none()
+        oDb.SetMode(E_SetMode.Main)
+        Dim dt As New DataTable
+        dt.Columns.Add("runsql", GetType(String))
+        dt.Rows.Add("insert into sky (sc,sky) values ('01','0001')")
+        dt.Rows.Add("insert into sky (sc,sky) values ('01','0002')")
+        oDb.RunSqlMore(dt)
+        Assert.Equal("2", oDb.RunOneOne("select count(*) from sky", "N"))
+        dt.Rows.Add("insert into nosuchtable (sc) values ('01')")
+        Assert.ThrowsAny(Of Exception)(Sub() oDb.RunSqlMore(dt))
+        Assert.Equal("2", oDb.RunOneOne("select count(*) from sky", "N"))
+    End Sub
 End Class
