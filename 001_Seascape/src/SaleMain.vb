@@ -483,7 +483,7 @@ Public Class SaleMain
         If Not CheckStrInList(sMdlist, XsUse.Sc, 4) Then Exit Sub
         If P_XjQl <> "Y" Then Exit Sub
         Dim XjHj As Decimal = XsSet.Hjje(XsSetInfo.HjMode.子项)
-        Dim xjHj2 As Decimal = Math.Truncate(XjHj * 10) / 10
+        Dim xjHj2 As Decimal = System.Math.Truncate(XjHj * 10) / 10
         If XjHj = xjHj2 Then Exit Sub
         Dim od As XjZkItemInfo
         For Each od In XsSet.XjZkItems

@@ -12,16 +12,16 @@ Public Module Server_POD
 
         Dim rDevVer As String = "------"
 
-        rDevVer = Tools.RIni(SConfig, "ver", "ver", "0.0.0.0")
+        rDevVer = smartOneLight.Tools.RIni(SConfig, "ver", "ver", "0.0.0.0")
         If rDevVer = "" Then
             rDevVer = "0.0.0.0"
         End If
 
         If Not My.Computer.FileSystem.DirectoryExists(sPODSourceDir) Then Return rDevVer
 
-        NoUpDataMdz = Tools.RIni(SConfig, "no_update", "mdz", "")
+        NoUpDataMdz = smartOneLight.Tools.RIni(SConfig, "no_update", "mdz", "")
         If Not NoUpDataMdz = "" Then
-            If Tools.CheckScInList(NoUpDataMdz, XsSet.XsUse.Sc) Then
+            If smartOneLight.Tools.CheckScInList(NoUpDataMdz, XsSet.XsUse.Sc) Then
                 ' This terminal's code is on the no_update list, so the package archive and its
                 ' extracted folder are deleted. The method still carries on, and every getter
                 ' below then returns "", so each device reloads its currently configured file.
@@ -31,7 +31,7 @@ Public Module Server_POD
         End If
 
         sCanUpdate = ""
-        sCanUpdate = Tools.RIni(sOkFile, "info", "Can_update", "N")
+        sCanUpdate = smartOneLight.Tools.RIni(sOkFile, "info", "Can_update", "N")
         If Not sCanUpdate = "Y" Then Return rDevVer
 
         Dim S As String = "", SMs As String = ""
@@ -41,7 +41,7 @@ Public Module Server_POD
         If SMs = "" Then SMs = FN1 & "\KeyMs.ini"
         If Not S = "" Then
             Kproc.SetFile(S, SMs, "NOMARKET")
-            Tools.WIni(sOkFile, "Update_info", "Key", "Update_OK:" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss"))
+            smartOneLight.Tools.WIni(sOkFile, "Update_info", "Key", "Update_OK:" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss"))
         End If
 
         If XsUse.isTrue(XsUse.Para.Ifshow.Value) Then
@@ -50,7 +50,7 @@ Public Module Server_POD
             ' is still initialised.
             If S = "" Then S = PPara.DispPlayFile.Value
             oEscDisPlay.LoadFile(PrintClass.E_device.显示屏, S, "", PPara.DisplayPort.Value, PPara.DisplayBaudRate.Value, PPara, "N")
-            Tools.WIni(sOkFile, "Update_info", "Key", "Update_OK:" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss"))
+            smartOneLight.Tools.WIni(sOkFile, "Update_info", "Key", "Update_OK:" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss"))
         End If
 
         If XsUse.isTrue(XsUse.Para.Open.Value) Then
@@ -62,15 +62,15 @@ Public Module Server_POD
             If oEscOpenBox.PrintData.Setting IsNot Nothing Then
                 If oEscPrint.getIsCom Then oEscOpenBox.PrintData.Print.axcom = oEscPrint.PrintData.Print.axcom
             End If
-            Tools.WIni(sOkFile, "Update_info", "OpenBox", "Update_OK:" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss"))
+            smartOneLight.Tools.WIni(sOkFile, "Update_info", "OpenBox", "Update_OK:" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss"))
         End If
         If XsUse.isTrue(XsUse.Para.Print.Value) Then
             S = Get_Print_Server_POD()
             If S = "" Then S = PPara.PrintFile.Value
             oEscPrint.LoadFile(PrintClass.E_device.打印, S, "c:\PrevPrint.jpg", PPara.PrintPort.Value, PPara.PrintBaudRate.Value, PPara, "N")
-            Tools.WIni(sOkFile, "Update_info", "Print", "Update_OK:" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss"))
+            smartOneLight.Tools.WIni(sOkFile, "Update_info", "Print", "Update_OK:" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss"))
         End If
-        Tools.WIni(sOkFile, "info", "Can_update", "OVER:" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss"))
+        smartOneLight.Tools.WIni(sOkFile, "info", "Can_update", "OVER:" & Format(Date.Now, "yyyy-MM-dd HH:mm:ss"))
 
         Return rDevVer
     End Function

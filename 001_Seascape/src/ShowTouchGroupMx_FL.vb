@@ -78,13 +78,13 @@ Public Class ShowTouchGroupMx_FL
                     PublicDim.Acc.RunSqlMore(dRunTable)
                     dRunTable.Rows.Clear()
                 Catch ex As Exception
-                    Tools.ShowErr(ex)
+                    smartOneLight.Tools.ShowErr(ex)
                 End Try
             End If
 
             dGroupMxTab.Dispose()
         Catch ex As Exception
-            Tools.ShowErr(ex)
+            smartOneLight.Tools.ShowErr(ex)
         Finally
             If DataGroup IsNot Nothing Then
                 DataGroup.Dispose()
@@ -175,7 +175,7 @@ Public Class ShowTouchGroupMx_FL
 
             TouchPage.setBindData()
         Catch ex As Exception
-            Tools.ShowErr(ex)
+            smartOneLight.Tools.ShowErr(ex)
         Finally
             oRuning.Dispose()
         End Try
@@ -212,7 +212,7 @@ Public Class ShowTouchGroupMx_FL
             ' keeps its old display.
             oItem.setValue()
         Catch ex As Exception
-            Tools.ShowErr(ex)
+            smartOneLight.Tools.ShowErr(ex)
         Finally
             oRuning.Dispose()
         End Try
@@ -243,7 +243,7 @@ Public Class ShowTouchGroupMx_FL
 
             oItem.setValue()
         Catch ex As Exception
-            Tools.ShowErr(ex)
+            smartOneLight.Tools.ShowErr(ex)
         Finally
             oRuning.Dispose()
         End Try
@@ -290,7 +290,7 @@ Public Class ShowTouchGroupMx_FL
             oItem.Clear()
             oItem.setValue()
         Catch ex As Exception
-            Tools.ShowErr(ex)
+            smartOneLight.Tools.ShowErr(ex)
         Finally
             oRuning.Dispose()
         End Try
@@ -371,7 +371,7 @@ Public Class ShowTouchGroupMx_FL
             PublicDim.Acc.CheckAndRun(sCheckSql, sUpdate, sInsert)
 
         Catch ex As Exception
-            Tools.ShowErr(ex)
+            smartOneLight.Tools.ShowErr(ex)
         Finally
             oRuning.Dispose()
         End Try
@@ -419,7 +419,7 @@ Public Class ShowTouchGroupMx_FL
 
 
         Catch ex As Exception
-            Tools.ShowErr(ex)
+            smartOneLight.Tools.ShowErr(ex)
         Finally
             oRuning.Dispose()
         End Try

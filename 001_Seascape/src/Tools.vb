@@ -361,7 +361,7 @@ Public Module Tools
 
     End Sub
     '顯示顾客信息
-    Public Sub ShowVipForm(ByVal sTitle As String, ByVal sShow As String, ByVal sMode As String, ByVal dClose As Boolean)
+    Public Sub ShowVipForm(ByVal sTitle As String, ByVal sShow As String, Optional ByVal sMode As String = "", Optional ByVal dClose As Boolean = False)
         Dim e As Exception
 
         Try
@@ -386,7 +386,7 @@ Public Module Tools
 
     End Sub
 
-    Public Sub ShowVipFormFix(ByVal sTitle As String, ByVal sShow As String, ByVal sMode As String, ByVal dClose As Boolean)
+    Public Sub ShowVipFormFix(ByVal sTitle As String, ByVal sShow As String, Optional ByVal sMode As String = "", Optional ByVal dClose As Boolean = False)
         Dim _showVipForm As frmMustShowUpdate = Nothing
         Dim ex As Exception
 

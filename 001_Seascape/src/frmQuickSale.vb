@@ -159,7 +159,7 @@ Public Class frmQuickSale
     iValue = Val(text_Lsj.Text)
     iValue = iValue / 2
     ' Halving is rounded to 2 places, for example 7 becomes 3.5. Doubling is not rounded.
-    text_Lsj.Text = Math.Round(iValue, 2)
+    text_Lsj.Text = System.Math.Round(iValue, 2)
     text_Lsj.SelectAll()
     text_Lsj.Focus()
   End Sub
