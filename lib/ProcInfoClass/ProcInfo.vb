@@ -131,7 +131,7 @@ Namespace ProcInfoClass
             Dim aRet As New List(Of String())
             If Not File.Exists(sFile) Then Return aRet
             Dim sNow As String = ""
-            For Each sLine As String In File.ReadAllLines(sFile, System.Text.Encoding.Default)
+            For Each sLine As String In File.ReadAllLines(sFile, smartOneLight.Tools.AnsiEncoding)
                 Dim s As String = sLine.Trim
                 If s.StartsWith("[") And s.EndsWith("]") Then
                     sNow = s.Substring(1, s.Length - 2).Trim
