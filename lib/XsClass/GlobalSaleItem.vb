@@ -37,7 +37,7 @@ Namespace XsClass
                 oXsSet.XsItems.Remove(oXs)
                 oXsSet.RaiseOtherDelete(oXs)
             Next
-            For Each oZk As XjZkItemInfo In oXsSet.XjZkItems.FindAll(Function(o) o.XjZk.spno.ToString = "XJCX")
+            For Each oZk As XjZkItemInfo In oXsSet.XjZkItems.FindAll(Function(o) o.XjZk.spno.value.ToString = "XJCX")
                 oXsSet.RemoveXjZk(oZk)
             Next
             CanSelectItems.Clear()

@@ -1,18 +1,6 @@
-Namespace XsClass
-    ''' <summary>一个字段: 表格行类的字段都有 value.</summary>
-    <Serializable()> Public Class XsField
-        Public value As Object = ""
-        Public Sub New()
-        End Sub
-        Public Sub New(ByVal oValue As Object)
-            value = oValue
-        End Sub
-        Public Overrides Function ToString() As String
-            If value Is Nothing Then Return ""
-            Return value.ToString
-        End Function
-    End Class
+Imports seaPosTableInfo
 
+Namespace XsClass
     ''' <summary>销售行: xs 行、商品资料和行上的优惠状态.</summary>
     Public Class XsItemInfo
         Public Property Xs As New seaPosTableInfo.xsInfo
@@ -81,7 +69,15 @@ Namespace XsClass
 
     ''' <summary>xsfk 行: 一笔付款.</summary>
     Public Class XsfkRow
-        Public fkno As New XsField, fkfs As New XsField, fkje As New XsField(0D), zqje As New XsField(0D), kh As New XsField
+        Inherits seaPosTableInfo.TableInfo
+        Public Sub New()
+            MyBase.New("xsfk")
+        End Sub
+        Public fkno As InfoField = Add("fkno")
+        Public fkfs As InfoField = Add("fkfs")
+        Public fkje As InfoField = Add("fkje", "N")
+        Public zqje As InfoField = Add("zqje", "N")
+        Public kh As InfoField = Add("kh")
     End Class
 
     Public Class XsfkItemInfo
@@ -96,7 +92,14 @@ Namespace XsClass
 
     ''' <summary>小计优惠行: spno XJBFB/XJJE/XJ0/XJQL/XJCX, je 优惠金额, zk 折扣率.</summary>
     Public Class XjZkRow
-        Public spno As New XsField, mc As New XsField, je As New XsField(0D), zk As New XsField(0D)
+        Inherits seaPosTableInfo.TableInfo
+        Public Sub New()
+            MyBase.New("xjzk")
+        End Sub
+        Public spno As InfoField = Add("spno")
+        Public mc As InfoField = Add("mc")
+        Public je As InfoField = Add("je", "N")
+        Public zk As InfoField = Add("zk", "N")
     End Class
 
     Public Class XjZkItemInfo
@@ -110,11 +113,24 @@ Namespace XsClass
 
     ''' <summary>会员卡: 卡号 mid, 持卡人 mc, 电话 dh, 储值 je, 积分 jf.</summary>
     Public Class VipCardRow
-        Public mid As New XsField, mc As New XsField, dh As New XsField, je As New XsField(0D), jf As New XsField(0D)
+        Inherits seaPosTableInfo.TableInfo
+        Public Sub New()
+            MyBase.New("vipcard")
+        End Sub
+        Public mid As InfoField = Add("mid")
+        Public mc As InfoField = Add("mc")
+        Public dh As InfoField = Add("dh")
+        Public je As InfoField = Add("je", "N")
+        Public jf As InfoField = Add("jf", "N")
     End Class
 
+    ''' <summary>会员卡的业务组/业务.</summary>
     Public Class VipGroupRow
-        Public name As New XsField
+        Inherits seaPosTableInfo.TableInfo
+        Public Sub New()
+            MyBase.New("ywgroup")
+        End Sub
+        Public name As InfoField = Add("name")
     End Class
 
     Public Class XsCardItemInfo
@@ -125,7 +141,7 @@ Namespace XsClass
         Public Property Yw_lists As New List(Of VipGroupRow)
         Public ReadOnly Property GetYwGroupName As String
             Get
-                Return Yw_Group.name.ToString
+                Return Yw_Group.name.value.ToString
             End Get
         End Property
     End Class

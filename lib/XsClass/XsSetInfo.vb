@@ -214,7 +214,7 @@ Namespace XsClass
             End Select
         End Function
 
-        ''' <summary>重算: 自动定价的行重新取价, 行金额, 与本单有关的促销, 小计折扣率的金额.</summary>
+        ''' <summary>重算: 自动定价的行重新取价, 行金额, 与本单有关的促销, 按次序重算折扣率、去零的小计优惠金额.</summary>
         Public Sub JsXsHj()
             For Each oXs As XsItemInfo In XsItems
                 If oXs.PriceMode = "" Then SetPrice(oXs)
@@ -222,8 +222,14 @@ Namespace XsClass
             Next
             Critical.Recount(XsItems, Sc, spCxGroupTab)
             Dim nXj As Decimal = Hjje(HjMode.子项)
+            Dim nLeft As Decimal = nXj
             For Each oZk As XjZkItemInfo In XjZkItems
-                If oZk.XjZk.spno.ToString = "XJBFB" Then oZk.XjZk.je.value = Math.Round(nXj * (100 - N(oZk.XjZk.zk.value)) / 100, 2, MidpointRounding.AwayFromZero)
+                Select Case oZk.XjZk.spno.value.ToString
+                    Case "XJBFB" : oZk.XjZk.je.value = Math.Round(nXj * (100 - N(oZk.XjZk.zk.value)) / 100, 2, MidpointRounding.AwayFromZero)
+                    Case "XJ0" : oZk.XjZk.je.value = nLeft - Math.Truncate(nLeft)
+                    Case "XJQL" : oZk.XjZk.je.value = nLeft - Math.Truncate(nLeft * 10) / 10
+                End Select
+                nLeft -= oZk.Je
             Next
         End Sub
 
@@ -272,7 +278,7 @@ Namespace XsClass
         Friend Sub ShowDisplay(Optional ByVal sText As String = "")
             Try
                 If XsUse Is Nothing OrElse EscDisPlay Is Nothing OrElse Not XsUse.isDisplay() Then Exit Sub
-                If sText = "" And NowXs IsNot Nothing Then sText = NowXs.Xs.longmc.ToString & " " & Fm(NowXs.Dj)
+                If sText = "" And NowXs IsNot Nothing Then sText = NowXs.Xs.longmc.value.ToString & " " & Fm(NowXs.Dj)
                 sDisplay = sText
                 EscDisPlay.PrintOut()
             Catch ex As Exception
@@ -281,7 +287,7 @@ Namespace XsClass
         End Sub
 
         Friend Sub AddXjZk(ByVal sSpno As String, ByVal sMc As String, ByVal nJe As Decimal, ByVal nZk As Decimal)
-            For Each oOld As XjZkItemInfo In XjZkItems.FindAll(Function(o) o.XjZk.spno.ToString = sSpno)
+            For Each oOld As XjZkItemInfo In XjZkItems.FindAll(Function(o) o.XjZk.spno.value.ToString = sSpno)
                 XjZkItems.Remove(oOld)
                 RaiseEvent E_XjZkBeginDeleteed(oOld, "DELETE")
             Next
@@ -291,6 +297,7 @@ Namespace XsClass
             oZk.XjZk.je.value = nJe
             oZk.XjZk.zk.value = nZk
             XjZkItems.Add(oZk)
+            JsXsHj()
             RaiseEvent E_XjZkEndChange("ADD", oZk)
             Changed()
         End Sub

@@ -49,8 +49,8 @@ Namespace XsClass
             For i As Integer = 0 To XjZkItems.Count - 1
                 Dim sSec As String = "XJ" & (i + 1).ToString
                 With XjZkItems(i).XjZk
-                    GetS.WIni(sFile, sSec, "spno", .spno.ToString)
-                    GetS.WIni(sFile, sSec, "mc", .mc.ToString)
+                    GetS.WIni(sFile, sSec, "spno", .spno.value.ToString)
+                    GetS.WIni(sFile, sSec, "mc", .mc.value.ToString)
                     GetS.WIni(sFile, sSec, "je", N(.je.value).ToString(Globalization.CultureInfo.InvariantCulture))
                     GetS.WIni(sFile, sSec, "zk", N(.zk.value).ToString(Globalization.CultureInfo.InvariantCulture))
                 End With
@@ -102,7 +102,7 @@ Namespace XsClass
             For i As Integer = 1 To CInt(N(GetS.RIni(sFile, "PARA", "XjCount", "0")))
                 Dim oZk As New XjZkItemInfo
                 For Each sKey As String In {"spno", "mc", "je", "zk"}
-                    Dim oFld As XsField = CallByName(oZk.XjZk, sKey, CallType.Get)
+                    Dim oFld As seaPosTableInfo.InfoField = CallByName(oZk.XjZk, sKey, CallType.Get)
                     oFld.value = GetS.RIni(sFile, "XJ" & i.ToString, sKey, "")
                 Next
                 XjZkItems.Add(oZk)

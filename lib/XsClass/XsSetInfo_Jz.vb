@@ -55,12 +55,14 @@ Namespace XsClass
         ''' <summary>付款: 金额为输入的数, 不输入则为未付的金额; 只有现金可以多付(找零).</summary>
         Friend Sub Tender(ByVal sId As String, ByVal sText As String)
             If Not EnterJz(sId) Then Exit Sub
+            If sId = "HYKJZ" AndAlso SaleCardItems.Count = 0 AndAlso Not AskVip("HYKJZ") Then Exit Sub
+            If sId = "ICCARD" AndAlso Not ReadIC() Then Exit Sub
             Dim nRest As Decimal = Hjje(HjMode.Xs) - Skje
             If nRest = 0 Then
                 Show("已经付清,请按确认键结账")
                 Exit Sub
             End If
-            Dim nJe As Decimal = If(sText.Trim = "", nRest, N(sText))
+            Dim nJe As Decimal = If(sText = "", nRest, N(sText))
             If nJe = 0 OrElse Math.Sign(nJe) <> Math.Sign(nRest) Then
                 Show("付款金额不对")
                 Exit Sub
@@ -70,26 +72,22 @@ Namespace XsClass
                 Exit Sub
             End If
             Dim sKh As String = ""
+            Dim nYe As Decimal = 0
             Select Case sId
                 Case "HYKJZ"
-                    If SaleCardItems.Count = 0 AndAlso Not AskVip("HYKJZ") Then Exit Sub
-                    Dim oCard As XsCardItemInfo = SaleCardItems(0)
-                    If nJe > N(oCard.Card.je.value) - XsFkItems.Where(Function(o) o.Xsfk.fkno.ToString = "HYKJZ").Sum(Function(o) o.Fkje) Then
-                        Show("储值卡余额不足,余额:" & Fm(N(oCard.Card.je.value)))
-                        Exit Sub
-                    End If
-                    sKh = oCard.Card.mid.ToString
+                    sKh = SaleCardItems(0).Card.mid.value.ToString
+                    nYe = N(SaleCardItems(0).Card.je.value)
                 Case "ICCARD"
-                    If Not ReadIC() Then Exit Sub
-                    If nJe > Xs_IC_Card.vipInfo.vipJe - XsFkItems.Where(Function(o) o.Xsfk.fkno.ToString = "ICCARD").Sum(Function(o) o.Fkje) Then
-                        Show("IC卡余额不足,余额:" & Fm(Xs_IC_Card.vipInfo.vipJe))
-                        Exit Sub
-                    End If
                     sKh = Xs_IC_Card.vipInfo.vipMid
+                    nYe = Xs_IC_Card.vipInfo.vipJe
                 Case "ALIPAY"
                     sKh = ScanPay(nJe)
                     If sKh = "" Then Exit Sub
             End Select
+            If (sId = "HYKJZ" Or sId = "ICCARD") AndAlso nJe > nYe - XsFkItems.Where(Function(o) o.Xsfk.fkno.value.ToString = sId).Sum(Function(o) o.Fkje) Then
+                Show(FkfsOf(sId) & "余额不足,余额:" & Fm(nYe))
+                Exit Sub
+            End If
             AddFk(sId, nJe, sKh)
         End Sub
 
@@ -119,8 +117,8 @@ Namespace XsClass
                 Show("请选择要取消的付款")
                 Exit Sub
             End If
-            If oFk.Xsfk.fkno.ToString = "ALIPAY" Then
-                Dim sRe As String = CancScanPay(oFk.Xsfk.kh.ToString, oFk.Fkje)
+            If oFk.Xsfk.fkno.value.ToString = "ALIPAY" Then
+                Dim sRe As String = CancScanPay(oFk.Xsfk.kh.value.ToString, oFk.Fkje)
                 If sRe <> "OK" Then
                     Show("撤销扫码支付失败:" & sRe)
                     Exit Sub
@@ -151,7 +149,7 @@ Namespace XsClass
                 Show("还有【" & Fm(nRest) & "】元未付,不能结账")
                 Exit Sub
             End If
-            Dim oCash As XsfkItemInfo = XsFkItems.FindLast(Function(o) o.Xsfk.fkno.ToString = "XJJZ")
+            Dim oCash As XsfkItemInfo = XsFkItems.FindLast(Function(o) o.Xsfk.fkno.value.ToString = "XJJZ")
             For Each o As XsfkItemInfo In XsFkItems
                 o.Xsfk.zqje.value = 0D
             Next
@@ -171,9 +169,9 @@ Namespace XsClass
                 Exit Sub
             End Try
             Dim sVipErr As String = SettleCards(sJzLsh)
-            Dim oPay As XsfkItemInfo = XsFkItems.FindLast(Function(o) o.Xsfk.fkno.ToString = "ALIPAY")
+            Dim oPay As XsfkItemInfo = XsFkItems.FindLast(Function(o) o.Xsfk.fkno.value.ToString = "ALIPAY")
             If oPay IsNot Nothing Then
-                sLast3Pay = oPay.Xsfk.kh.ToString
+                sLast3Pay = oPay.Xsfk.kh.value.ToString
                 nLast3Pay = oPay.Fkje
             End If
             XsUse.Lsh = (CLng(sJzLsh) + 1).ToString
@@ -193,7 +191,7 @@ Namespace XsClass
         ''' <summary>本机本营业日的下一个流水号.</summary>
         Private Function NextLsh() As String
             AccXs.SetMode(E_SetMode.Xs_Ny)
-            Dim nLsh As Long = CLng(N(AccXs.RunOneOne("select max(cast(lsh as integer)) from xs where jqh=@p0", "N", XsUse.Jqh)))
+            Dim nLsh As Long = CLng(N(AccXs.GetDataTable("select max(cast(lsh as integer)) from xs where jqh=@p0", "lsh", XsUse.Jqh).Rows(0)(0)))
             Return (nLsh + 1).ToString
         End Function
 
@@ -247,7 +245,7 @@ Namespace XsClass
                 If nRow >= 0 Then
                     If (sF = "fkfs" Or sF = "fkje") Then
                         If nRow >= XsFkItems.Count Then Return ""
-                        If sF = "fkfs" Then Return XsFkItems(nRow).Xsfk.fkfs.ToString
+                        If sF = "fkfs" Then Return XsFkItems(nRow).Xsfk.fkfs.value.ToString
                         Return Fm(XsFkItems(nRow).Fkje)
                     End If
                     If nRow >= XsItems.Count Then Return ""
@@ -323,7 +321,7 @@ Namespace XsClass
             For Each dr As DataRow In AccXs.GetDataTable("select * from xsfk where jqh=@p0 and lsh=@p1", "xsfk", XsUse.Jqh, sText.Trim).Rows
                 Dim oFk As New XsfkItemInfo
                 For Each sCol As String In {"fkno", "fkfs", "fkje", "zqje", "kh"}
-                    Dim oFld As XsField = CallByName(oFk.Xsfk, sCol, CallType.Get)
+                    Dim oFld As seaPosTableInfo.InfoField = CallByName(oFk.Xsfk, sCol, CallType.Get)
                     oFld.value = dr(sCol)
                 Next
                 XsFkItems.Add(oFk)

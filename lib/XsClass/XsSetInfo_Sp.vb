@@ -38,6 +38,7 @@ Namespace XsClass
                 Dim oXs As XsItemInfo = NewXs(dr, nSl)
                 If nJe > 0 Then
                     oXs.PriceMode = "CZ"
+                    oXs.SetState("CX", "", 0)
                     oXs.Dj = Math.Round(nJe / nSl, 2, MidpointRounding.AwayFromZero)
                     oXs.JeDp = Math.Round(oXs.Dj * nSl, 2, MidpointRounding.AwayFromZero) - nJe
                 End If
@@ -63,8 +64,8 @@ Namespace XsClass
             Dim sSql As String = "select * from " & sTable & " where no1=@p0 and (spno=@p1 or bz=@p2)"
             Dim dt As DataTable = Acc.GetDataTable(sSql, sTable, sNo1, sCode, sCode)
             If dt.Rows.Count = 0 AndAlso Acc.CheckTableExist("tmz") Then
-                Dim sSpno As String = Acc.RunOneOne("select spno from tmz where bz=@p0", "V", sCode)
-                If sSpno <> "" Then dt = Acc.GetDataTable(sSql, sTable, sNo1, sSpno, sSpno)
+                Dim dTm As DataTable = Acc.GetDataTable("select spno from tmz where bz=@p0", "tmz", sCode)
+                If dTm.Rows.Count > 0 Then dt = Acc.GetDataTable(sSql, sTable, sNo1, dTm.Rows(0)(0), dTm.Rows(0)(0))
             End If
             If dt.Rows.Count = 0 Then Return Nothing
             Return dt.Rows(0)
@@ -73,7 +74,7 @@ Namespace XsClass
         Friend Function NewXs(ByVal dr As DataRow, ByVal nSl As Decimal) As XsItemInfo
             Dim oXs As New XsItemInfo
             oXs.Sc0 = New seaPosTableInfo.sc0Info
-            For Each sCol As String In {"spno", "bz", "longmc", "spgg", "dw", "flno", "mrcs", "gz", "lsj", "jhj", "pfj", "hyj", "psj"}
+            For Each sCol As String In {"spno", "longmc", "spgg", "dw", "flno", "mrcs", "gz", "lsj", "jhj", "pfj", "hyj", "psj"}
                 Dim oFld As Object = CallByName(oXs.Sc0, sCol, CallType.Get)
                 oFld.value = CxCritical.CxRule.Col(dr, sCol)
             Next
@@ -85,7 +86,7 @@ Namespace XsClass
                 .sky.value = XsUse.Sky
                 .mc.value = XsUse.SkyMc
                 .spno.value = oXs.Sc0.spno.value
-                .tm.value = oXs.Sc0.bz.value
+                .tm.value = CxCritical.CxRule.Col(dr, If(dr.Table.Columns.Contains("tm"), "tm", "bz"))
                 .longmc.value = oXs.Sc0.longmc.value
                 .spgg.value = oXs.Sc0.spgg.value
                 .dw.value = oXs.Sc0.dw.value
@@ -286,8 +287,7 @@ Namespace XsClass
                     End If
                     AddXjZk("XJJE", "全部金额优惠", nV, 0)
                 Case "ZKXJ_XJ0"
-                    Dim nXs As Decimal = Hjje(HjMode.Xs) + XjZkItems.Where(Function(o) o.XjZk.spno.ToString = "XJ0").Sum(Function(o) o.Je)
-                    AddXjZk("XJ0", "小计去零", nXs - Math.Truncate(nXs), 0)
+                    AddXjZk("XJ0", "小计去零", 0, 0)
                 Case "ZKXJ_CANCXJ"
                     For Each oZk As XjZkItemInfo In XjZkItems.ToList
                         RemoveXjZk(oZk)

@@ -40,7 +40,7 @@ Namespace XsClass
             Dim oCard As New XsCardItemInfo
             Dim dr As DataRow = r.tag_DataSet.Tables("card").Rows(0)
             For Each sCol As String In {"mid", "mc", "dh", "je", "jf"}
-                Dim oFld As XsField = CallByName(oCard.Card, sCol, CallType.Get)
+                Dim oFld As seaPosTableInfo.InfoField = CallByName(oCard.Card, sCol, CallType.Get)
                 oFld.value = CxCritical.CxRule.Col(dr, sCol)
             Next
             oCard.Q_Z = CxCritical.CxRule.Col(dr, "q_z")
@@ -49,7 +49,9 @@ Namespace XsClass
             End If
             If r.tag_DataSet.Tables.Contains("yw_lists") Then
                 For Each dy As DataRow In r.tag_DataSet.Tables("yw_lists").Rows
-                    oCard.Yw_lists.Add(New VipGroupRow With {.name = New XsField(CxCritical.CxRule.Col(dy, "name"))})
+                    Dim oYw As New VipGroupRow
+                    oYw.name.value = CxCritical.CxRule.Col(dy, "name")
+                    oCard.Yw_lists.Add(oYw)
                 Next
             End If
             Return oCard
@@ -82,7 +84,7 @@ Namespace XsClass
                 If sId = "" Then Exit Sub
                 Dim oCard As XsCardItemInfo = SeekCard(sId)
                 If oCard Is Nothing Then Exit Sub
-                RaiseEvent E_ShowSeekVip("VIPFILL", oCard.Card.mc.ToString & " 余额:" & Fm(N(oCard.Card.je.value)) & " 积分:" & N(oCard.Card.jf.value).ToString("0.##"), oCard, Me)
+                RaiseEvent E_ShowSeekVip("VIPFILL", oCard.Card.mc.value.ToString & " 余额:" & Fm(N(oCard.Card.je.value)) & " 积分:" & N(oCard.Card.jf.value).ToString("0.##"), oCard, Me)
             Catch ex As Exception
                 WriteError(ex, "SeekVip")
                 Show(ex.Message)
@@ -226,7 +228,7 @@ Namespace XsClass
             Dim sOnlyid As String = ""
             If Xs_IC_Card IsNot Nothing Then
                 JsIC_JF(Xs_IC_Card)
-                Dim nPay As Decimal = XsFkItems.Where(Function(o) o.Xsfk.fkno.ToString = "ICCARD").Sum(Function(o) o.Fkje)
+                Dim nPay As Decimal = XsFkItems.Where(Function(o) o.Xsfk.fkno.value.ToString = "ICCARD").Sum(Function(o) o.Fkje)
                 Dim sErr As String = WriteCard(Xs_IC_Card, -nPay, nIcJf)
                 If sErr <> "" Then
                     Show(sErr)
@@ -235,8 +237,8 @@ Namespace XsClass
             End If
             If SaleCardItems.Count > 0 Then
                 Dim sCode As String = Guid.NewGuid.ToString
-                Dim nPay As Decimal = XsFkItems.Where(Function(o) o.Xsfk.fkno.ToString = "HYKJZ").Sum(Function(o) o.Fkje)
-                Dim sErr As String = HoErr(CallHo("会员结算", "mid", SaleCardItems(0).Card.mid.ToString, "je", Fm(nPay), "jf", SaleJf().ToString, "ny", XsUse.Ny, "lsh", sLsh, "onlyid", sCode))
+                Dim nPay As Decimal = XsFkItems.Where(Function(o) o.Xsfk.fkno.value.ToString = "HYKJZ").Sum(Function(o) o.Fkje)
+                Dim sErr As String = HoErr(CallHo("会员结算", "mid", SaleCardItems(0).Card.mid.value.ToString, "je", Fm(nPay), "jf", SaleJf().ToString, "ny", XsUse.Ny, "lsh", sLsh, "onlyid", sCode))
                 If sErr <> "" Then
                     Show(sErr)
                     sOnlyid = sCode
