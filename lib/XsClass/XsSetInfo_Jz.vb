@@ -195,20 +195,18 @@ Namespace XsClass
             Return (nLsh + 1).ToString
         End Function
 
-        ''' <summary>写 xs(小计优惠按金额分摊到各行)、xsfk、XsState; 先写待上传的 XsShared, 再写当天的 Xs&lt;Ny&gt;.</summary>
+        ''' <summary>写 xs(小计优惠按金额分摊到销售金额为正的各行)、xsfk、XsState; 先写待上传的 XsShared, 再写当天的 Xs&lt;Ny&gt;.</summary>
         Private Sub SaveSale(ByVal sLsh As String)
             Dim sDate As String = Format(Date.Now, "yyyy-MM-dd")
             Dim sTime As String = Format(Date.Now, "HH:mm:ss")
-            Dim nXj As Decimal = Hjje(HjMode.子项)
             Dim nZkAll As Decimal = XjZkItems.Sum(Function(o) o.Je)
+            Dim nBase As Decimal = XsItems.Where(Function(o) o.Je > 0).Sum(Function(o) o.Je)
+            Dim nLast As Integer = XsItems.FindLastIndex(Function(o) o.Je > 0)
             Dim aFt(XsItems.Count - 1) As Decimal
             Dim nLeft As Decimal = nZkAll
-            For i As Integer = 0 To XsItems.Count - 1
-                If i = XsItems.Count - 1 Then
-                    aFt(i) = nLeft
-                ElseIf nXj <> 0 Then
-                    aFt(i) = Math.Round(nZkAll * XsItems(i).Je / nXj, 2, MidpointRounding.AwayFromZero)
-                End If
+            For i As Integer = 0 To nLast
+                If XsItems(i).Je <= 0 Then Continue For
+                aFt(i) = If(i = nLast, nLeft, Math.Round(nZkAll * XsItems(i).Je / nBase, 2, MidpointRounding.AwayFromZero))
                 nLeft -= aFt(i)
             Next
             For Each oMode As E_SetMode In {E_SetMode.XsShared, E_SetMode.Xs_Ny}
