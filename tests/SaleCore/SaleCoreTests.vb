@@ -125,6 +125,24 @@ Public Class SaleCoreTests
     End Sub
 
     <Fact>
+    Public Sub Subtotal_promotions_take_off_and_add_the_chosen_gift_until_checkout_is_left()
+        oSet.GlobalSale.SetDataTableV2(
+            Table("cxno mc mdz ny1 ny2 t1 t2 cxlx je je2 sl", New Object() {"G1", "满20减3", "", "", "", "", "", "MJ", "20", "3", "0"}, New Object() {"G2", "满10赠", "01", "", "", "", "", "MZ", "10", "0", "1"}),
+            Table("cxno bz spnomarkbz spno jg sl", New Object() {"G2", "TJ", "FL", "02", "0", "0"}, New Object() {"G2", "ZS", "SP", "1001", "0", "1"}))
+        oSet.GetGlobalSelect = Function(o) o.CanSelectItems
+        AddHandler oSet.E_XsToXsFk, Sub() oSet.GlobalSale.GlobalJz()
+        Sale("2001", 2)
+        Key(oGm, "JZMORE")
+        Assert.Equal(2, oSet.XsItems.Count)
+        Assert.Equal("XJCX", oSet.XjZkItems(0).XjZk.spno.value)
+        Assert.Equal(17D, oSet.Hjje(HjMode.Xs))
+        Key(oGm, "JZMORE")
+        Assert.Equal(UiMode.Xs, oSet.XsMode)
+        Assert.Equal(1, oSet.XsItems.Count)
+        Assert.Equal(20D, oSet.Hjje(HjMode.Xs))
+    End Sub
+
+    <Fact>
     Public Sub Checkout_is_refused_while_unpaid_then_saves_what_the_reports_read()
         Dim sOk As String = ""
         AddHandler oSet.E_JzOk, Sub(s) sOk = s
