@@ -154,10 +154,13 @@ Namespace XsClass
             smartOneLight.Tools.WriteError(ex, sText)
         End Sub
 
-        ''' <summary>提示语: 这里没有语音, 显示在收款员的提示条上并记入日志.</summary>
+        ''' <summary>提示语: 这里没有语音, 显示在收款员的提示条上; 还没有销售控制时记入日志.</summary>
         Public Shared Sub Say(ByVal sText As String, ByVal n As Integer)
-            If NowXsSet IsNot Nothing AndAlso NowXsSet.XsUse IsNot Nothing Then NowXsSet.XsUse.DisplayText = sText
-            smartOneLight.Tools.WriteError(Nothing, "Say:" & sText)
+            If NowXsSet IsNot Nothing AndAlso NowXsSet.XsUse IsNot Nothing Then
+                NowXsSet.XsUse.DisplayText = sText
+            Else
+                smartOneLight.Tools.WriteError(Nothing, "Say:" & sText)
+            End If
         End Sub
 
         ''' <summary>打印辅助清单: 打印模板由 InitApplication 载入, 这里没有别的要载入.</summary>

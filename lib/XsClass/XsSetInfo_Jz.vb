@@ -336,6 +336,7 @@ Namespace XsClass
             Try
                 oDb.MakeOtherPath(XsUse.Para.WcfDpath, "AccData.Mdb", XsUse.Para.XsDataPath, "Xs" & sNy & ".Mdb")
                 oDb.SetMode(E_SetMode.Xs_Ny)
+                If Not File.Exists(oDb.DatabaseFullPath) Then Return New DataTable("Fill")
                 Dim sSql As String = "select tm as Mid,total(xsje) as bcje from xs where spno='Bccard' and dw=@p0 and jqh=@p1"
                 If UCase(sBy) = "SKY" Then Return oDb.GetDataTable(sSql & " and sky=@p2 group by tm", "Fill", sWhat, sJqh, sSky)
                 Return oDb.GetDataTable(sSql & " group by tm", "Fill", sWhat, sJqh)

@@ -29,9 +29,17 @@ Namespace MicrocodeShared
     Public Class MicrocodeStrIoClass
         Public Class GetS
             Public Shared Function RIni(ByVal sFile As String, ByVal sSection As String, ByVal sKey As String, ByVal sDefault As String) As String
-                Return sDefault
+                If Not System.IO.File.Exists(sFile) Then Return sDefault
+                Dim a As List(Of String) = System.IO.File.ReadAllLines(sFile).ToList
+                Dim i As Integer = a.IndexOf(sSection & "." & sKey)
+                Return If(i < 0, sDefault, a(i + 1))
             End Function
             Public Shared Sub WIni(ByVal sFile As String, ByVal sSection As String, ByVal sKey As String, ByVal sValue As String)
+                Dim a As New List(Of String)
+                If System.IO.File.Exists(sFile) Then a.AddRange(System.IO.File.ReadAllLines(sFile))
+                Dim i As Integer = a.IndexOf(sSection & "." & sKey)
+                If i < 0 Then a.AddRange({sSection & "." & sKey, sValue}) Else a(i + 1) = sValue
+                System.IO.File.WriteAllLines(sFile, a)
             End Sub
         End Class
     End Class

@@ -143,6 +143,26 @@ Public Class SaleCoreTests
     End Sub
 
     <Fact>
+    Public Sub Hold_and_recall_round_trip()
+        Dim sLoad As String = ""
+        AddHandler oSet.E_LoadXsAll, Sub(s) sLoad = s
+        Sale("1001", 2)
+        Sale("2001")
+        Key(oZkdp, "ZKDP_DJE", "1.5")
+        Key(oZkXj, "ZKXJ_XJBFB", "90")
+        Dim nXs As Decimal = oSet.Hjje(HjMode.Xs)
+        Key(oQt, "QT_GZ", "3")
+        Assert.Equal(0, oSet.XsItems.Count)
+        Assert.Equal("2", MicrocodeShared.MicrocodeStrIoClass.GetS.RIni(sDir & "\Gz\3.XsGz", "PARA", "XsCount", "0"))
+        Key(oQt, "QT_HFGZ", "3")
+        Assert.Equal("GZ", sLoad)
+        Assert.Equal(2, oSet.XsItems.Count)
+        Assert.Equal(nXs, oSet.Hjje(HjMode.Xs))
+        Assert.Contains(oSet.XsItems(1).State.M_State, Function(o) o.Mc = "单品优惠1.50")
+        Assert.False(File.Exists(sDir & "\Gz\3.XsGz"))
+    End Sub
+
+    <Fact>
     Public Sub Checkout_is_refused_while_unpaid_then_saves_what_the_reports_read()
         Dim sOk As String = ""
         AddHandler oSet.E_JzOk, Sub(s) sOk = s
