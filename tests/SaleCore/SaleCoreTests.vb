@@ -167,8 +167,11 @@ Public Class SaleCoreTests
         Dim sOk As String = ""
         AddHandler oSet.E_JzOk, Sub(s) sOk = s
         Sale("1001", 2)
-        Sale("2001", -1)
-        Sale("2001", 3)
+        Sale("2001")
+        Key(oGm, "XSTH")
+        Key(oGm, "XSBZ", "3")
+        oUse.Text = "2001"
+        oSet.AddSp("销售", True, False, Nothing, Nothing, True, True)
         Key(oZkXj, "ZKXJ_XJJE", "0.1")
         Key(oGm, "XYKJZ", "20")
         Assert.Equal(UiMode.Jz, oSet.XsMode)
