@@ -66,7 +66,7 @@ Namespace XsClass
             SaleCardItems.Clear()
             SaleCardItems.Add(oCard)
             RaiseEvent E_Show_Hide_Vip(True)
-            Changed()
+            Changed(True)
             Return True
         End Function
 
