@@ -1,5 +1,4 @@
-' Temporary: the parameter form the sale core needs of helper B's DbFactory (values bound in order as @p0, @p1, ...).
-' It belongs in lib/DbFactory; it stays here until that file has it.
+' The parameter form: values bound in order as @p0, @p1, ... (the sale core's own SQL).
 Imports Mono.Data.Sqlite
 
 Namespace DbFactory
