@@ -161,7 +161,7 @@ Public Class NotifyItem
             ' UCase makes the English tags case-insensitive; unknown types show nothing.
             Select Case UCase(targetType)
                 Case "URL", "WEB", "网页", "网址", "网站"
-                    Dim oWeb As New frmWeb
+                    Dim oWeb As New frmWebBrow
                     oWeb.sHtmlFile = Tools.replPara(ms)
                     oWeb.setTitle(title)
                     oWeb.WindowState = FormWindowState.Maximized

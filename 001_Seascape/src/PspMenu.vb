@@ -394,7 +394,7 @@ Public Class PspMenu
                 Return _x
             End Get
             Set(ByVal Value As Integer)
-                _Rec.X = X
+                _Rec.X = Value
                 _x = Value
             End Set
         End Property

@@ -1623,7 +1623,7 @@ Public Class SaleMain
             sQry = "select mc from spgroup where bz='@ACLAS' and id='" & sId & "' limit 0,1"
         Else
 
-            sQry = "select top 1 id from spgroup where bz='@ACLAS' and id='" & sId & "'"
+            sQry = "select top 1 mc from spgroup where bz='@ACLAS' and id='" & sId & "'"
         End If
         sRis = Acc.RunOneOne(sQry, "V")
         If sRis = "" Then Return iKey.ToString

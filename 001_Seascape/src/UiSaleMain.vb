@@ -942,8 +942,8 @@ Partial Public Class UiSaleMain
             XsSet.active_KarGo()
             Exit Sub
         ElseIf UCase(sReportsId) = "11" Then
-            Dim oFrm As New frm_ShowText
-            oFrm.showMode = frm_ShowText.E_Show_Mode.Help
+            Dim oFrm As New frmshowNotifyText
+            oFrm.showMode = frmshowNotifyText.E_Show_Mode.Help
             Call oFrm.ShowDialog()
             Exit Sub
         ElseIf UCase(sReportsId) = "7" Then
@@ -1228,7 +1228,7 @@ Partial Public Class UiSaleMain
             End If
             Dim sHtml As String = oTable.Rows(0)(0).ToString
             Try
-                Dim oFrmWeb As New frmWeb
+                Dim oFrmWeb As New frmWebBrow
                 ' The stored value goes through Tools.replPara before being handed to the web
                 ' form.
                 oFrmWeb.sHtmlFile = Tools.replPara(sHtml)

@@ -1028,8 +1028,8 @@ Partial Public Class UiSaleMain_Touch
             Exit Sub
 
         ElseIf UCase(sReportsId) = "11" Then
-            Dim ofrm As New frm_ShowText()
-            ofrm.showMode = frm_ShowText.E_Show_Mode.Help
+            Dim ofrm As New frmshowNotifyText()
+            ofrm.showMode = frmshowNotifyText.E_Show_Mode.Help
             ofrm.ShowDialog()
             Exit Sub
         ElseIf UCase(sReportsId) = "7" Then

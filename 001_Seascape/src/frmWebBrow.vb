@@ -16,6 +16,10 @@ Public Class frmWebBrow
         Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
+    Public Sub setTitle(ByVal sTitle As String)
+        Me.Text = sTitle
+    End Sub
+
     Private Sub labClose_Click(sender As Object, e As EventArgs) Handles labClose.Click
         Me.Close()
     End Sub

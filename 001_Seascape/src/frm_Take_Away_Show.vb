@@ -6,8 +6,8 @@ Public Class frm_Take_Away_Show
     ''' binds them to the pager. On an error message or an exception, the old table stays bound.
     ''' </summary>
     Private Sub Init_Data()
-        Dim sPushSection = PublicDim.Take_Away_Push_Section
-        ' The section name is "push" followed by PublicDim.Take_Away_Push_Section. An empty
+        Dim sPushSection = PublicDim.get_Take_Away_Push_Section()
+        ' The section name is "push" followed by PublicDim.get_Take_Away_Push_Section(). An empty
         ' Address stops here, and every action button repeats the same check.
         sAddress = smartOneLight.Tools.RIni(XsUse.Para.WcfParaSetupFile, "push" & sPushSection, "Address", "")
         If sAddress = "" Then

@@ -15,6 +15,13 @@ Public Class frmshowNotifyText
         Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
+    Public Enum E_Show_Mode
+        Text
+        Help
+    End Enum
+    ''' <summary>Help 显示服务器下发的帮助文件 (Server_Pod\SYS_POD\Help)</summary>
+    Public showMode As E_Show_Mode = E_Show_Mode.Text
+
     Public Sub setTitle(ByVal sTitle As String, ByVal sShow As String)
         Me.lab_Title.Text = sTitle
         Me.text_Show.Text = sShow
@@ -36,6 +43,10 @@ Public Class frmshowNotifyText
 
     Private Sub frmshowText_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         _CancKey = Kproc.GetKeysById("QXXS")
+        If showMode = E_Show_Mode.Help Then
+            Dim sHelp As String = Server_POD.get_Help_Server_POD()
+            setTitle("帮助", IIf(sHelp = "", "没有帮助文件", My.Computer.FileSystem.ReadAllText(sHelp, smartOneLight.Tools.AnsiEncoding)))
+        End If
     End Sub
   
     Private Sub butt_Esc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butt_Esc.Click
