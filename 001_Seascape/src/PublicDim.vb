@@ -336,6 +336,36 @@ Friend Module PublicDim
 		oVipIC.checkIC_Ready()
 	End Sub
 
+	''' <summary>
+	''' 启动: 读入参数与销售现场、功能键、版本与销售界面([App] in Para.ini), 建立销售场景与两个数据库,
+	''' 装入打印机、顾客显示牌、钱箱的模板.
+	''' </summary>
+	Private Sub InitApplication()
+		Dim sParaFile As String = PPara.ParaFile
+		XsUse.Para = PPara
+		XsUse.LoadSale()
+		meVer = [Enum].Parse(GetType(XsClass.XsSetInfo.AppVer), RIni(sParaFile, "App", "AppVer", "Normal"))
+		oldVer = meVer
+		SaleMainShow = [Enum].Parse(GetType(MainShowMode), RIni(sParaFile, "App", "SaleMainShow", "超市"))
+		sCodeDbType = RIni(sParaFile, "App", "DbType", "ACCESS")
+		myDbType = [Enum].Parse(GetType(DbFactory.DbFactory.DbType), sCodeDbType, True)
+		P_XjQl = RIni(sParaFile, "App", "XjQl", "N")
+		Kproc.SetFile(PPara.SeaPosPath & "\Key.ini", PPara.SeaPosPath & "\KeyMs.ini", "NOMARKET")
+
+		XsSet = New XsSetInfo
+		XsSet.XsUse = XsUse
+		Acc = New DbFactory.DbFactory(myDbType)
+		ACC_MakeOhterPath(Acc)
+		AccXs = New DbFactory.DbFactory(myDbType)
+		ACCXS_MakeOhterPath(AccXs)
+		LoadPrintAidList()
+		CopyCallMain()
+
+		oEscPrint.LoadFile(PrintClass.E_device.打印, PPara.PrintFile.Value, "", PPara.PrintPort.Value, PPara.PrintBaudRate.Value, PPara, "N")
+		oEscDisPlay.LoadFile(PrintClass.E_device.显示屏, PPara.DispPlayFile.Value, "", PPara.DisplayPort.Value, PPara.DisplayBaudRate.Value, PPara, "N")
+		oEscOpenBox.LoadFile(PrintClass.E_device.钱箱, PPara.OpenBoxFile.Value, "", PPara.PrintPort.Value, PPara.PrintBaudRate.Value, PPara, "N")
+	End Sub
+
 	''' <summary>初始化前的加载</summary>
 	Private Sub LoadPrintAidList()
 		XsSet.LoadPrintAidList(XsUse)
