@@ -11,8 +11,8 @@ Public Class SaleCoreTests
     Private ReadOnly sDir As String = Path.Combine(Path.GetTempPath(), "SaleCoreTests_" & Guid.NewGuid.ToString("N"))
     Private ReadOnly oUse As New XsUseInfo
     Private ReadOnly oSet As New XsSetInfo
-    Private ReadOnly oAcc As DbFactory.DbFactory = NewDb()
-    Private ReadOnly oAccXs As DbFactory.DbFactory = NewDb()
+    Private ReadOnly oAcc As DbFactory.DbFactory
+    Private ReadOnly oAccXs As DbFactory.DbFactory
     Private ReadOnly oGm As New Proc_Sf.GM_Proc_SF
     Private ReadOnly oQt As New Proc_Sf.QT_Proc_SF
     Private ReadOnly oZkdp As New Proc_Sf.ZKDP_Proc_SF
@@ -28,6 +28,10 @@ Public Class SaleCoreTests
         oUse.Para.Scno.Value = "01"
         oUse.Para.XsGzPath.Value = sDir & "\Gz"
         oUse.Para.WcfSetupPath = sDir
+        oUse.Para.WcfDpath = sDir & "\Data"
+        oUse.Para.XsDataPath = sDir & "\XsData"
+        oAcc = NewDb()
+        oAccXs = NewDb()
         oSet.XsUse = oUse
         oSet.SetAcc(oAcc, oAccXs)
         oAcc.SetMode(E_SetMode.Main)
@@ -38,7 +42,7 @@ Public Class SaleCoreTests
     Private Function NewDb() As DbFactory.DbFactory
         Dim o As New DbFactory.DbFactory(DbFactory.DbFactory.DbType.Access)
         o.Stru_Index_File = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..\..\..\001_Seascape\setup\Stru_Index\SendXs_Stru_Index.Xml")
-        o.MakeOtherPath(sDir & "\Data", "AccData.Mdb", sDir & "\XsData", "Xs2024-05-01.Mdb")
+        o.MakeOtherPath(oUse.Para.WcfDpath, "AccData.Mdb", oUse.Para.XsDataPath, "Xs" & oUse.Ny & ".Mdb")
         Return o
     End Function
 
@@ -197,5 +201,39 @@ Public Class SaleCoreTests
         oAccXs.SetMode(E_SetMode.XsShared)
         Assert.Equal("1", oAccXs.RunOneOne("select count(*) from XsState where lsh='1' and state='OK'", "N"))
         Assert.Equal("2", oUse.Lsh)
+        oSet.ClearMe(True, False)
+        Key(oGm, "CKSLH", "1")
+        Assert.Equal("LS", oSet.sMode)
+        Assert.Equal(3, oSet.XsItems.Count)
+        Assert.Equal(2, oSet.GetFkCount())
+    End Sub
+
+    <Fact>
+    Public Sub IC_card_top_up_is_reported_and_a_sale_paid_by_the_card_earns_points()
+        Dim sOld As String = Esc_Print.Tools.DevicePath
+        Try
+            Esc_Print.Tools.DevicePath = sDir & "\Device"
+            Directory.CreateDirectory(Esc_Print.Tools.DevicePath)
+            Dim sCard As String = Esc_Print.Tools.DevicePath & "\ICCard.Ini"
+            File.WriteAllLines(sCard, {"[card]", "vipMid=IC01", "vipMc=李四", "vipJe=50", "vipJf=5", "Hy_info_ifJf=Y", "ICPassword=123"})
+            oUse.Para.ICCardType.Value = "4442"
+            oUse.Para.ICCardPassword.Value = "123"
+            Dim oIC As ICCard_APP.ICProperty = Nothing
+            AddHandler oSet.E_ShowSeekICVip, Sub(sBz, sShow, o, oXs) oIC = o
+            oSet.SeekICVip()
+            Assert.Equal("OK:70.00", oSet.VipICFillV2("JE", oIC, "", "20"))
+            Dim dFill As DataTable = oSet.getFilldataTable("2024-05-01", "SKJ", "JE", "1", "0001")
+            Assert.Equal("IC01", dFill.Rows(0)("Mid"))
+            Assert.Equal(20D, CDec(dFill.Rows(0)("bcje")))
+            Sale("2001")
+            Key(oGm, "ICCard", "")
+            oSet.JzOk()
+            Dim oNow As New ICCard_APP.ICProperty
+            Assert.True(New ICCard_APP.Microcode_IC_Vip().InitIC_Vip(oNow))
+            Assert.Equal(60D, oNow.vipInfo.vipJe)
+            Assert.Equal(15D, oNow.vipInfo.vipJf)
+        Finally
+            Esc_Print.Tools.DevicePath = sOld
+        End Try
     End Sub
 End Class
