@@ -45,6 +45,27 @@ Module FrmShow
             End If
         End If
     End Sub
+    ''' <summary>按 SaleMainShow 建立销售窗口(超市: SaleMain, 餐饮: SaleMainTouch); 窗口建立时接上销售场景</summary>
+    Public Sub CreateXsInterface(ByVal oFrm As System.Windows.Forms.Form)
+        If SaleMainShow = MainShowMode.超市 Then
+            FrmXs = New SaleMain
+        Else
+            frmXs_Touch = New SaleMainTouch
+        End If
+        XsSet.GetVipCardId = AddressOf Tools.GetVipCardId
+        XsSet.GetPassWord = AddressOf Tools.GetPassWord
+    End Sub
+
+    ''' <summary>把销售场景的事件 E_X 接到 oUi 里参数相同的方法 X (UiSaleMain, UiSaleMain_Touch, 销售窗口)</summary>
+    Public Sub JoinXsSetEvents(ByVal oUi As Object)
+        Const nFlags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        For Each oEvent As Reflection.EventInfo In GetType(XsClass.XsSetInfo).GetEvents()
+            Dim aTypes() As Type = (From p In oEvent.EventHandlerType.GetMethod("Invoke").GetParameters() Select p.ParameterType).ToArray
+            Dim oMethod As Reflection.MethodInfo = oUi.GetType().GetMethod(Mid(oEvent.Name, 3), nFlags, Nothing, aTypes, Nothing)
+            If oMethod IsNot Nothing Then oEvent.AddEventHandler(XsSet, [Delegate].CreateDelegate(oEvent.EventHandlerType, oUi, oMethod))
+        Next
+    End Sub
+
     Public Sub StartPara()
         '进入到参数设置
         If Tools.GetPasswordIfOk(XsUse.Para.Setkey.Value, "请输入参数设置的密码!!") = False Then

@@ -766,6 +766,34 @@ Public Class SaleMain
 
     End Sub
 
+    ''' <summary>建立销售界面(UiSaleMain), 并接上它、销售场景与销售现场的回调</summary>
+    Private Sub InitData()
+        UisaleMain = New UiSaleMain(PMain, PRightMid, PRight, labm)
+        UisaleMain.oPcard = pCard
+        AddHandler UisaleMain.iG_Click, AddressOf sale_IG_Click
+        AddHandler UisaleMain.E_FixDb, AddressOf FixDb
+        AddHandler UisaleMain.E_SetSrBox, AddressOf SetTextBox
+        AddHandler XsUse.ShowSrXx, AddressOf ShowSrXx
+        SetXsSet()
+        SetXsSetDelegate(XsSet)
+        FrmShow.JoinXsSetEvents(UisaleMain)
+        FrmShow.JoinXsSetEvents(Me)
+        XsSet.GetGlobalSelect = AddressOf UisaleMain.GetGlobalSelect
+        XsSet.GetPlatformValue = AddressOf getPlatformValueBySpxx
+    End Sub
+
+    ''' <summary>串口扫描枪: Para.ini [App] ScanerPort (如 COM3; 空 = 键盘口扫描枪), 读到的条码送入输入框</summary>
+    Private Sub setComScaner()
+        Dim sPort As String = RIni(PPara.ParaFile, "App", "ScanerPort", "")
+        If sPort = "" Then Exit Sub
+        axcom = New MSCommLib.MSComm
+        axcom.CommPort = Val(Mid(sPort, 4))
+        axcom.Settings = RIni(PPara.ParaFile, "App", "ScanerSettings", "9600,n,8,1")
+        Dim oTimer As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler oTimer.Tick, Sub() SendComDataToAx()
+        oTimer.Start()
+    End Sub
+
     Private Sub SaleMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim push_Section As String = PublicDim.get_Take_Away_Push_Section
         Me.Ttime.Enabled = True
