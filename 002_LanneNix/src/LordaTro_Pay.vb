@@ -4,10 +4,10 @@ Imports JsonClass.JsonTools
 
 Public Class LordaTro_Pay
 
-    Private _Pay_Url = "https://vsp.allinpay.com/apiweb/unitorder/scanqrpay"
-    Private _refund_Url = "https://vsp.allinpay.com/apiweb/unitorder/refund"
-    Private _Canc_Url = "https://vsp.allinpay.com/apiweb/unitorder/cancel"
-    Private _Seek_Url = "https://vsp.allinpay.com/apiweb/unitorder/query"
+    Private _Pay_Url = My.Settings.TL_Api_Url & "scanqrpay"
+    Private _refund_Url = My.Settings.TL_Api_Url & "refund"
+    Private _Canc_Url = My.Settings.TL_Api_Url & "cancel"
+    Private _Seek_Url = My.Settings.TL_Api_Url & "query"
 
     Public Property cusid As String = ""
     Public Property appid As String = ""
@@ -314,7 +314,7 @@ Public Class LordaTro_Pay
         Call WriteTLPay("==========================撤销退款【开始】=====================================")
         Call WriteTLPay("【POST】" & sUrlString)
 
-        sReturnString = PostUrlData(_refund_Url, sUrlString, False, 20000, False)
+        sReturnString = PostUrlData(_Canc_Url, sUrlString, False, 20000, False)
         If Mid(sReturnString, 1, 4) = "ERR:" Then
             Call WriteTLPay("---------------------------")
             Call WriteTLPay("【Request】错误 " & sReturnString)
@@ -420,7 +420,7 @@ Public Class LordaTro_Pay
                 End If
 
             End If
-            oFrm.input_ReadOnly = True
+            oFrm.set_input_ReadOnly(True)
             oFrm.seek_Times = iI
             oFrm.seek_all_times = 3
             oFrm.ShowMode = E_Get_Id_Mode.支付失败继续查询

@@ -36,13 +36,13 @@ Public Class frm_Get_Dynamic_Id
                     Me.lab_Je.Visible = False
                 Case E_Get_Id_Mode.得到订单号
                     Me.lab_Show.Text = "请输入订单号"
-                Case E_Get_Id_Mode.退货码
+                Case E_Get_Id_Mode.得到退货码
                     Me.lab_Show.Text = "请扫描/输入退货码"
                     Me.p_Top.BackColor = Drawing.Color.Red
                     Me.text_DId.ForeColor = Drawing.Color.Red
                     Me.lab_Title.Text = "等待扫描/输入退货码"
                     Me.lab_Show.ForeColor = Drawing.Color.White
-                Case E_Get_Id_Mode.支付查询
+                Case E_Get_Id_Mode.支付失败继续查询
                     ' The retry counts are read only when ShowMode is assigned, so set seek_Times
                     ' and seek_all_times before setting this mode.
                     lab_Show.Text = "失败查询,第【" & seek_Times.ToString & "次,共" & seek_all_times.ToString & "】次"

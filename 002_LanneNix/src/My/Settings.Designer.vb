@@ -27,6 +27,15 @@ Namespace My
 #End If
 #End Region
         
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://vsp.allinpay.com/apiweb/unitorder/")>  _
+        Public ReadOnly Property TL_Api_Url() As String
+            Get
+                Return CType(Me("TL_Api_Url"),String)
+            End Get
+        End Property
+        
         Public Shared ReadOnly Property [Default]() As MySettings
             Get
                 
