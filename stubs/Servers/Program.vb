@@ -1,7 +1,7 @@
 ' Starts every stand-in server on 127.0.0.1 (the ports the settings name); a further server is one more line.
 Module Program
     Public ReadOnly oServers As New Dictionary(Of Object, Integer) From {
-        {New HeadOfficeServer, 18081}, {New TakeAwayServer, 18082}}
+        {New GatewayServer, 18080}, {New HeadOfficeServer, 18081}, {New TakeAwayServer, 18082}}
 
     Sub Main()
         For Each o In oServers
