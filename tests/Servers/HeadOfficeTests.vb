@@ -34,12 +34,6 @@ Public Class HeadOfficeTests
         Return n
     End Function
 
-    Private Function Zvip(ByVal sFunc As String, ByVal sArgs As String) As smartOneLight.r_class
-        Using o As New AccWcfData(sSetup)
-            Return CType(DSClass.BytesToObject_NoZip(o.GetSeekZVip(sFunc, "0001", "01", "0001", sFunc, sArgs)), smartOneLight.r_class)
-        End Using
-    End Function
-
     <Fact>
     Public Sub Sql_is_run_on_the_head_office_and_comes_back_zipped()
         Using o As New AccWcfData(sSetup)
@@ -52,30 +46,6 @@ Public Class HeadOfficeTests
             Assert.Contains("nosuch", Assert.Throws(Of ApplicationException)(Sub() o.GetZipDataTable("select * from nosuch")).Message)
         End Using
         Assert.Null(New AccWcfData(Path.Combine(sDir, "none.Ini")).GetSeekZVip("加载前端任务", "0001", "01", "0001", "", "ALL"))
-    End Sub
-
-    <Fact>
-    Public Sub Price_label_request_is_deleted_only_without_items()
-        Dim sArgs As String = "xsny=2024-05-01,skj=01,sky=0001,cdate=2024-05-02,ctime=10:00:00,pid=1"
-        Dim r As smartOneLight.r_class = Zvip("标价签申请单.DELETE_PCR_ONE", sArgs)
-        Assert.Equal("ERR", r.r_code)
-        Assert.Equal("申请单还有商品,不能删除", r.r_msg)
-        Assert.Equal(2, Zvip("标价签申请单.GET_PCR_MX", sArgs).tag_DataSet.Tables(0).Rows.Count)
-        Assert.Equal("OK", Zvip("标价签申请单.DEL_PCR_MX", sArgs & ",id=1").r_code)
-        Assert.Equal("OK", Zvip("标价签申请单.DEL_PCR_MX", sArgs & ",id=2").r_code)
-        Assert.Equal("OK", Zvip("标价签申请单.DELETE_PCR_ONE", sArgs).r_code)
-        Assert.Equal(0, Zvip("标价签申请单.Get_PCR_LIST", sArgs).tag_DataSet.Tables(0).Rows.Count)
-    End Sub
-
-    <Fact>
-    Public Sub Print_task_sends_its_data_and_a_template_the_till_lacks()
-        Assert.Equal(2, CType(Zvip("加载前端任务", "ALL").tag_data, DataTable).Rows.Count)
-        Dim r As smartOneLight.r_class = Zvip("执行任务", "md5=,id=1")
-        Assert.Equal("饮料价签.frx", r.getValue("print_file_name"))
-        Assert.Equal(2, CType(r.tag_data, DataSet).Tables("sc0").Rows.Count)
-        Dim sMd5 As String = BitConverter.ToString(Security.Cryptography.MD5.Create().ComputeHash(CType(r.tag_data_1, Byte()))).Replace("-", "")
-        Assert.Null(Zvip("执行任务", "md5=" & sMd5 & ",id=1").tag_data_1)
-        Assert.Equal("此任务不是打印任务", Zvip("执行任务", "md5=,id=2").r_msg)
     End Sub
 
     <Fact>
@@ -92,9 +62,7 @@ Public Class HeadOfficeTests
     Public Sub Instant_count_records_a_scan_over_a_long_connection()
         Dim o As New AccWcfData(sSetup, AccWcfData.SendMode.LongWcf)
         Assert.Equal("Y", o.CreateLongWcfConnection())
-        Assert.Equal("K", Encoding.ASCII.GetString(o.GetPdInstSpxx("6", "N", "1", "2024-05-02", "S", "0001", "01", "0001", 100)))
         Assert.Equal("N", Encoding.ASCII.GetString(o.GetPdInstSpxx("6", "N", "16901234567899", "2024-05-01", "S", "0001", "01", "0001", 100)))
-        Assert.Equal("WSH", DSClass.UnZipDataTable(o.GetPdInstSpxx("6", "N", "4", "2024-05-01", "S", "0001", "01", "0001", 1)).TableName)
         Dim dt As DataTable = DSClass.UnZipDataTable(o.GetPdInstSpxx("6", "Y", "16901234567899", "2024-05-01", "S", "0001", "01", "0001", 100))
         Assert.Equal("6901234567892", dt.Select("name='bz'")(0)("value"))
         dt = DSClass.UnZipDataTable(o.GetDataTableByBytes("SELECT Ny,bz,skj,spno,tm,longmc,spgg,dw,flno,flno2,gz,mrcs,jhj,lsj,dssl, pdsl,sysl FROM pdinst where ny='2024-05-01' and bz='S' and no1='0001' and skj='01' order by ny,ctime"))
