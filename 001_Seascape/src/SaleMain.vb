@@ -780,6 +780,13 @@ Public Class SaleMain
         FrmShow.JoinXsSetEvents(Me)
         XsSet.GetGlobalSelect = AddressOf UisaleMain.GetGlobalSelect
         XsSet.GetPlatformValue = AddressOf getPlatformValueBySpxx
+        VposWcf.ShowBott = AddressOf ShowBott
+        VposWcf.ReLoadCX = AddressOf ReLoadCX
+        VposWcf.ReLoadXjcx = AddressOf ReLoadXjcx
+        VposWcf.ReLoadQuickSale = AddressOf ReLoadQuickSale
+        VposWcf.ReLoadNotify = AddressOf ReLoadNotify
+        VposWcf.ReLoadcstTime = AddressOf ReLoadcstTime
+        VposWcf.ReloadCxSpGroup = AddressOf ReloadCxSpGroup
     End Sub
 
     ''' <summary>串口扫描枪: Para.ini [App] ScanerPort (如 COM3; 空 = 键盘口扫描枪), 读到的条码送入输入框</summary>
