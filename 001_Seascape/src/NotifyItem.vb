@@ -137,7 +137,7 @@ Public Class NotifyItem
             If dTab.Rows.Count <= 0 Then
                 Exit Sub
             End If
-            showInfo(dTab(0))
+            showInfo(dTab.Rows(0))
         Catch ex As Exception
             smartOneLight.Tools.WriteError(ex, "")
             smartOneLight.Tools.ShowErr(ex, "")

@@ -174,15 +174,18 @@ Namespace XsClass
             RaiseEvent E_ShowSeekICVip("IC_VIPFILL", oIC.vipInfo.vipMc & " 余额:" & Fm(oIC.vipInfo.vipJe) & " 积分:" & oIC.vipInfo.vipJf.ToString("0.##"), oIC, Me)
         End Sub
 
-        ''' <summary>IC卡充值: sMode JE 储值, JF 积分; 写卡并记一行 Bccard.</summary>
+        ''' <summary>IC卡充值: sMode JE 储值, JF 积分, DH 积分兑换(扣减); 写卡并记一行 Bccard. 没有卡时用读卡器上的卡.</summary>
         Public Function VipICFillV2(ByVal sMode As String, ByVal oIC As ICCard_APP.ICProperty, ByVal sPass As String, ByVal sValue As String) As String
             Try
                 Dim nV As Decimal = N(sValue)
                 If nV <= 0 Then Return "充值数不对"
                 Dim sErr As String
+                If oIC Is Nothing Then oIC = ReadCard()
+                If oIC Is Nothing Then Return "读IC卡失败"
                 Select Case UCase(sMode)
                     Case "JE" : sErr = WriteCard(oIC, nV, 0)
                     Case "JF" : sErr = WriteCard(oIC, 0, nV)
+                    Case "DH" : sErr = If(oIC.vipInfo.vipJf < nV, "积分不足", WriteCard(oIC, 0, -nV))
                     Case Else : Return "不支持的充值方式【" & sMode & "】"
                 End Select
                 If sErr <> "" Then Return sErr

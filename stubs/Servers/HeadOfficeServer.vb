@@ -211,9 +211,12 @@ Public Class HeadOfficeServer
                 Select Case UCase(a.getValue("mode"))
                     Case "JE" : Run("update vipcard set je=je+@p0 where mid=@p1", n, sMid)
                     Case "JF" : Run("update vipcard set jf=jf+@p0 where mid=@p1", n, sMid)
+                    Case "DH"
+                        If n > CDec(c("jf")) Then Throw New ApplicationException("积分不足," & Balance(sMid))
+                        Run("update vipcard set jf=jf-@p0 where mid=@p1", n, sMid)
                     Case Else : Throw New ApplicationException("不支持的充值方式【" & a.getValue("mode") & "】")
                 End Select
-                Ledger(Guid.NewGuid.ToString, sMid, "充值" & a.getValue("paymode"), If(UCase(a.getValue("mode")) = "JE", n, 0), If(UCase(a.getValue("mode")) = "JF", n, 0), Format(Now, "yyyy-MM-dd"), sSc, sJqh, "")
+                Ledger(Guid.NewGuid.ToString, sMid, "充值" & a.getValue("paymode"), If(UCase(a.getValue("mode")) = "JE", n, 0), If(UCase(a.getValue("mode")) = "JF", n, If(UCase(a.getValue("mode")) = "DH", -n, 0)), Format(Now, "yyyy-MM-dd"), sSc, sJqh, "")
                 r.r_msg = Balance(sMid)
             Case "会员结算"
                 If Rows("select onlyid from vipjs where onlyid=@p0", a.getValue("onlyid")).Rows.Count = 0 Then
