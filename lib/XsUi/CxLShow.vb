@@ -40,7 +40,7 @@ Namespace XsUi
             AddHandler lstZs.KeyDown, AddressOf Me_KeyDown
         End Sub
 
-        ''' <summary>当前销售行; 改了就重新列出它的促销.</summary>
+        ''' <summary>当前销售行; 改了就重新列出它的促销, 没有促销时面板关闭.</summary>
         Public Property oXsNow As XsItemInfo
             Get
                 Return _oXsNow
@@ -48,6 +48,7 @@ Namespace XsUi
             Set(ByVal value As XsItemInfo)
                 _oXsNow = value
                 ReloadCx()
+                If Not dShow Then Me.Visible = False
             End Set
         End Property
 
@@ -126,7 +127,7 @@ Namespace XsUi
             For Each dr As DataRow In o.Gifts
                 Dim dSp As DataRow = If(XsSetInfo.NowXsSet Is Nothing, Nothing, XsSetInfo.NowXsSet.FindSp(dr("spno").ToString))
                 Dim sMc As String = If(dSp Is Nothing, "", " " & dSp("longmc").ToString)
-                lstZs.Items.Add(dr("spno").ToString & sMc & "  × " & Sl(Dec(dr("sl"))) & "  价 " & Je(Dec(dr("jg"))), o.CanSelect)
+                lstZs.Items.Add(dr("spno").ToString & sMc & "  × " & Sl(Dec(dr("sl"))) & "  价 " & Je(Dec(dr("jg"))))
             Next
         End Sub
 

@@ -72,6 +72,11 @@ Namespace XsUi
             oTimer.Stop()
         End Sub
 
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then oTimer.Dispose()
+            MyBase.Dispose(disposing)
+        End Sub
+
         Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
             MyBase.OnVisibleChanged(e)
             If Me.Visible Then oTimer.Start() Else oTimer.Stop()

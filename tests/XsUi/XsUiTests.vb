@@ -121,6 +121,29 @@ Public Class XsUiTests
     End Sub
 
     <Fact>
+    Public Sub Promotion_panel_lists_the_line_s_promotions_and_hands_on_the_chosen_gifts()
+        Dim t As New DataTable
+        For Each c As String In {"cxno", "mc", "cxlx", "spno", "sl", "jg"} : t.Columns.Add(c) : Next
+        Dim x1 As XsItemInfo = NewXs("1001", 7D), x2 As XsItemInfo = NewXs("2001", 10D)
+        Dim oCx As New CxCritical.Critical With {.Head = t.Rows.Add("C1", "买二送一", "MZ"), .CanSelect = True}
+        oCx.Gifts.Add(t.Rows.Add("C1", "", "", "3001", 1, 0))
+        oCx.Gifts.Add(t.Rows.Add("C1", "", "", "3002", 2, 0))
+        oCx.XsItems.Add(x1)
+        Dim oSet As New CxCritical.CriticalSet
+        oSet.Items.Add(oCx)
+        Dim p As New CxLShow With {.oCxs = oSet, .oXsNow = x2}
+        Assert.False(p.dShow)
+        p.oXsNow = x1
+        p.ReShow()
+        Assert.True(p.dShow)
+        Dim sGot As String = ""
+        AddHandler p.StartCx, Sub(c As CxCritical.Critical, a0 As List(Of seaPosTableInfo.Cx0Selected), a1 As List(Of seaPosTableInfo.Cx1Selected)) sGot = c.Cxno & ":" & String.Join(",", a1.Select(Function(o) o.spno & "×" & o.sl.ToString))
+        Find(Of CheckedListBox)(p, "").SetItemChecked(1, True)
+        Raise(Find(Of Button)(p, "领取赠品"), "OnClick", EventArgs.Empty)
+        Assert.Equal("C1:3002×2", sGot)
+    End Sub
+
+    <Fact>
     Public Sub Key_reassigned_in_the_key_editor_is_read_back_and_a_clash_is_refused()
         Dim sKey As String = Path.Combine(sDir, "Key.ini")
         File.WriteAllText(sKey, "[NOMARKET]" & vbCrLf & "QXXS=Delete" & vbCrLf & "XJJZ=F1" & vbCrLf, smartOneLight.Tools.AnsiEncoding)
