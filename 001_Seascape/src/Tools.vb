@@ -437,11 +437,15 @@ Public Module Tools
         Dim service As System.ServiceProcess.ServiceController
         Dim service1 As System.ServiceProcess.ServiceController
 
-        For Each service1 In ServiceProcess.ServiceController.GetServices()
-            If UCase(service1.ServiceName) = UCase(sServicesName) Then
-                Return True
-            End If
-        Next service1
+        Try
+            For Each service1 In ServiceProcess.ServiceController.GetServices()
+                If UCase(service1.ServiceName) = UCase(sServicesName) Then
+                    Return True
+                End If
+            Next service1
+        Catch ex As NotImplementedException
+            ' Mono has no service manager to list: no Windows service is installed here.
+        End Try
 
         Return False
     End Function

@@ -65,6 +65,7 @@ Namespace XsClass
         Public Event E_XsFkItemDelete(ByVal sMode As String)
         Public Event E_XsToXsFk()
         Public Event E_XsFkToXs()
+        Public Event E_ClearXj()
         Public Event E_HideXjZk()
         Public Event E_XjZkBeginDeleteed(ByVal oDeleteXj As XjZkItemInfo, ByVal sMode As String)
         Public Event E_XjZkEndChange(ByVal oMode As String, ByVal oChangeXj As XjZkItemInfo)

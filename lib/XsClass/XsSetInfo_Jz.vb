@@ -41,6 +41,7 @@ Namespace XsClass
             End If
             GlobalSale.Clear()
             XjOk = False
+            RaiseEvent E_ClearXj()
             XsMode = UiMode.Xs
             RaiseEvent E_XsFkToXs()
             Changed()
