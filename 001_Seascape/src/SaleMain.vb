@@ -100,7 +100,7 @@ Public Class SaleMain
         MFrm.sHtmlFile = sHtmlFile
         MFrm.ShowDialog()
     End Sub
-    Public Sub SetXsSetDelegate(ByVal oXsSet As XsSetInfo)
+    Public Shared Sub SetXsSetDelegate(ByVal oXsSet As XsSetInfo)
 
         PublicDim.oEscPrint.ReplFieldValue = AddressOf oXsSet.ReplFieldValue
         PublicDim.oEscDisPlay.ReplFieldValue = AddressOf oXsSet.ReplFieldValue
@@ -111,7 +111,7 @@ Public Class SaleMain
         PublicDim.oEscOpenBox.GetForNum = AddressOf oXsSet.GetForNum
 
     End Sub
-    Public Sub SetXsSet()
+    Public Shared Sub SetXsSet()
 
 
         XsSet.XsUse = Nothing
@@ -146,7 +146,7 @@ Public Class SaleMain
         MFrm.ShowDialog()
 
     End Sub
-    Private Sub ShowUpdate(ByVal sTitle As String, ByVal sShow As String, ByVal nNow As String, ByVal nCs As String, ByVal sTempFile As String)
+    Private Shared Sub ShowUpdate(ByVal sTitle As String, ByVal sShow As String, ByVal nNow As String, ByVal nCs As String, ByVal sTempFile As String)
 
         If PublicDim.meVer = XsSetInfo.AppVer.蓝海版 Then
             XsSetInfo.Say("有新版本升级," & sShow, 1)
@@ -1296,7 +1296,7 @@ Public Class SaleMain
             End If
         End Try
     End Sub
-    Private Function setCxSpGroup() As Boolean
+    Friend Shared Function setCxSpGroup() As Boolean
         If PublicDim.dCxZdy Is Nothing Then Exit Function
 
         If XsSet.GlobalSale.SetCxSpGroupDataTableV2(PublicDim.dCxZdy) Then
@@ -1322,7 +1322,7 @@ Public Class SaleMain
 
         End If
     End Function
-    Private Function setCxData() As Boolean
+    Friend Shared Function setCxData() As Boolean
         If PublicDim.dCx1 Is Nothing Or _
             PublicDim.dCx2 Is Nothing Then
             Exit Function
@@ -1335,7 +1335,7 @@ Public Class SaleMain
 
         End If
     End Function
-    Private Function setXjcxData() As Boolean
+    Friend Shared Function setXjcxData() As Boolean
         If PublicDim.dXjcx1 Is Nothing Or _
             PublicDim.dXjcx2 Is Nothing Then
             Exit Function
@@ -1488,7 +1488,7 @@ Public Class SaleMain
 
     End Sub
 
-    Public Sub FixDb(ByVal sInfo As String)
+    Public Shared Sub FixDb(ByVal sInfo As String)
         If DataBaseIsUse() Then
             MsgBox("数据库正在使用中.请稍后再试...")
             Exit Sub
