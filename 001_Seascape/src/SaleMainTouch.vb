@@ -23,10 +23,12 @@ Public Class SaleMainTouch
     Public Sub New()
         Dim PMain As New Panel With {.Dock = DockStyle.Fill}
         Dim PRight As New Panel With {.Dock = DockStyle.Right, .Width = 640}
-        Dim PPara As New Panel With {.Dock = DockStyle.Top, .Height = 220}
+        Dim PPara As New Panel With {.Dock = DockStyle.Top, .Height = 150}
         Dim PBott As New Panel With {.Dock = DockStyle.Bottom, .Height = 48}
         Dim PButt As New FlowLayoutPanel With {.Dock = DockStyle.Right, .Width = 640}
         Me.Text = "餐饮收款"
+        Me.ClientSize = New Size(1280, 880)
+        Me.FormBorderStyle = FormBorderStyle.None
         Me.WindowState = FormWindowState.Maximized
         PTouch.Dock = DockStyle.Fill
         labm.Dock = DockStyle.Left
@@ -170,6 +172,7 @@ Public Class SaleMainTouch
             XsSet.JzOk()
             Acc.Close()
             Done(e)
+            If XsSet.XsMode = XsSetInfo.UiMode.Sale Then ShowPanel(oSpList)
         ElseIf e.KeyCode = Keys.Escape Then
             XsUse.DisplayText = "处于结账模式!不允许退出"
         Else
@@ -208,14 +211,11 @@ Public Class SaleMainTouch
     Public Sub SetMemoryDataAll()
         Dim frm As New frmRunning
         Try
-            frm.sm.Text = "安装触摸屏数据..."
+            frm.sm.Text = "安装促销数据..."
             frm.Show()
             Application.DoEvents()
             PublicDim.LoadCxZdyData()
             SaleMain.setCxSpGroup()
-            oSpList.GotoPage(False)
-            frm.sm.Text = "安装促销数据..."
-            Application.DoEvents()
             PublicDim.LoadCxData()
             SaleMain.setCxData()
             PublicDim.LoadXjcxData()
@@ -234,6 +234,10 @@ Public Class SaleMainTouch
             labm.Enabled = XsUse.Ny.Trim <> ""
             If Not labm.Enabled Then MsgBox("没有初始化销售日期!!不允许销售！！")
             UisaleMain.oParaShow.SetValue(XsUse)
+            ' 点单按钮每次显示时重读(触摸按钮可能在菜单里改过), 回到原来的分类和页
+            ShowPanel(oSpList)
+            oSpList.rememberOld()
+            oSpList.GotoPage(True)
             VposWcf.tmrShowSendXx.Start()
             VposWcf.tmrHeart.Start()
         Else
