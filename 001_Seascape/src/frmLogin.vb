@@ -281,6 +281,8 @@ Public Class frmLogin
         Finally
             TxtPsd.Dispose()
             TxtPsd = Nothing
+            ' The menu's keys reach the form through the focus holder (Mono moves no focus from a disposed control).
+            text_focus.Focus()
         End Try
     End Sub
 
