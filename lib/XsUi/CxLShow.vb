@@ -124,8 +124,10 @@ Namespace XsUi
                 Exit Sub
             End If
             labMs.Text = o.Cxno & " " & o.Mc & vbCrLf & "有效: " & CxRule.Col(o.Head, "ny1") & " 至 " & CxRule.Col(o.Head, "ny2")
+            Dim oSet As XsSetInfo = XsSetInfo.NowXsSet
             For Each dr As DataRow In o.Gifts
-                Dim dSp As DataRow = If(XsSetInfo.NowXsSet Is Nothing, Nothing, XsSetInfo.NowXsSet.FindSp(dr("spno").ToString))
+                ' The gift's name comes from the item master of the sale, when the sale has one.
+                Dim dSp As DataRow = If(oSet Is Nothing OrElse oSet.Acc Is Nothing, Nothing, oSet.FindSp(dr("spno").ToString))
                 Dim sMc As String = If(dSp Is Nothing, "", " " & dSp("longmc").ToString)
                 lstZs.Items.Add(dr("spno").ToString & sMc & "  × " & Sl(Dec(dr("sl"))) & "  价 " & Je(Dec(dr("jg"))))
             Next
