@@ -2,10 +2,8 @@
 ' It keeps its own orders, checks each request's sign as LanneNix builds it, and answers unpaid: a pay
 ' is pending (2008) and its first query refuses it (3999). Only a test's own call, SetPaid, makes a pay paid.
 ' A reply's trxcode names its transaction: scanqrpay for a pay (also when queried), refund or cancel.
-Imports System.Net
 Imports System.Security.Cryptography
 Imports System.Text
-Imports System.Threading
 
 Public Class GatewayServer
     ''' <summary>The merchants it knows: cusid and secret key.</summary>
@@ -20,14 +18,11 @@ Public Class GatewayServer
 
     Private ReadOnly oOrders As New List(Of Order)
     Private ReadOnly oPaid As New HashSet(Of String)
-    Private oListener As HttpListener
+    Private oListener As FormListener
     Private nTrx As Integer = 0
 
     Public Sub Start(ByVal nPort As Integer)
-        oListener = New HttpListener
-        oListener.Prefixes.Add("http://127.0.0.1:" & nPort & "/apiweb/unitorder/")
-        oListener.Start()
-        Call New Thread(AddressOf Listen) With {.IsBackground = True}.Start()
+        oListener = New FormListener(nPort, "/apiweb/unitorder/", AddressOf Reply)
     End Sub
 
     Public Sub [Stop]()
@@ -41,30 +36,18 @@ Public Class GatewayServer
         End SyncLock
     End Sub
 
-    Private Sub Listen()
-        Do While oListener.IsListening
-            Dim ctx As HttpListenerContext
-            Try
-                ctx = oListener.GetContext()
-            Catch ex As Exception
-                Exit Do
-            End Try
-            Dim sReply As String
-            Try
-                Using r As New IO.StreamReader(ctx.Request.InputStream, Encoding.UTF8)
-                    SyncLock oOrders
-                        sReply = JsonClass.JsonTools.object_To_Json(Answer(ctx.Request.Url.Segments.Last, r.ReadToEnd()))
-                    End SyncLock
-                End Using
-            Catch ex As Exception
-                sReply = JsonClass.JsonTools.object_To_Json(New Dictionary(Of String, String) From {{"retcode", "FAIL"}, {"retmsg", ex.Message}})
-            End Try
-            Dim a() As Byte = Encoding.UTF8.GetBytes(sReply)
-            ctx.Response.ContentType = "application/json; charset=utf-8"
-            ctx.Response.OutputStream.Write(a, 0, a.Length)
-            ctx.Response.Close()
-        Loop
-    End Sub
+    ''' <summary>The reply is JSON, also for a refused request.</summary>
+    Private Function Reply(ByVal sOp As String, ByVal sBody As String) As Byte()
+        Dim sReply As String
+        Try
+            SyncLock oOrders
+                sReply = JsonClass.JsonTools.object_To_Json(Answer(sOp, sBody))
+            End SyncLock
+        Catch ex As Exception
+            sReply = JsonClass.JsonTools.object_To_Json(New Dictionary(Of String, String) From {{"retcode", "FAIL"}, {"retmsg", ex.Message}})
+        End Try
+        Return Encoding.UTF8.GetBytes(sReply)
+    End Function
 
     ''' <summary>The body is k=v pairs joined by "&amp;", not URL-encoded: split at "&amp;" and the first "=".</summary>
     Private Function Answer(ByVal sOp As String, ByVal sBody As String) As Dictionary(Of String, String)
