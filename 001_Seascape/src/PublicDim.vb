@@ -360,6 +360,8 @@ Friend Module PublicDim
 		ACCXS_MakeOhterPath(AccXs)
 		LoadPrintAidList()
 		CopyCallMain()
+		' The scan-pay tender loads Apay.dll; a missing one is written from the resources (an existing one stays).
+		recover_Apay_Dll(True)
 
 		oEscPrint.LoadFile(PrintClass.E_device.打印, PPara.PrintFile.Value, "", PPara.PrintPort.Value, PPara.PrintBaudRate.Value, PPara, "N")
 		oEscDisPlay.LoadFile(PrintClass.E_device.显示屏, PPara.DispPlayFile.Value, "", PPara.DisplayPort.Value, PPara.DisplayBaudRate.Value, PPara, "N")
