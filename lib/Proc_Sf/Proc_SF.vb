@@ -21,7 +21,7 @@ Namespace Proc_Sf
         Protected MustOverride Sub Run(ByVal sId As String, ByVal oSet As XsSetInfo, ByVal sText As String)
     End Class
 
-    ''' <summary>功能: 取消、退货、数量、小计结账、各种付款、流水号查询.</summary>
+    ''' <summary>功能: 取消、退货、数量、小计结账、各种付款、流水号查询、高级功能(报表号).</summary>
     Public Class GM_Proc_SF
         Inherits Proc_SF
         Protected Overrides Sub Run(ByVal sId As String, ByVal oSet As XsSetInfo, ByVal sText As String)
@@ -33,6 +33,7 @@ Namespace Proc_Sf
                 Case "JZMORE" : oSet.JzMore()
                 Case "XJJZ", "XYKJZ", "HYKJZ", "ICCARD", "ZPJZ", "JZOWN1", "ALIPAY" : oSet.Tender(sId, sText)
                 Case "CKSLH" : oSet.SeekLshXs(sText)
+                Case "DOREPORTS" : oSet.RaiseDoReports(sText)
             End Select
         End Sub
     End Class

@@ -83,6 +83,8 @@ Namespace XsClass
         Public Event E_ShowZkQt()
         Public Event E_ShowZkXj()
         Public Event E_ShowQt()
+        ''' <summary>高级功能(数字 + F4): 界面的 DoReports.</summary>
+        Public Event E_DoReports(ByVal sReportsId As String)
 
         Public Delegate Function D_GetGlobalSelect(ByVal oCxs As GlobalSaleItem) As List(Of seaPosTableInfo.CanSelectInfo)
         Public Delegate Function D_GetVipCardId(ByVal sSaleMode As String) As String()
@@ -325,6 +327,9 @@ Namespace XsClass
                 Case "ZKXJ" : RaiseEvent E_ShowZkXj()
                 Case "QT" : RaiseEvent E_ShowQt()
             End Select
+        End Sub
+        Friend Sub RaiseDoReports(ByVal sReportsId As String)
+            RaiseEvent E_DoReports(sReportsId)
         End Sub
 
         ''' <summary>数值: 空、DBNull 或非数字为 0.</summary>

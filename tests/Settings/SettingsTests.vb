@@ -60,16 +60,17 @@ Public Class SettingsTests
         Assert.Equal(Keys.F1, k.GetKeysById("xjjz"))
         Assert.Equal("现金", k.GetItemById("XJJZ").Ms)
         Assert.Equal("{F8}", k.GetKeySend(k.GetKeysById("Alipay")))
-        Assert.Null(k.GetItemByKey(Keys.F4))
+        Assert.Equal("DoReports", k.GetItemByKey(Keys.F4).Id)
+        Assert.Null(k.GetItemByKey(Keys.F6))
         Assert.Equal(Keys.None, k.GetKeysById("NOSUCH"))
     End Sub
 
     <Fact>
     Public Sub Every_function_has_its_own_key_that_the_sale_screen_leaves_free()
         Dim aHard() As Keys = {Keys.Enter, Keys.Escape, Keys.Space, Keys.Back, Keys.Home, Keys.End, Keys.Insert,
-                               Keys.Up, Keys.Down, Keys.F4, Keys.F6, Keys.F7, Keys.Decimal, Keys.OemPeriod, Keys.Tab}
+                               Keys.Up, Keys.Down, Keys.F6, Keys.F7, Keys.Decimal, Keys.OemPeriod, Keys.Tab}
         Dim k As ProcInfoClass.ProcInfo = ShippedKeys()
-        Assert.Equal(28, k.Items.Count)
+        Assert.Equal(29, k.Items.Count)
         Assert.Equal(k.Items.Count, k.Items.Select(Function(o) o.Key).Distinct.Count)
         For Each o As ProcInfoClass.ProcItem In k.Items
             Assert.NotEqual(Keys.None, o.Key)
