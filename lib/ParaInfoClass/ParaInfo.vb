@@ -64,9 +64,9 @@ Namespace ParaInfoClass
             Skjno = Add("Skjno", "收款机号", "01")
             Mc = Add("Mc", "注册门店名称", "示例门店")
             WcfPath = Add("WcfPath", "同步服务目录(空=..\MWCF)", "")
-            If WcfPath.Value = "" Then WcfPath.Value = Path.Combine(Path.GetDirectoryName(SeaPosPath), "MWCF")
+            If WcfPath.Value = "" Then WcfPath.Value = DefaultPath(WcfPath)
             XsGzPath = Add("XsGzPath", "挂账目录(空=XsGz)", "")
-            If XsGzPath.Value = "" Then XsGzPath.Value = Path.Combine(SeaPosPath, "XsGz")
+            If XsGzPath.Value = "" Then XsGzPath.Value = DefaultPath(XsGzPath)
             DataTime = Add("DataTime", "同步间隔", "30")
             Out = Add("Out", "退出界面密码", "")
             Setkey = Add("Setkey", "参数设置密码", "")
@@ -117,10 +117,17 @@ Namespace ParaInfoClass
         ''' <summary>把全部参数的当前值写回 Para.ini(参数设置界面保存时调用)</summary>
         Public Sub Save()
             For Each o As ParaItem In Items
-                smartOneLight.Tools.WIni(ParaFile, Section, o.Name, o.Value)
+                smartOneLight.Tools.WIni(ParaFile, Section, o.Name, If(o.Value = DefaultPath(o), "", o.Value))
             Next
             SetPaths()
         End Sub
+
+        ''' <summary>WcfPath、XsGzPath 的默认目录(随程序目录); 设置文件里默认目录留空</summary>
+        Private Function DefaultPath(ByVal o As ParaItem) As String
+            If o Is WcfPath Then Return Path.Combine(Path.GetDirectoryName(SeaPosPath), "MWCF")
+            If o Is XsGzPath Then Return Path.Combine(SeaPosPath, "XsGz")
+            Return Nothing
+        End Function
 
         ''' <summary>按 WcfPath 推出同步服务的各个目录和文件</summary>
         Private Sub SetPaths()

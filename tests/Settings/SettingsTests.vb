@@ -45,6 +45,7 @@ Public Class SettingsTests
         Assert.Equal("N", o2.Print.Value)
         Assert.Equal("zsp0", o2.SpTableName)
         Assert.Equal("Y", o2.Open.Value)
+        Assert.Equal("", smartOneLight.Tools.RIni(o.ParaFile, "Para", "WcfPath", "?"))
     End Sub
 
     Private Function ShippedKeys() As ProcInfoClass.ProcInfo
