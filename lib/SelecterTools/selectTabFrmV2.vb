@@ -36,6 +36,8 @@ Namespace SelecterTools
             Me.ShowInTaskbar = False
             Me.StartPosition = FormStartPosition.Manual
             Me.KeyPreview = True
+            ' Above the dialog that owns it: a window manager may stack a borderless owned form below.
+            Me.TopMost = True
             dgv.Dock = DockStyle.Fill
             dgv.ReadOnly = True
             dgv.AllowUserToAddRows = False
@@ -129,13 +131,16 @@ Namespace SelecterTools
             ElseIf e.KeyCode = Keys.Up Then
                 MoveRow(-1)
                 e.Handled = True
+            ElseIf e.KeyCode = Keys.Enter Then
+                ' On the press: the callers turn Enter into a Tab, which moves the focus before the release.
+                PickRow()
             End If
         End Sub
 
-        ' Enter and Esc act on release: the caller's KeyUp handler runs first and, while the picker
-        ' is open, leaves it as it is, so the picker does not open again on the same key.
+        ' Esc acts on release: the caller's KeyUp handler runs first and, while the picker is open,
+        ' leaves it as it is, so the picker does not open again on the same key.
         Private Sub _oText_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles _oText.KeyUp
-            If Me.Visible Then EndKey(e.KeyCode)
+            If Me.Visible AndAlso e.KeyCode = Keys.Escape Then EndKey(e.KeyCode)
         End Sub
 
         Private Sub dgv_CellDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgv.CellDoubleClick

@@ -4,9 +4,9 @@ Imports Xunit
 Public Class TouchToolsTests
     Public Class KeyBox
         Inherits TextBox
-        Public Sub Key(ByVal nKey As Keys)
+        Public Sub Key(ByVal nKey As Keys, Optional ByVal bRelease As Boolean = True)
             OnKeyDown(New KeyEventArgs(nKey))
-            OnKeyUp(New KeyEventArgs(nKey))
+            If bRelease Then OnKeyUp(New KeyEventArgs(nKey))
         End Sub
     End Class
 
@@ -36,7 +36,8 @@ Public Class TouchToolsTests
             text_Sr.Text = "可乐大"
             text_Sr.Text = "可乐"
             text_Sr.Key(Keys.Down)
-            text_Sr.Key(Keys.Enter)
+            ' The item forms turn Enter into a Tab: the release reaches another box.
+            text_Sr.Key(Keys.Enter, False)
             Assert.Equal("0003", text_Spno.Text)
             Assert.Equal("6", text_Lsj.Text)
             Assert.False(frmSelect.SetMeShow)
