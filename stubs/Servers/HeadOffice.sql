@@ -3,12 +3,15 @@
 create table sc0 (no1 text, spno text, bz text, longmc text, spgg text, dw text, flno text, flno2 text, gz text, mrcs text, lsj numeric, pfj numeric, hyj numeric, jhj numeric, psj numeric, dssl numeric);
 create table zsp0 (no1 text, spno text, bz text, longmc text, spgg text, dw text, flno text, flno2 text, gz text, mrcs text, lsj numeric, pfj numeric, hyj numeric, jhj numeric, psj numeric, dssl numeric);
 create table tmz (bz text, spno text);
-insert into sc0 values ('0001','000001','6901234567892','可乐','330ml','瓶','01','0101','','饮料公司',3.5,3,3.2,2.1,2.5,120);
-insert into sc0 values ('0001','000002','6902345678901','薯片','70g','袋','02','0201','','食品公司',6.8,6,6.5,4.2,5,45);
-insert into sc0 values ('0001','000003','6903456789012','矿泉水','550ml','瓶','01','0102','','饮料公司',2,1.8,1.9,0.9,1.2,300);
-insert into sc0 values ('0001','000004','6904567890123','牛奶','250ml','盒','03','0301','','乳业公司',4.5,4,4.2,3,3.5,60);
+insert into sc0 values ('0001','100001','6901234567890','可口可乐','330ml','瓶','01','0101','','饮料公司',3.5,3,3.2,2.1,2.5,120);
+insert into sc0 values ('0001','100002','6902345678901','雪碧','330ml','瓶','01','0101','','饮料公司',3.5,3,3.2,2.1,2.5,80);
+insert into sc0 values ('0001','100003','6904567890123','农夫山泉','550ml','瓶','01','0102','','饮料公司',2,1.6,1.8,1,1.3,300);
+insert into sc0 values ('0001','200001','6903456789012','红烧牛肉面','105g','袋','02','0201','','食品公司',4.5,4,4.2,3,3.4,60);
+insert into sc0 values ('0001','200002','6905678901234','原味薯片','70g','袋','02','0201','','食品公司',7.5,6.5,7,5,5.6,45);
+insert into sc0 values ('0001','200003','6906789012345','牛奶巧克力','43g','块','02','0202','','食品公司',9.9,8.5,9.5,6.5,7.2,30);
+insert into sc0 values ('0001','300001','2000001','苹果','散装','kg','03','0301','','果蔬公司',8.8,7.5,8.5,5,6,50);
 insert into zsp0 select 'ALL_',spno,bz,longmc,spgg,dw,flno,flno2,gz,mrcs,lsj,pfj,hyj,jhj,psj,dssl from sc0 where no1='0001';
-insert into tmz values ('16901234567899','000001');
+insert into tmz values ('16901234567899','100001');
 -- Settings and notices: Gmpara Online_Url (Para1..Para5, @SC@ @SKJ@ @SKY@ @DATE@ are filled in by the till).
 create table Gmpara (id text, Para1 text, Para2 text, Para3 text, Para4 text, Para5 text);
 insert into Gmpara values ('Online_Url','http://127.0.0.1:18081/web/order?sc=@SC@&skj=@SKJ@','http://127.0.0.1:18081/web/stock?sc=@SC@','http://127.0.0.1:18081/web/report?sc=@SC@&date=@DATE@','','');
@@ -32,8 +35,8 @@ insert into print_template values ('CXBQ','饮料价签.frx','门店:{no1}  日�
 create table pcr (id integer, no1 text, ny text, skj text, sky text, theme text, servertime text, print_count integer, task_print_bz text);
 create table pcr_mx (id integer, pid integer, ny text, spno text, tm text, longmc text, price numeric, print_num numeric);
 insert into pcr values (1,'0001','2024-05-01','01','0001','饮料调价','2024-05-01 10:00:00',0,'BJQ');
-insert into pcr_mx values (1,1,'2024-05-01','000001','6901234567892','可乐',3.5,2);
-insert into pcr_mx values (2,1,'2024-05-01','000003','6903456789012','矿泉水',2,1);
+insert into pcr_mx values (1,1,'2024-05-01','100001','6901234567890','可口可乐',3.5,2);
+insert into pcr_mx values (2,1,'2024-05-01','100003','6904567890123','农夫山泉',2,1);
 -- Members (q_z Z own card, else a group card), their group's businesses, settlements and top-ups, vouchers, points gifts.
 create table vipcard (mid text, mc text, dh text, je numeric, jf numeric, q_z text, ywgroup text, pass text);
 create table vipyw (ywgroup text, name text);
@@ -51,4 +54,4 @@ create table pdplan (no1 text, ny text);
 create table wsh (no1 text, spno text, sl numeric);
 create table pdinst (ny text, bz text, no1 text, skj text, sky text, spno text, tm text, longmc text, spgg text, dw text, flno text, flno2 text, gz text, mrcs text, jhj numeric, lsj numeric, dssl numeric, pdsl numeric, sysl numeric, ctime text);
 insert into pdplan values ('0001','2024-05-01');
-insert into wsh values ('0001','000004',12);
+insert into wsh values ('0001','200001',12);
