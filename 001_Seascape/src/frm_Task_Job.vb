@@ -373,10 +373,10 @@ Public Class frm_Task_Job
 
     '文件是否位于指定目录之内
     Private Function Is_In_Folder(ByVal sFolder As String, ByVal sFile As String) As Boolean
-        ' The trailing "\" stops a sibling folder such as "Task_Job\A2" from passing as inside
+        ' The trailing separator stops a sibling folder such as "Task_Job\A2" from passing as inside
         ' "Task_Job\A". GetFullPath resolves ".." first, so a name that climbs out of the folder
         ' returns False.
-        Dim sBase As String = System.IO.Path.GetFullPath(sFolder).TrimEnd("\"c, "/"c) & "\"
+        Dim sBase As String = System.IO.Path.GetFullPath(sFolder).TrimEnd("\"c, "/"c) & System.IO.Path.DirectorySeparatorChar
         Dim sFull As String = System.IO.Path.GetFullPath(sFile)
         Return sFull.StartsWith(sBase, StringComparison.OrdinalIgnoreCase)
     End Function
