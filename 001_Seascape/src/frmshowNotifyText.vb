@@ -45,7 +45,7 @@ Public Class frmshowNotifyText
         _CancKey = Kproc.GetKeysById("QXXS")
         If showMode = E_Show_Mode.Help Then
             Dim sHelp As String = Server_POD.get_Help_Server_POD()
-            setTitle("帮助", IIf(sHelp = "", "没有帮助文件", My.Computer.FileSystem.ReadAllText(sHelp, smartOneLight.Tools.AnsiEncoding)))
+            setTitle("帮助", If(sHelp = "", "没有帮助文件", My.Computer.FileSystem.ReadAllText(sHelp, smartOneLight.Tools.AnsiEncoding)))
         End If
     End Sub
   
