@@ -28,9 +28,9 @@ Namespace XsClass
             Return ""
         End Function
 
-        ''' <summary>会员查询: 回答的 tag_DataSet 有 card(mid mc dh je jf q_z)、yw_group(name)、yw_lists(name).</summary>
-        Private Function SeekCard(ByVal sId As String) As XsCardItemInfo
-            Dim r As smartOneLight.r_class = CallHo("会员查询", "mid", sId)
+        ''' <summary>会员查询(sBy "mid" 按卡号, "dh" 按电话): 回答的 tag_DataSet 有 card(mid mc dh je jf q_z)、yw_group(name)、yw_lists(name).</summary>
+        Private Function SeekCard(ByVal sId As String, Optional ByVal sBy As String = "mid") As XsCardItemInfo
+            Dim r As smartOneLight.r_class = CallHo("会员查询", sBy, sId)
             Dim sErr As String = HoErr(r)
             If sErr = "" AndAlso (r.tag_DataSet Is Nothing OrElse Not r.tag_DataSet.Tables.Contains("card") OrElse r.tag_DataSet.Tables("card").Rows.Count = 0) Then sErr = "没有此会员卡【" & sId & "】"
             If sErr <> "" Then
@@ -59,9 +59,10 @@ Namespace XsClass
 
         ''' <summary>扫描会员卡(GetVipCardId), 查询并挂到本单上.</summary>
         Friend Function AskVip(ByVal sMode As String) As Boolean
-            Dim sId As String = AskCardId(sMode)
+            Dim sBy As String = "mid"
+            Dim sId As String = AskCardId(sMode, sBy)
             If sId = "" Then Return False
-            Dim oCard As XsCardItemInfo = SeekCard(sId)
+            Dim oCard As XsCardItemInfo = SeekCard(sId, sBy)
             If oCard Is Nothing Then Return False
             SaleCardItems.Clear()
             SaleCardItems.Add(oCard)
@@ -70,19 +71,22 @@ Namespace XsClass
             Return True
         End Function
 
-        Private Function AskCardId(ByVal sMode As String) As String
+        ''' <summary>刷卡的卡号; sBy 是刷卡框选的查询方式(DH 按电话为 "dh").</summary>
+        Private Function AskCardId(ByVal sMode As String, Optional ByRef sBy As String = "mid") As String
             If GetVipCardId Is Nothing Then Return ""
             Dim a() As String = GetVipCardId(sMode)
             If a Is Nothing OrElse a.Length < 3 Then Return ""
+            If UCase(a(1)) = "DH" Then sBy = "dh"
             Return a(2).Trim
         End Function
 
         ''' <summary>会员查询/充值(F4 1、5): 扫描会员卡后回调 E_ShowSeekVip.</summary>
         Public Sub SeekVip(ByVal sId As String)
             Try
-                If sId.Trim = "" Then sId = AskCardId("VIPFILL")
+                Dim sBy As String = "mid"
+                If sId.Trim = "" Then sId = AskCardId("VIPFILL", sBy)
                 If sId = "" Then Exit Sub
-                Dim oCard As XsCardItemInfo = SeekCard(sId)
+                Dim oCard As XsCardItemInfo = SeekCard(sId, sBy)
                 If oCard Is Nothing Then Exit Sub
                 RaiseEvent E_ShowSeekVip("VIPFILL", oCard.Card.mc.value.ToString & " 余额:" & Fm(N(oCard.Card.je.value)) & " 积分:" & N(oCard.Card.jf.value).ToString("0.##"), oCard, Me)
             Catch ex As Exception

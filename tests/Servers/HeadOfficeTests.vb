@@ -49,13 +49,18 @@ Public Class HeadOfficeTests
     End Sub
 
     <Fact>
-    Public Sub Points_gift_is_given_once_and_needs_the_points()
+    Public Sub Points_gift_is_given_once_and_needs_the_points_and_a_card_is_found_by_phone()
         Dim oUse As New XsClass.XsUseInfo With {.Sc = "0001", .Jqh = "01", .Sky = "0001"}
         oUse.Para.WcfSetupFile = sSetup
         Dim oSet As New XsClass.XsSetInfo With {.XsUse = oUse}
         Assert.Equal("OK:兑换【保温杯】扣除积分1000,余额:500.00 积分:200", oSet.VipSubJfdh_Dj("DH0001"))
         Assert.Equal("此兑换码已经兑换", oSet.VipSubJfdh_Dj("DH0001"))
         Assert.Equal("积分不足,需要500,余额:20.00 积分:80", oSet.VipSubJfdh_Dj("DH0002"))
+        Dim sMid As String = ""
+        oSet.GetVipCardId = Function(sMode As String) {sMode, "DH", "13800000002"}
+        AddHandler oSet.E_ShowSeekVip, Sub(sBz, sShow, oCard, o) sMid = oCard.Card.mid.value.ToString
+        oSet.SeekVip("")
+        Assert.Equal("8002", sMid)
     End Sub
 
     <Fact>
