@@ -424,7 +424,7 @@ Public Module Tools
         Dim sPath As String
         Dim sValue As String
 
-        sPath = PPara.WcfSetupPath & "\" & "ts.ini"
+        sPath = PPara.WcfSetupPath & "\" & "Ts.Ini"
         sValue = ""
         sValue = GetS.RIni(sPath, "Last", "Mode", "N")
         If sValue = "OK" Or sValue = "ALLOK" Then
