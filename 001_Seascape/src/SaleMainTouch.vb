@@ -17,6 +17,8 @@ Public Class SaleMainTouch
     Private WithEvents oJz As New JZ_List
     Private WithEvents oKey As New KeyBoard
     Private labXx As New Label
+    ''' <summary>会员卡/IC卡信息(UiSaleMain_Touch.oPcard), 有卡时显示在参数面板上方</summary>
+    Private pCard As New VipViewPanel With {.Dock = DockStyle.Top, .Visible = False}
     Private PTouch As New Panel
     Private isRun As Boolean = False
 
@@ -36,7 +38,7 @@ Public Class SaleMainTouch
         labm.Font = New Font(labm.Font.FontFamily, 18)
         labXx.Dock = DockStyle.Fill
         labXx.TextAlign = ContentAlignment.MiddleLeft
-        PRight.Controls.AddRange({PTouch, PPara})
+        PRight.Controls.AddRange({PTouch, PPara, pCard})
         PBott.Controls.AddRange({labXx, PButt, labm})
         Me.Controls.AddRange({PMain, PRight, PBott})
 
@@ -60,6 +62,7 @@ Public Class SaleMainTouch
         ShowPanel(oSpList)
 
         UisaleMain = New UiSaleMain_Touch(PMain, PPara, PRight, labm)
+        UisaleMain.oPcard = pCard
         oGn.UiSaleMain = UisaleMain
         oYh.UiSaleMain = UisaleMain
         AddHandler UisaleMain.iG_Click, Sub() labm.Focus()
