@@ -209,6 +209,42 @@ Public Class SaleCoreTests
     End Sub
 
     <Fact>
+    Public Sub Scan_pay_records_the_payment_line_only_when_the_gateway_says_paid()
+        Dim oApay As Reflection.Assembly = Reflection.Assembly.LoadFrom(Path.Combine(AppDomain.CurrentDomain.SetupInformation.ApplicationBase, "Apay.dll"))
+        Dim oGate As Servers.GatewayServer = GatewayStandIn.Gate(oApay)
+        oUse.Para.WcfParaSetupFile = sDir & "\ParaSetup.Ini"
+        For Each a As String() In {({"cusid", "990000000000001"}), ({"appid", "00000001"}), ({"key", "LANNENIX-TEST-KEY"})}
+            smartOneLight.Tools.WIni(oUse.Para.WcfParaSetupFile, "Apay", a(0), a(1))
+        Next
+        oSet.GetPassWord = Function(sTitle As String, sChar As String) "134500000000000001"
+        Sale("1001")
+        Key(oGm, "Alipay")
+        Assert.Equal(0, oSet.GetFkCount())
+        ' The customer pays this time: the wait form queries its order number at once, so the test marks that
+        ' number (reqsn) paid as the pay passes on to the gateway.
+        Dim oSettings As Object = oApay.GetType("LanneNix.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        Dim sGate As String = oSettings("TL_Api_Url")
+        Dim oRelay As New Servers.FormListener(18083, "/apiweb/unitorder/",
+            Function(sCall As String, sBody As String)
+                If sCall = "scanqrpay" Then oGate.SetPaid(sBody.Split("&"c).First(Function(s) s.StartsWith("reqsn=")).Substring(6))
+                Using oWeb As New Net.WebClient
+                    Return oWeb.UploadData(sGate & sCall, Text.Encoding.UTF8.GetBytes(sBody))
+                End Using
+            End Function)
+        Try
+            oSettings("TL_Api_Url") = "http://127.0.0.1:18083/apiweb/unitorder/"
+            Key(oGm, "Alipay")
+        Finally
+            oSettings("TL_Api_Url") = sGate
+            oRelay.Close()
+        End Try
+        Assert.Equal(1, oSet.GetFkCount())
+        Assert.Equal("ALIPAY", oSet.NowXsfk.Xsfk.fkno.value)
+        Assert.Equal(3.55D, CDec(oSet.NowXsfk.Xsfk.fkje.value))
+        Assert.NotEqual("", oSet.NowXsfk.Xsfk.kh.value.ToString)
+    End Sub
+
+    <Fact>
     Public Sub IC_card_top_up_is_reported_and_a_sale_paid_by_the_card_earns_points()
         Dim sOld As String = Esc_Print.Tools.DevicePath
         Try
