@@ -20,11 +20,16 @@ Partial Public Class UiSaleMain
 
     ''' <summary>兑换方式 DH: 扣减积分; 返回 "OK:..." 或错误, 收款员取消时 ""</summary>
     Friend Shared Function JfDh(ByVal sVipId As String, ByVal dIC As Boolean) As String
-        If Not dIC AndAlso sVipId = "" Then sVipId = Tools.GetVipCardId("VIPJFDH")(2)
-        If Not dIC AndAlso sVipId = "" Then Return ""
+        Dim sDh As String = ""
+        If Not dIC AndAlso sVipId = "" Then
+            Dim aCard() As String = Tools.GetVipCardId("VIPJFDH")
+            If UCase(aCard(1)) = "DH" Then sDh = aCard(2) Else sVipId = aCard(2)
+        End If
+        If Not dIC AndAlso sVipId = "" AndAlso sDh = "" Then Return ""
         Dim sJf As String = Tools.GetPassWord("请输入兑换的积分!", "")
         If sJf = "NO_PASS" Or Val(sJf) <= 0 Then Return ""
         If dIC Then Return XsSet.VipICFillV2("DH", XsSet.Xs_IC_Card, "", sJf)
-        Return XsSet.VipFill("DH", sVipId, sVipId, "", sJf, "", "", "")
+        ' A card given by its phone (按电话查询) goes to the head office as dh.
+        Return XsSet.VipFill("DH", sVipId, sVipId, "", sJf, "", "", sDh)
     End Function
 End Class

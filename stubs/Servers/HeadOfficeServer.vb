@@ -198,12 +198,13 @@ Public Class HeadOfficeServer
     ''' <summary>The member, points and voucher functions of the sale core (XsSetInfo_Vip.vb).</summary>
     Private Sub Vip(ByVal r As r_class, ByVal sFunc As String, ByVal sSc As String, ByVal sJqh As String, ByVal a As r_class)
         Dim sMid As String = a.getValue("mid")
+        If sMid = "" AndAlso a.getValue("dh") <> "" Then
+            ' A card asked for by its phone.
+            Dim t As DataTable = Rows("select mid from vipcard where dh=@p0", a.getValue("dh"))
+            If t.Rows.Count > 0 Then sMid = t.Rows(0)(0).ToString
+        End If
         Select Case sFunc
             Case "会员查询"
-                If sMid = "" Then
-                    Dim t As DataTable = Rows("select mid from vipcard where dh=@p0", a.getValue("dh"))
-                    If t.Rows.Count > 0 Then sMid = t.Rows(0)(0).ToString
-                End If
                 r.tag_DataSet = SetOf(Named(Rows("select mid, mc, dh, je, jf, q_z from vipcard where mid=@p0", sMid), "card"),
                                       Named(Rows("select ywgroup as name from vipcard where mid=@p0", sMid), "yw_group"),
                                       Named(Rows("select y.name from vipyw y join vipcard c on c.ywgroup=y.ywgroup where c.mid=@p0", sMid), "yw_lists"))
