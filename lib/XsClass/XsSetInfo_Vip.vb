@@ -126,6 +126,7 @@ Namespace XsClass
             If oIC Is Nothing Then Return False
             Xs_IC_Card = oIC
             RaiseEvent E_Show_Hide_ICVip(oIC)
+            Changed(True)
             Return True
         End Function
 

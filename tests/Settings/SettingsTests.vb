@@ -83,10 +83,11 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub Disabled_function_and_parent_key()
+        smartOneLight.Tools.WIni(Path.Combine(sRun, "SeaPos", "Key.ini"), "NOMARKET", "ZPJZ", "F9,,True")
         Dim k As ProcInfoClass.ProcInfo = ShippedKeys()
-        Assert.Equal("True", k.GetDisabledById("ICCard"))
-        Assert.Null(k.GetItemByKey(k.GetKeysById("ICCard")))
-        Assert.Equal("False", k.GetDisabledById("XJJZ"))
+        Assert.Equal("True", k.GetDisabledById("ZPJZ"))
+        Assert.Null(k.GetItemByKey(k.GetKeysById("ZPJZ")))
+        Assert.Equal("False", k.GetDisabledById("ICCard"))
         Assert.True(k.CheckIfParent(k.GetItemById("ZKDP")))
         Assert.False(k.CheckIfParent(k.GetItemById("ZKDP_DBFB")))
         Assert.Equal(7, k.GetSonItems("ZKDP").Count)
@@ -97,6 +98,7 @@ Public Class SettingsTests
         Dim k As ProcInfoClass.ProcInfo = ShippedKeys()
         k.GetItemById("ZPJZ").Key = Keys.F12
         k.GetItemById("QT_Openbox").Key = Keys.F9
+        k.GetItemById("ICCard").Disabled = True
         k.Save()
         Dim k2 As ProcInfoClass.ProcInfo = ShippedKeys()
         Assert.Equal("ZPJZ", k2.GetItemByKey(Keys.F12).Id)
