@@ -29,7 +29,10 @@ Partial Public Class UiSaleMain
         Dim sJf As String = Tools.GetPassWord("请输入兑换的积分!", "")
         If sJf = "NO_PASS" Or Val(sJf) <= 0 Then Return ""
         If dIC Then Return XsSet.VipICFillV2("DH", XsSet.Xs_IC_Card, "", sJf)
+        ' The card's password, as the top-up dialog asks for it (empty for a card without one).
+        Dim sPass As String = Tools.GetPassWord("请输入会员卡密码!", "*")
+        If sPass = "NO_PASS" Then Return ""
         ' A card given by its phone (按电话查询) goes to the head office as dh.
-        Return XsSet.VipFill("DH", sVipId, sVipId, "", sJf, "", "", sDh)
+        Return XsSet.VipFill("DH", sVipId, sVipId, sPass, sJf, "", "", sDh)
     End Function
 End Class
