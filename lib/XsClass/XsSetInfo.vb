@@ -36,11 +36,11 @@ Namespace XsClass
             SelfMode = 2
             SimulationSingle = 3
         End Enum
-        ''' <summary>右边显示的面板.</summary>
+        ''' <summary>右边显示的面板; 信息模式(Home 键, 查看流水之后)是门店信息和快速销售按钮的 ParaRight.</summary>
         Public Enum _RightMode
             ParaRight = 0
             Para = 0
-            信息模式 = 1
+            信息模式 = 0
             XxShow = 1
             Xx = 1
             CxInfo = 2
@@ -64,6 +64,7 @@ Namespace XsClass
         Public Event E_AddXsFkItem(ByVal oXsFkItem As XsfkItemInfo)
         Public Event E_XsFkItemDelete(ByVal sMode As String)
         Public Event E_XsToXsFk()
+        Public Event E_XsmodeChanged(ByVal oMode As UiMode, ByVal sJzMode As String)
         Public Event E_XsFkToXs()
         Public Event E_ClearXj()
         Public Event E_HideXjZk()
@@ -114,7 +115,18 @@ Namespace XsClass
         Public Property NowXsfk As XsfkItemInfo
         Public Property NowProcItem As ProcInfoClass.ProcItem
         Public Property SonProcItem As ProcInfoClass.ProcItem
-        Public Property XsMode As UiMode = UiMode.Xs
+        Private oXsMode As UiMode = UiMode.Xs
+        ''' <summary>销售/结账状态; 改变时回调界面的 XsmodeChanged(状态, 进入结账的功能号).</summary>
+        Public Property XsMode As UiMode
+            Get
+                Return oXsMode
+            End Get
+            Set(ByVal value As UiMode)
+                If oXsMode = value Then Exit Property
+                oXsMode = value
+                RaiseEvent E_XsmodeChanged(value, P_NowJzMode)
+            End Set
+        End Property
         ''' <summary>"SALE" 销售, "LS" 查看流水, "GZ" 恢复挂账.</summary>
         Public Property sMode As String = "SALE"
         ''' <summary>已经小计(进入结账).</summary>

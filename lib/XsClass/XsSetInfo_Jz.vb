@@ -328,6 +328,7 @@ Namespace XsClass
             Next
             XsUse.SeekLsh = sText.Trim
             sMode = "LS"
+            RaiseEvent E_EndChange("CHANGE")
             RaiseEvent E_LoadXsAll("LS")
         End Sub
 

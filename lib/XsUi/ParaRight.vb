@@ -186,7 +186,7 @@ Namespace XsUi
         End Sub
     End Class
 
-    ''' <summary>右边的信息模式(Home 键): 操作提示.</summary>
+    ''' <summary>右边的信息面板(_RightMode.XxShow): 操作提示.</summary>
     Public Class XxShow
         Inherits UserControl
 
