@@ -272,7 +272,7 @@ Namespace XsClass
                     Case "zkje" : Return Fm(Hjje(HjMode.Zk))
                     Case "skje" : Return Fm(Skje)
                     Case "zqje" : Return Fm(Math.Max(0, Skje - nXs))
-                    Case "sl" : Return XsItems.Count.ToString
+                    Case "sl" : Return XsItems.Sum(Function(o) o.Sl).ToString("0.###")
                     Case "text" : Return sDisplay
                 End Select
             Catch ex As Exception
