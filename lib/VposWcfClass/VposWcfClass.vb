@@ -78,14 +78,14 @@ Namespace VposWcfClass
             Return File.Exists(Path.Combine(Para.WcfSetupPath, sName & ".Ini")) OrElse File.Exists(Path.Combine(Para.WcfSetupPath, sName & ".txt"))
         End Function
 
-        ''' <summary>XsShared.Mdb 中的销售单数(不同的日期+流水号).</summary>
+        ''' <summary>XsShared.Mdb 中的销售单数(不同的日期+流水号), 同收款员报表不算收款员登录标记 CHG_SKY 和充值行 Bccard.</summary>
         Private Function UnsentCount() As Integer
             If Not File.Exists(Path.Combine(Para.XsDataPath, "XsShared.Mdb")) Then Return 0
             Dim oDb As New DbFactory.DbFactory(DbFactory.DbFactory.DbType.Access)
             Try
                 oDb.MakeOtherPath(Para.WcfDpath, "AccData.Mdb", Para.XsDataPath, "")
                 oDb.SetMode(E_SetMode.XsShared)
-                Return CInt(oDb.RunOneOne("select count(*) from (select distinct ny,lsh from xs)", "N"))
+                Return CInt(oDb.GetDataTable("select count(*) from (select distinct ny,lsh from xs where spno not in (@p0,@p1))", "xs", "CHG_SKY", "Bccard").Rows(0)(0))
             Finally
                 oDb.Close()
             End Try
