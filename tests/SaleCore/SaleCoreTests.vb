@@ -8,12 +8,12 @@ Imports IAccSqliteInterFace
 Public Class SaleCoreTests
     Implements IDisposable
 
-    Private ReadOnly sDir As String = Path.Combine(Path.GetTempPath(), "SaleCoreTests_" & Guid.NewGuid.ToString("N"))
-    Private ReadOnly oUse As New XsUseInfo
-    Private ReadOnly oSet As New XsSetInfo
+    Friend ReadOnly sDir As String = Path.Combine(Path.GetTempPath(), "SaleCoreTests_" & Guid.NewGuid.ToString("N"))
+    Friend ReadOnly oUse As New XsUseInfo
+    Friend ReadOnly oSet As New XsSetInfo
     Private ReadOnly oAcc As DbFactory.DbFactory
     Private ReadOnly oAccXs As DbFactory.DbFactory
-    Private ReadOnly oGm As New Proc_Sf.GM_Proc_SF
+    Friend ReadOnly oGm As New Proc_Sf.GM_Proc_SF
     Private ReadOnly oQt As New Proc_Sf.QT_Proc_SF
     Private ReadOnly oZkdp As New Proc_Sf.ZKDP_Proc_SF
     Private ReadOnly oZkXj As New Proc_Sf.ZKXJ_Proc_SF
@@ -52,12 +52,12 @@ Public Class SaleCoreTests
         If Directory.Exists(sDir) Then Directory.Delete(sDir, True)
     End Sub
 
-    Private Sub Key(ByVal oProc As Proc_Sf.Proc_SF, ByVal sId As String, Optional ByVal sText As String = "")
+    Friend Sub Key(ByVal oProc As Proc_Sf.Proc_SF, ByVal sId As String, Optional ByVal sText As String = "")
         oUse.Text = sText
         oProc.CallMeSf(New ProcInfoClass.ProcItem With {.Id = sId})
     End Sub
 
-    Private Function Sale(ByVal sCode As String, Optional ByVal nSl As Decimal = 1) As String
+    Friend Function Sale(ByVal sCode As String, Optional ByVal nSl As Decimal = 1) As String
         oUse.Text = sCode
         oUse.Xssl = nSl
         Return oSet.AddSp("销售", True, False, Nothing, Nothing, True, True)
