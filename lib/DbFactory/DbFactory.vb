@@ -1,16 +1,20 @@
+Imports System.Data.Common
 Imports System.Globalization
 Imports System.IO
 Imports IAccSqliteInterFace
 Imports Mono.Data.Sqlite
+Imports MySqlConnector
 
 Namespace DbFactory
     ''' <summary>
     ''' 本地数据库: SQLite 文件(Mono.Data.Sqlite), 沿用 .Mdb 文件名.
     ''' MakeOtherPath 给出文件所在, SetMode 选择文件, 其余方法在所选文件上执行 SQL.
     ''' 打开一个不存在的文件时按结构文件建立: 销售文件按 Stru_Index_File, AccData 按同一文件夹的 AccData_Stru.Xml.
+    ''' MySql(黎明版): 服务器上的一个库(MySqlConnector), 每个模式都是这个库; 库里没有表时按上面两个结构文件和
+    ''' Lite_Stru.Xml(Md_Rj) 建立. SQL 按两种写法翻译(SqliteSql), 结构同步(StruIndex)也是同一套.
     ''' </summary>
     Public Class DbFactory
-        ''' <summary>数据库类型. 除 MySql(黎明版服务器数据库, 尚未接入)外都使用本地文件.</summary>
+        ''' <summary>数据库类型. 除 MySql(黎明版服务器数据库 MariaDB/MySQL)外都使用本地文件.</summary>
         Public Enum DbType
             Access
             AcessDb
@@ -22,6 +26,7 @@ Namespace DbFactory
 
         Private Const sAccStruFile As String = "AccData_Stru.Xml"
         Private Const sXsSharedFile As String = "XsShared.Mdb"
+        Private Const sLiteStruFile As String = "Lite_Stru.Xml"
 
         ''' <summary>黎明版(SCANPRO/SmartLight)标志, 由调用者设置.</summary>
         Public _isLite As Boolean = False
@@ -32,7 +37,7 @@ Namespace DbFactory
         Private sDataFile As String = ""
         Private sXsPath As String = ""
         Private sXsFile As String = ""
-        Private oConn As SqliteConnection = Nothing
+        Private oConn As DbConnection = Nothing
         Private sConnFile As String = ""
 
         Public Sub New(ByVal t As DbType)
@@ -58,7 +63,7 @@ Namespace DbFactory
 
         ''' <summary>
         ''' 文件模式: (AccData 文件夹, "AccData.Mdb", 销售文件夹, "Xs" &amp; Ny &amp; ".Mdb"); 销售文件名去掉日期里的 "-".
-        ''' MySql: (服务器, 数据库, 用户, 密码), 尚未接入.
+        ''' MySql: (服务器, 数据库, 用户, 密码).
         ''' </summary>
         Public Sub MakeOtherPath(ByVal sPath1 As String, ByVal sFile1 As String, ByVal sPath2 As String, ByVal sFile2 As String)
             Close()
@@ -72,9 +77,10 @@ Namespace DbFactory
             _Mode = m
         End Sub
 
-        ''' <summary>当前模式的数据库文件(全路径).</summary>
+        ''' <summary>当前模式的数据库文件(全路径); MySql 为 服务器/数据库, 不是文件.</summary>
         Public ReadOnly Property DatabaseFullPath As String
             Get
+                If _meType = DbType.MySql Then Return sDataPath & "/" & sDataFile
                 Select Case _Mode
                     Case E_SetMode.XsShared, E_SetMode.CanSyc, E_SetMode.ModeOneRecord, E_SetMode.mode_updb, E_SetMode.Seascape
                         Return FixPath(Path.Combine(sXsPath, sXsSharedFile))
@@ -87,7 +93,7 @@ Namespace DbFactory
 
         ''' <summary>营业日销售文件: 文件名去掉日期里的 "-"(Xs2024-05-01.Mdb → Xs20240501.Mdb, 与 Xs999999 的备份一致).</summary>
         Private Function XsNyFile() As String
-            Return FixPath(Path.Combine(sXsPath, Replace(sXsFile, "-", "")))
+            Return FixPath(Path.Combine(sXsPath, sXsFile.Replace("-", "")))
         End Function
 
         ''' <summary>程序的路径用 \ 分隔; 这里换成本机的分隔符, SQLite 直接使用这个路径.</summary>
@@ -95,34 +101,58 @@ Namespace DbFactory
             Return Path.GetFullPath(sPath.Replace("\"c, Path.DirectorySeparatorChar))
         End Function
 
-        ''' <summary>文件的结构文件: AccData.Mdb 用 AccData_Stru.Xml, 销售文件用 Stru_Index_File.</summary>
-        Private Function StruFileOf(ByVal sFile As String) As String
-            If sFile <> FixPath(Path.Combine(sDataPath, sDataFile)) Then Return Stru_Index_File
-            Return Path.Combine(Path.GetDirectoryName(Stru_Index_File), sAccStruFile)
+        ''' <summary>结构文件: AccData.Mdb 用 AccData_Stru.Xml, 销售文件用 Stru_Index_File; 服务器的库用这两个加 Lite_Stru.Xml.</summary>
+        Private Function StruFilesOf(ByVal sFile As String) As String()
+            Dim sAcc As String = Path.Combine(Path.GetDirectoryName(Stru_Index_File), sAccStruFile)
+            If _meType = DbType.MySql Then Return {sAcc, Stru_Index_File, Path.Combine(Path.GetDirectoryName(Stru_Index_File), sLiteStruFile)}
+            If sFile <> FixPath(Path.Combine(sDataPath, sDataFile)) Then Return {Stru_Index_File}
+            Return {sAcc}
         End Function
 
-        ''' <summary>打开(或新建)文件; 新文件, 或 bSync 时, 按结构文件建表补字段.</summary>
-        Private Shared Function OpenFile(ByVal sFile As String, ByVal sStruFile As String, Optional ByVal bSync As Boolean = False) As SqliteConnection
-            Dim bNew As Boolean = Not File.Exists(sFile)
-            If bNew Then Directory.CreateDirectory(Path.GetDirectoryName(sFile))
-            Dim oNew As New SqliteConnection("Data Source=" & sFile)
-            oNew.Open()
-            If bNew OrElse bSync Then ApplyStru(oNew, sStruFile)
+        ''' <summary>打开(或新建)数据库; 新文件(服务器上没有表的库), 或 bSync 时, 按结构文件建表补字段.</summary>
+        Private Function OpenDb(ByVal sFile As String, Optional ByVal bSync As Boolean = False) As DbConnection
+            Dim oNew As DbConnection
+            Dim bNew As Boolean
+            If _meType = DbType.MySql Then
+                oNew = New MySqlConnection(New MySqlConnectionStringBuilder With {.Server = sDataPath, .Database = sDataFile, .UserID = sXsPath, .Password = sXsFile}.ConnectionString)
+                oNew.Open()
+                bNew = Scalar(oNew, "select count(*) from information_schema.tables where table_schema=database()") = 0
+            Else
+                bNew = Not File.Exists(sFile)
+                If bNew Then Directory.CreateDirectory(Path.GetDirectoryName(sFile))
+                oNew = New SqliteConnection("Data Source=" & sFile)
+                oNew.Open()
+            End If
+            If bNew OrElse bSync Then
+                For Each sStru As String In StruFilesOf(sFile)
+                    ApplyStru(oNew, sStru)
+                Next
+            End If
             Return oNew
         End Function
 
-        Private Function Conn() As SqliteConnection
-            If _meType = DbType.MySql Then Throw New NotSupportedException("服务器数据库(MySql)尚未接入")
+        Private Function Conn() As DbConnection
             Dim sFile As String = DatabaseFullPath
             If oConn IsNot Nothing AndAlso sConnFile = sFile Then Return oConn
             Close()
-            oConn = OpenFile(sFile, StruFileOf(sFile))
+            oConn = OpenDb(sFile)
             sConnFile = sFile
             Return oConn
         End Function
 
-        Private Function Cmd(ByVal sSql As String) As SqliteCommand
-            Return New SqliteCommand(Translate(sSql), Conn())
+        Private Function Cmd(ByVal sSql As String) As DbCommand
+            Dim oCmd As DbCommand = Conn().CreateCommand()
+            oCmd.CommandText = Translate(sSql, _meType = DbType.MySql)
+            Return oCmd
+        End Function
+
+        Private Function Fill(ByVal oCmd As DbCommand, ByVal sTableName As String) As DataTable
+            Dim dt As New DataTable(sTableName)
+            Using oOwn As DbCommand = oCmd, oAda As DbDataAdapter = If(_meType = DbType.MySql, CType(MySqlConnectorFactory.Instance, DbProviderFactory), SqliteFactory.Instance).CreateDataAdapter()
+                oAda.SelectCommand = oOwn
+                oAda.Fill(dt)
+            End Using
+            Return dt
         End Function
 
         Public Sub Open()
@@ -142,11 +172,7 @@ Namespace DbFactory
         End Sub
 
         Public Function GetDataTable(ByVal sSql As String, ByVal sTableName As String) As DataTable
-            Dim dt As New DataTable(sTableName)
-            Using oCmd As SqliteCommand = Cmd(sSql), oAda As New SqliteDataAdapter(oCmd)
-                oAda.Fill(dt)
-            End Using
-            Return dt
+            Return Fill(Cmd(sSql), sTableName)
         End Function
 
         ''' <summary>以 ; 分隔的多条查询, 第 i 条的结果表名为 sNames(i).</summary>
@@ -163,7 +189,7 @@ Namespace DbFactory
         ''' <summary>第一行第一列的值: "V" 文本(无则 ""), "N" 数值(无则 "0").</summary>
         Public Function RunOneOne(ByVal sSql As String, ByVal sKind As String) As String
             Dim o As Object
-            Using oCmd As SqliteCommand = Cmd(sSql)
+            Using oCmd As DbCommand = Cmd(sSql)
                 o = oCmd.ExecuteScalar()
             End Using
             If UCase(sKind) = "N" Then
@@ -181,11 +207,11 @@ Namespace DbFactory
 
         ''' <summary>在一个事务里执行每行第一列的 SQL.</summary>
         Public Sub RunSqlMore(ByVal dt As DataTable)
-            Using oTran As SqliteTransaction = Conn().BeginTransaction()
+            Using oTran As DbTransaction = Conn().BeginTransaction()
                 For Each oRow As DataRow In dt.Rows
                     Dim sSql As String = oRow(0).ToString
                     If sSql.Trim = "" Then Continue For
-                    Using oCmd As SqliteCommand = Cmd(sSql)
+                    Using oCmd As DbCommand = Cmd(sSql)
                         oCmd.Transaction = oTran
                         oCmd.ExecuteNonQuery()
                     End Using
@@ -197,7 +223,7 @@ Namespace DbFactory
         ''' <summary>sCheckSql 查到记录则执行 sFoundSql, 否则执行 sNotFoundSql; 空语句不执行.</summary>
         Public Sub CheckAndRun(ByVal sCheckSql As String, ByVal sFoundSql As String, ByVal sNotFoundSql As String)
             Dim bFound As Boolean
-            Using oCmd As SqliteCommand = Cmd(sCheckSql), oRead As SqliteDataReader = oCmd.ExecuteReader()
+            Using oCmd As DbCommand = Cmd(sCheckSql), oRead As DbDataReader = oCmd.ExecuteReader()
                 bFound = oRead.Read()
             End Using
             Dim sRun As String = If(bFound, sFoundSql, sNotFoundSql)
@@ -205,9 +231,16 @@ Namespace DbFactory
         End Sub
 
         Public Function CheckTableExist(ByVal sTableName As String) As Boolean
-            Using oCmd As New SqliteCommand("select count(*) from sqlite_master where type='table' and name=@name collate nocase", Conn())
-                oCmd.Parameters.Add(New SqliteParameter("@name", sTableName))
-                Return Convert.ToInt64(oCmd.ExecuteScalar()) > 0
+            If _meType = DbType.MySql Then Return Scalar(Conn(), "select count(*) from information_schema.tables where table_schema=database() and table_name=@p0", sTableName) > 0
+            Return Scalar(Conn(), "select count(*) from sqlite_master where type='table' and name=@p0 collate nocase", sTableName) > 0
+        End Function
+
+        ''' <summary>按原样执行的计数查询(不翻译), 值为 @p0, @p1...</summary>
+        Private Shared Function Scalar(ByVal oDb As DbConnection, ByVal sSql As String, ByVal ParamArray oPara() As Object) As Long
+            Using oCmd As DbCommand = oDb.CreateCommand()
+                oCmd.CommandText = sSql
+                AddParas(oCmd, oPara)
+                Return Convert.ToInt64(oCmd.ExecuteScalar())
             End Using
         End Function
 
@@ -250,8 +283,7 @@ Namespace DbFactory
         End Sub
 
         Private Sub SyncFile(ByVal sFile As String)
-            If _meType = DbType.MySql Then Throw New NotSupportedException("服务器数据库(MySql)尚未接入")
-            OpenFile(sFile, Stru_Index_File, True).Dispose()
+            OpenDb(sFile, True).Dispose()
         End Sub
     End Class
 End Namespace

@@ -5,6 +5,7 @@ Namespace DbFactory
     ''' 把程序里的 SQL 改成 SQLite 能执行的写法, 只改 SQLite 没有的部分, 字符串常量不动:
     ''' SELECT TOP n → 该层查询末尾 LIMIT n; isnull( → ifnull(; insert 表 → insert into 表;
     ''' delete 表 → delete from 表. 批处理按 ; 拆开.
+    ''' 服务器(bMySql, MariaDB/MySQL)同样翻译, 另把 [名称] 写成 `名称`.
     ''' </summary>
     Friend Module SqliteSql
 
@@ -52,7 +53,7 @@ Namespace DbFactory
             Return oList(i).ToLowerInvariant
         End Function
 
-        Public Function Translate(ByVal sSql As String) As String
+        Public Function Translate(ByVal sSql As String, Optional ByVal bMySql As Boolean = False) As String
             Dim oList As List(Of String) = Tokens(sSql)
             Dim oLimit As New Stack(Of String)
             Dim sb As New StringBuilder
@@ -84,6 +85,8 @@ Namespace DbFactory
                     s &= " into"
                 ElseIf sPrev = ";" AndAlso u = "delete" AndAlso sNext <> "from" Then
                     s &= " from"
+                ElseIf bMySql AndAlso s.StartsWith("[") Then
+                    s = "`" & s.Trim("["c, "]"c) & "`"
                 End If
                 sb.Append(s)
                 If s.Trim <> "" Then sPrev = u
