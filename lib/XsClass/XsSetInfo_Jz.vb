@@ -189,10 +189,10 @@ Namespace XsClass
             RaiseEvent E_JzOk("OK")
         End Sub
 
-        ''' <summary>本机本营业日的下一个流水号.</summary>
+        ''' <summary>本机本营业日的下一个流水号(黎明版的服务器上 xs 有每一天的销售, 故按 ny).</summary>
         Private Function NextLsh() As String
             AccXs.SetMode(E_SetMode.Xs_Ny)
-            Dim nLsh As Long = CLng(N(AccXs.GetDataTable("select max(cast(lsh as integer)) from xs where jqh=@p0", "lsh", XsUse.Jqh).Rows(0)(0)))
+            Dim nLsh As Long = CLng(N(AccXs.GetDataTable("select max(cast(lsh as integer)) from xs where jqh=@p0 and ny=@p1", "lsh", XsUse.Jqh, XsUse.Ny).Rows(0)(0)))
             Return (nLsh + 1).ToString
         End Function
 
@@ -210,7 +210,7 @@ Namespace XsClass
                 aFt(i) = If(i = nLast, nLeft, Math.Round(nZkAll * XsItems(i).Je / nBase, 2, MidpointRounding.AwayFromZero))
                 nLeft -= aFt(i)
             Next
-            For Each oMode As E_SetMode In {E_SetMode.XsShared, E_SetMode.Xs_Ny}
+            For Each oMode As E_SetMode In SaleModes()
                 AccXs.SetMode(oMode)
                 For i As Integer = 0 To XsItems.Count - 1
                     With XsItems(i).Xs
@@ -226,6 +226,15 @@ Namespace XsClass
                 Insert("XsState", "ny sc jqh sky lsh state bz ctime onlyid", XsUse.Ny, XsUse.Sc, XsUse.Jqh, XsUse.Sky, sLsh, "OK", "", sTime, Guid.NewGuid.ToString)
             Next
         End Sub
+
+        ''' <summary>销售写入的库: 待上传的 XsShared 和当天的 Xs&lt;Ny&gt;; 两者是同一个库(黎明版的服务器)时只写一次.</summary>
+        Friend Function SaleModes() As E_SetMode()
+            AccXs.SetMode(E_SetMode.XsShared)
+            Dim sShared As String = AccXs.DatabaseFullPath
+            AccXs.SetMode(E_SetMode.Xs_Ny)
+            If AccXs.DatabaseFullPath = sShared Then Return {E_SetMode.Xs_Ny}
+            Return {E_SetMode.XsShared, E_SetMode.Xs_Ny}
+        End Function
 
         ''' <summary>insert into 表 (列...) values (@p0...), 值作为参数.</summary>
         Friend Sub Insert(ByVal sTable As String, ByVal sCols As String, ByVal ParamArray oValues() As Object)
@@ -299,11 +308,11 @@ Namespace XsClass
             AccXs.SetMode(E_SetMode.Xs_Ny)
             If sText.Trim = "" Then
                 Dim oSeek As New LshSeekClass With {.Ny = XsUse.Ny, .Jqh = XsUse.Jqh}
-                oSeek.LshTab = AccXs.GetDataTable("select lsh,min(ctime) as ctime,total(xsje) as xsje from xs where jqh=@p0 and lsh<>'' group by lsh order by min(ctime)", "lsh", XsUse.Jqh)
+                oSeek.LshTab = AccXs.GetDataTable("select lsh,min(ctime) as ctime,sum(xsje) as xsje from xs where jqh=@p0 and ny=@p1 and lsh<>'' group by lsh order by min(ctime)", "lsh", XsUse.Jqh, XsUse.Ny)
                 RaiseEvent E_SeekLsh(oSeek)
                 Exit Sub
             End If
-            Dim dXs As DataTable = AccXs.GetDataTable("select * from xs where jqh=@p0 and lsh=@p1 order by xsno", "xs", XsUse.Jqh, sText.Trim)
+            Dim dXs As DataTable = AccXs.GetDataTable("select * from xs where jqh=@p0 and lsh=@p1 and ny=@p2 order by xsno", "xs", XsUse.Jqh, sText.Trim, XsUse.Ny)
             If dXs.Rows.Count = 0 Then
                 Show("没有流水号【" & sText.Trim & "】")
                 Exit Sub
@@ -317,7 +326,7 @@ Namespace XsClass
                 oXs.JsJe()
                 XsItems.Add(oXs)
             Next
-            For Each dr As DataRow In AccXs.GetDataTable("select * from xsfk where jqh=@p0 and lsh=@p1", "xsfk", XsUse.Jqh, sText.Trim).Rows
+            For Each dr As DataRow In AccXs.GetDataTable("select * from xsfk where jqh=@p0 and lsh=@p1 and ny=@p2", "xsfk", XsUse.Jqh, sText.Trim, XsUse.Ny).Rows
                 Dim oFk As New XsfkItemInfo
                 For Each sCol As String In {"fkno", "fkfs", "fkje", "zqje", "kh"}
                     Dim oFld As seaPosTableInfo.InfoField = CallByName(oFk.Xsfk, sCol, CallType.Get)

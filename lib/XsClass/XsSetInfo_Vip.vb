@@ -113,7 +113,7 @@ Namespace XsClass
         Private Sub WriteFill(ByVal sMid As String, ByVal sMode As String, ByVal nJe As Decimal, ByVal sMc As String)
             Dim sDate As String = Format(Date.Now, "yyyy-MM-dd")
             Dim sTime As String = Format(Date.Now, "HH:mm:ss")
-            For Each oMode As E_SetMode In {E_SetMode.XsShared, E_SetMode.Xs_Ny}
+            For Each oMode As E_SetMode In SaleModes()
                 AccXs.SetMode(oMode)
                 Insert("xs", "ny sc jqh skj sky spno tm longmc dw mc xssl xsje ctime chgdate chgtime onlyid",
                        XsUse.Ny, XsUse.Sc, XsUse.Jqh, XsUse.Skj, XsUse.Sky, "Bccard", sMid, sMc, UCase(sMode), XsUse.SkyMc, 1, nJe, sTime, sDate, sTime, Guid.NewGuid.ToString)
