@@ -329,7 +329,8 @@ Public Class SaleNyJz
             PublicDim.XsUse.LoadSale()
             '零售版,使用原来的 Xs.EVS 复活附件的方式
             If PublicDim.meVer = XsClass.XsSetInfo.AppVer.Lite Then
-                PublicDim.Acc.MakeOtherPath(PublicDim.PPara.WcfDpath, "AccData.Mdb", PublicDim.PPara.XsDataPathLite, "Xs" & PublicDim.XsUse.Ny & ".Mdb")
+                ' The Lite edition's sales stay on the server that ACC_MakeOhterPath names.
+                PublicDim.ACC_MakeOhterPath(PublicDim.Acc)
                 PublicDim.Acc.SyncMdbXs()
                 PublicDim.XsSet.SetAcc(PublicDim.Acc, PublicDim.AccXs)
 

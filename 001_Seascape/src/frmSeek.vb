@@ -308,8 +308,8 @@ Public Class frmSeek
 
         Dim sP1 As String = ""
         Dim dSet As DataSet
-        ' SCANPRO skips the file check and queries directly.
-        If meVer <> XsClass.XsSetInfo.AppVer.SCANPRO Then
+        ' SCANPRO and the server database (MySql) skip the file check and query directly.
+        If meVer <> XsClass.XsSetInfo.AppVer.SCANPRO AndAlso myDbType <> DbFactory.DbFactory.DbType.MySql Then
             If Not My.Computer.FileSystem.FileExists(Db.DatabaseFullPath) Then
                 ShowVipFormFix("数据提示", "没有发现此日期的销售...【" & sNy & "】", "", False)
                 Exit Sub
@@ -527,7 +527,7 @@ Public Class frmSeek
         ACC_MakeOhterPathByNy(dA, sNy)
         dA.SetMode(IAccSqliteInterFace.E_SetMode.DataDb)
         '--检查是否存在文件，没有则自动退出...
-        If meVer <> XsClass.XsSetInfo.AppVer.SCANPRO Then
+        If meVer <> XsClass.XsSetInfo.AppVer.SCANPRO AndAlso myDbType <> DbFactory.DbFactory.DbType.MySql Then
             If Not My.Computer.FileSystem.FileExists(dA.DatabaseFullPath) Then
                 ShowVipFormFix("数据提示", "没有发现此日期的销售...【" & sNy & "】", "", False)
                 Exit Sub
@@ -605,7 +605,7 @@ Public Class frmSeek
         ACC_MakeOhterPathByNy(dA, sNy)
         dA.SetMode(IAccSqliteInterFace.E_SetMode.DataDb)
         '--检查是否存在文件，没有则自动退出...
-        If meVer <> XsClass.XsSetInfo.AppVer.SCANPRO Then
+        If meVer <> XsClass.XsSetInfo.AppVer.SCANPRO AndAlso myDbType <> DbFactory.DbFactory.DbType.MySql Then
             If Not My.Computer.FileSystem.FileExists(dA.DatabaseFullPath) Then
                 ShowVipFormFix("数据提示", "没有发现此日期的销售...【" & sNy & "】", "", False)
                 Exit Sub

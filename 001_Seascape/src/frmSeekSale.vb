@@ -38,9 +38,9 @@ Public Class frmSeekSale
         AccSeek.Stru_Index_File = IO.Path.GetFullPath(System.AppDomain.CurrentDomain.SetupInformation.ApplicationBase + "..\..\Stru_Index\SendXs_Stru_Index.Xml")
         ACC_MakeOhterPath(AccSeek)
         AccSeek.SetMode(IAccSqliteInterFace.E_SetMode.Local)
-        ' The missing-file check only runs when not in SmartLight mode. Leaving early keeps the
+        ' The missing-file check only runs when not in SmartLight mode nor on the server database. Leaving early keeps the
         ' previous table and total on screen.
-        If Not meVer = XsClass.XsSetInfo.AppVer.SmartLight Then
+        If Not meVer = XsClass.XsSetInfo.AppVer.SmartLight AndAlso myDbType <> DbFactory.DbFactory.DbType.MySql Then
             If Not My.Computer.FileSystem.FileExists(AccSeek.DatabaseFullPath) Then
                 Tools.ShowVipFormFix("数据提示", "没有发现此日期的销售..." & d_Ny.Text, "", False)
                 Exit Sub
