@@ -44,10 +44,14 @@ Namespace Y_UI
             Next
         End Sub
 
+        ''' <summary>Lite 版的数据库密码存为密文(PublicDim 以 EnDe.DeAes(值, "MicroCode") 读出): 改过的值按明文加密后保存.</summary>
         Private Sub SaveClick()
             gridPara.EndEdit()
             For Each r As DataGridViewRow In gridPara.Rows
-                CType(r.Tag, ParaItem).Value = If(r.Cells("Value").Value, "").ToString.Trim
+                Dim o As ParaItem = CType(r.Tag, ParaItem)
+                Dim sValue As String = If(r.Cells("Value").Value, "").ToString.Trim
+                If o Is _Ppara.MainDbPassword_Lite AndAlso sValue <> o.Value AndAlso sValue <> "" Then sValue = EnDe.EnDe.EnAes(sValue, "MicroCode")
+                o.Value = sValue
             Next
             SaveAndClose(Me, AddressOf _Ppara.Save, "参数")
         End Sub
