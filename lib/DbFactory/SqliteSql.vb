@@ -5,7 +5,7 @@ Namespace DbFactory
     ''' 把程序里的 SQL 改成 SQLite 能执行的写法, 只改 SQLite 没有的部分, 字符串常量不动:
     ''' SELECT TOP n → 该层查询末尾 LIMIT n; isnull( → ifnull(; insert 表 → insert into 表;
     ''' delete 表 → delete from 表. 批处理按 ; 拆开.
-    ''' 服务器(bMySql, MariaDB/MySQL)同样翻译, 另把 [名称] 写成 `名称`.
+    ''' 服务器(bMySql, MariaDB/MySQL)同样翻译, 另把 [名称] 写成 `名称`, limit a,-1 写成 limit a,最大行数.
     ''' </summary>
     Friend Module SqliteSql
 
@@ -87,6 +87,14 @@ Namespace DbFactory
                     s &= " from"
                 ElseIf bMySql AndAlso s.StartsWith("[") Then
                     s = "`" & s.Trim("["c, "]"c) & "`"
+                ElseIf bMySql AndAlso u = "limit" Then
+                    ' limit a,-1: SQLite 不限行数, MariaDB 写成最大的行数
+                    Dim nComma As Integer = If(nNext < 0, -1, NextToken(oList, nNext))
+                    Dim nMinus As Integer = If(nComma < 0, -1, NextToken(oList, nComma))
+                    If TokenAt(oList, nComma) = "," AndAlso TokenAt(oList, nMinus) = "-" AndAlso TokenAt(oList, NextToken(oList, nMinus)) = "1" Then
+                        oList(NextToken(oList, nMinus)) = "18446744073709551615"
+                        oList(nMinus) = ""
+                    End If
                 End If
                 sb.Append(s)
                 If s.Trim <> "" Then sPrev = u

@@ -40,7 +40,7 @@ Public Class MariaDbTests
         oDb.RunSqlIud("insert SpGroup ([id],[mc],[bz]) values ('02','" & sText & "','@SALEGROUP')")
         oDb.RunSqlIud("insert into spgroup (id,mc,bz) values ('01','饮料','@SaleGroup')")
         Assert.Equal("饮料", oDb.RunOneOne("select (select  top 1 mc from spgroup where bz='@SALEGROUP' order by [id]) as mc", "V"))
-        Assert.Equal(sText, oDb.RunOneOne("select mc from SPGROUP where id='02'", "V"))
+        Assert.Equal(sText, oDb.RunOneOne("select mc from SPGROUP order by id limit 1,-1", "V"))
         Assert.Equal("x", oDb.RunOneOne("select isnull(null,'x')", "V"))
         oDb.RunSqlIud("delete spgroup where bz='@salegroup' and id='01'")
         Assert.Equal("1", oDb.RunOneOne("select count(*) from spgroup", "N"))
