@@ -316,6 +316,7 @@ Public Class frmLogin
         TxtPsd = Nothing
 
         Igroupskylist.Visible = True
+        text_focus.Focus() '收款员列表的按键经过窗体处理
     End Sub
 
     Private Sub Loadsky()
