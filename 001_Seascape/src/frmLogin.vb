@@ -698,6 +698,12 @@ Public Class frmLogin
                     Exit Sub
                 End If
                 Me.Close()
+            ElseIf conKey = "CHANGE" Then '切换收款员:同主菜单的ESC,回到收款员列表
+                If GetPasswordIfOk(XsUse.Para.Out.Value, "请输入界面退出密码") = False Then
+                    Exit Sub
+                End If
+                MoveToDel()
+                PasswordEsc()
             ElseIf conKey = "KEYPROC" Then
                 FrmShow.StartKeyProc(Me)
             ElseIf conKey = "STOP_RUN" Then
@@ -923,6 +929,7 @@ Public Class frmLogin
                 PspMainMenu.AddMenu(ltmp, ttmp + 4 * heightGap, "PARA", "5.收款机参数设置", "5")
                 PspMainMenu.AddMenu(ltmp, ttmp + 5 * heightGap, "KEYPROC", "6.自定义按键功能", "6")
                 PspMainMenu.AddMenu(ltmp, ttmp + 6 * heightGap, "STOP_RUN", "7.设置传递和更新", "7")
+                PspMainMenu.AddMenu(ltmp, ttmp + 7 * heightGap, "SSPD", "8.即时盘点查询", "8")
                 PspMainMenu.AddMenu(ltmp, ttmp + 8 * heightGap + 20, "QUIT", "0.退出销售系统", "0")
             Else
                 heightGap = 80
