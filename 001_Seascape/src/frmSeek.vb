@@ -626,6 +626,13 @@ Public Class frmSeek
             ' Every category starts at zero, so categories with sales keep their names from zsp.
             ' The mode must be switched back to DataDb before the sales query.
             dFlTab = dA.GetDataTable("select flno,mc,0 as xssl,0 as zkje,0 as xsje from zsp", "Table")
+            ' The zeros type the three columns as integers; MakeFlJe stores exact sums in decimal ones.
+            Dim dFlDec As DataTable = dFlTab.Clone
+            For Each sCol As String In New String() {"xssl", "zkje", "xsje"}
+                dFlDec.Columns(sCol).DataType = GetType(Decimal)
+            Next
+            dFlDec.Load(dFlTab.CreateDataReader)
+            dFlTab = dFlDec
 
             sSQL = String.Format(sSQL, SqlText(sNy), SqlText(XsUse.Sc), SqlText(XsUse.Jqh))
 
