@@ -36,7 +36,7 @@ Public Class frmSeekSale
             AccSeek._isLite = False
         End If
         AccSeek.Stru_Index_File = IO.Path.GetFullPath(System.AppDomain.CurrentDomain.SetupInformation.ApplicationBase + "..\..\Stru_Index\SendXs_Stru_Index.Xml")
-        ACC_MakeOhterPath(AccSeek)
+        ACC_MakeOhterPathByNy(AccSeek, d_Ny.Text)
         AccSeek.SetMode(IAccSqliteInterFace.E_SetMode.Local)
         ' The missing-file check only runs when not in SmartLight mode. Leaving early keeps the
         ' previous table and total on screen.
