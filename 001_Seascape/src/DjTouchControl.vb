@@ -10,6 +10,7 @@ Public Class DjTouchControl
     Public GroupBz As String = "@ACLAS"
     Public dSP As DataTable
     Private dTab As DataTable
+    Private sKeyFile As String = IO.Path.Combine(AppPath, "按键纸") '按键纸文件(.Xls/.jpg)放在程序文件夹
     Private Sub InitData()
         Dim oRun As New smartOneLight.running
         Try
@@ -242,7 +243,7 @@ Public Class DjTouchControl
                     Next
                 Next
 
-                Call wb.Save("C:\按键纸.Xls")
+                Call wb.Save(sKeyFile & ".Xls")
                 MakeExcelFile = True
             Catch ex As Exception
                 Call smartOneLight.Tools.ShowErr(ex, "")
@@ -302,7 +303,7 @@ Public Class DjTouchControl
             oRun.Show()
             Application.DoEvents()
             ' Reads the file written by MakeExcelFile, so that must succeed first.
-            Dim srcWorkbook = New Aspose.Cells.Workbook("C:\按键纸.Xls")
+            Dim srcWorkbook = New Aspose.Cells.Workbook(sKeyFile & ".Xls")
             Dim srcWorksheet = srcWorkbook.Worksheets(0)
 
             ' Create ImageOrPrintOptions object
@@ -322,7 +323,7 @@ Public Class DjTouchControl
             Dim b As Bitmap = sr.ToImage(0)
 
             ' Save the bitmap to file in Jpeg format
-            b.Save("C:\按键纸.jpg")
+            b.Save(sKeyFile & ".jpg")
             Return True
         Catch ex As Exception
             Call smartOneLight.Tools.ShowErr(ex, "")
@@ -356,7 +357,7 @@ Public Class DjTouchControl
                 sPrinterName = pd.PrinterSettings.PrinterName
             End If
             Call MakeExcelFile()
-            Dim srcWorkbook = New Aspose.Cells.Workbook("C:\按键纸.Xls")
+            Dim srcWorkbook = New Aspose.Cells.Workbook(sKeyFile & ".Xls")
             Dim srcWorksheet = srcWorkbook.Worksheets(0)
 
             Dim imgOptions As ImageOrPrintOptions = New ImageOrPrintOptions()
@@ -376,7 +377,7 @@ Public Class DjTouchControl
     Private Sub butt_SaveExcel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles butt_SaveExcel.Click
 
         If MakeExcelFile() = True Then
-            MsgBox("已经保存到C:\按键纸.Xls 请拷贝使用")
+            MsgBox("已经保存到" & sKeyFile & ".Xls 请拷贝使用")
         End If
     End Sub
 
@@ -385,7 +386,7 @@ Public Class DjTouchControl
         ' written.
         If MakeExcelFile() = True Then
             If SaveToJpg() = True Then
-                MsgBox("已经保存到C:\按键纸.JPG 请拷贝使用")
+                MsgBox("已经保存到" & sKeyFile & ".jpg 请拷贝使用")
             End If
         End If
 

@@ -1,7 +1,7 @@
 ' Stand-in for the spreadsheet library's renderer (see Workbook.vb): draws a sheet of the NPOI
-' workbook with System.Drawing, the whole sheet as one page, to a bitmap or a printer.
+' workbook with System.Drawing, the whole sheet as one page, to a bitmap; "printing" appends the sheet's text to the
+' report printer's device file (Device/报表.txt) as the Esc_Print stand-ins do, never to a real printer.
 Imports System.Drawing.Drawing2D
-Imports System.Drawing.Printing
 Imports SS = NPOI.SS.UserModel
 
 Namespace Aspose.Cells
@@ -49,15 +49,18 @@ Namespace Aspose.Cells.Rendering
             Return b
         End Function
 
-        ''' <summary>Prints the sheet on the named printer (the default one for "").</summary>
+        ''' <summary>Prints the sheet on the named printer: one line per filled cell, [row,column] and its text.</summary>
         Public Sub ToPrinter(ByVal sPrinterName As String)
-            Using b As Bitmap = ToImage(0), oDoc As New PrintDocument
-                If sPrinterName <> "" Then oDoc.PrinterSettings.PrinterName = sPrinterName
-                AddHandler oDoc.PrintPage, Sub(sender As Object, e As PrintPageEventArgs)
-                                               e.Graphics.DrawImage(b, e.MarginBounds.Left, e.MarginBounds.Top, b.Width * 100 \ 96, b.Height * 100 \ 96)
-                                           End Sub
-                oDoc.Print()
-            End Using
+            Dim sb As New System.Text.StringBuilder
+            For nRow As Integer = 0 To oWs.oSheet.LastRowNum
+                Dim oRow As SS.IRow = oWs.oSheet.GetRow(nRow)
+                If oRow Is Nothing Then Continue For
+                For Each oCell As SS.ICell In oRow.Cells
+                    Dim sText As String = oCell.ToString.Replace(vbCrLf, " ").Trim
+                    If sText <> "" Then sb.Append("[" & nRow & "," & oCell.ColumnIndex & "] " & sText & vbCrLf)
+                Next
+            Next
+            Esc_Print.Tools.WriteDevice("报表.txt", "打印 " & sPrinterName, sb.ToString)
         End Sub
 
         ' Column widths are kept in 1/256 of a character of 7 pixels, plus 5 pixels of margin.
