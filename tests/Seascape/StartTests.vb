@@ -10,12 +10,7 @@ Public Class StartTests
     <Fact>
     Public Sub Start_shows_the_login_with_the_default_cashiers()
         Dim sRun As String = Path.Combine(Path.GetTempPath(), "SeascapeStart" & Guid.NewGuid.ToString("N"))
-        Dim sApp As String = Path.Combine(sRun, "SeaPos", "Seascape")
-        Dim sBin As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar)
-        CopyDir(Path.Combine(sBin, "..", "..", "..", "001_Seascape", "setup"), sRun)
-        CopyDir(sBin, sApp)
-        Servers.SyncDelivery.Deliver(sRun)
-        Dim oDomain As AppDomain = AppDomain.CreateDomain("Seascape", Nothing, New AppDomainSetup With {.ApplicationBase = sApp & Path.DirectorySeparatorChar})
+        Dim oDomain As AppDomain = TillDomain(sRun)
         Try
             Dim oProbe As StartProbe = CType(oDomain.CreateInstanceAndUnwrap(GetType(StartProbe).Assembly.FullName, GetType(StartProbe).FullName), StartProbe)
             Dim aSky() As String = oProbe.Login(Path.Combine(sRun, "Windows"))
@@ -26,6 +21,16 @@ Public Class StartTests
             Directory.Delete(sRun, True)
         End Try
     End Sub
+
+    ''' <summary>Lays out sRun; the AppDomain's base is its program folder run/SeaPos/Seascape.</summary>
+    Friend Shared Function TillDomain(ByVal sRun As String) As AppDomain
+        Dim sApp As String = Path.Combine(sRun, "SeaPos", "Seascape")
+        Dim sBin As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar)
+        CopyDir(Path.Combine(sBin, "..", "..", "..", "001_Seascape", "setup"), sRun)
+        CopyDir(sBin, sApp)
+        Servers.SyncDelivery.Deliver(sRun)
+        Return AppDomain.CreateDomain("Seascape", Nothing, New AppDomainSetup With {.ApplicationBase = sApp & Path.DirectorySeparatorChar})
+    End Function
 
     Private Shared Sub CopyDir(ByVal sFrom As String, ByVal sTo As String)
         For Each sFile As String In Directory.GetFiles(sFrom, "*", SearchOption.AllDirectories)
@@ -39,18 +44,10 @@ End Class
 ''' <summary>Runs in the till's AppDomain: the start's steps, then the cashier tiles frmLogin shows.</summary>
 Public Class StartProbe
     Inherits MarshalByRefObject
+    Friend Const nAll As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static Or BindingFlags.Instance
 
     Public Function Login(ByVal sWindir As String) As String()
-        Environment.SetEnvironmentVariable("windir", sWindir)
-        smartOneLight.Tools.Silent = True
-        Dim oAsm As Assembly = Assembly.Load("Seascape")
-        Dim tDim As Type = oAsm.GetType("Seascape.PublicDim")
-        Const nAll As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static Or BindingFlags.Instance
-        tDim.GetMethod("InitApplication", nAll).Invoke(Nothing, Nothing)
-        tDim.GetField("VposWcf", nAll).SetValue(Nothing, New VposWcfClass.VposWcfClass())
-        Dim oLogin As Form = CType(oAsm.CreateInstance("Seascape.frmLogin"), Form)
-        oLogin.Show()
-        Application.DoEvents()
+        Dim oLogin As Form = Start(sWindir)
         Dim oGroup As Object = oLogin.GetType().GetField("Igroupskylist", nAll).GetValue(oLogin)
         Dim oSky As New List(Of String)
         For Each oItem As Object In oGroup.ISale.Items
@@ -58,5 +55,19 @@ Public Class StartProbe
         Next
         oLogin.Close()
         Return oSky.ToArray
+    End Function
+
+    ''' <summary>PublicDim.main's steps, then the login form shown.</summary>
+    Friend Function Start(ByVal sWindir As String) As Form
+        Environment.SetEnvironmentVariable("windir", sWindir)
+        smartOneLight.Tools.Silent = True
+        Dim oAsm As Assembly = Assembly.Load("Seascape")
+        Dim tDim As Type = oAsm.GetType("Seascape.PublicDim")
+        tDim.GetMethod("InitApplication", nAll).Invoke(Nothing, Nothing)
+        tDim.GetField("VposWcf", nAll).SetValue(Nothing, New VposWcfClass.VposWcfClass())
+        Dim oLogin As Form = CType(oAsm.CreateInstance("Seascape.frmLogin"), Form)
+        oLogin.Show()
+        Application.DoEvents()
+        Return oLogin
     End Function
 End Class
