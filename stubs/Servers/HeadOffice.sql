@@ -14,7 +14,7 @@ insert into zsp0 select 'ALL_',spno,bz,longmc,spgg,dw,flno,flno2,gz,mrcs,lsj,pfj
 insert into tmz values ('16901234567899','100001');
 -- Settings and notices: Gmpara Online_Url (Para1..Para5, @SC@ @SKJ@ @SKY@ @DATE@ are filled in by the till).
 create table Gmpara (id text, Para1 text, Para2 text, Para3 text, Para4 text, Para5 text);
-insert into Gmpara values ('Online_Url','http://127.0.0.1:18081/web/order?sc=@SC@&skj=@SKJ@','http://127.0.0.1:18081/web/stock?sc=@SC@','http://127.0.0.1:18081/web/report?sc=@SC@&date=@DATE@','','');
+insert into Gmpara values ('Online_Url','http://127.0.0.1:18081/web/order?sc=@SC@&skj=@SKJ@','http://127.0.0.1:18081/web/stock?sc=@SC@','http://127.0.0.1:18081/web/report?sc=@SC@&date=@DATE@','http://127.0.0.1:18081/web/member?sc=@SC@&sky=@SKY@','http://127.0.0.1:18081/web/notice?sc=@SC@&skj=@SKJ@');
 create table notifymessage (id text, title text, ms text, targettype text, ctime text);
 create table notifyaccept_w (id text, acceptuserid text, title text);
 insert into notifymessage values ('N001','周末盘点通知','本周六 20:00 闭店盘点, 请提前整理货架.','TEXT','2024-05-01 08:00:00');
