@@ -1790,7 +1790,7 @@ Public Class SaleMain
 
 
         sWcfPath = XsUse.Para.WcfPath.Value & "\MWCFhostService.exe"
-        sCodsPath = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".Exe"
+        sCodsPath = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe"
         Dim cods_Ver As String = ""
         oldVer = smartOneLight.Tools.RIni(XsUse.Para.WcfParaSetupFile, "Ver", "Ver", "")
         If oldVer.Trim = "" Then oldVer = "(无配置文件版本号)"

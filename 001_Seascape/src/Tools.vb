@@ -47,7 +47,7 @@ Public Module Tools
         Dim sFile As String
         Dim sVer As String
 
-        sFile = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".Exe"
+        sFile = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe"
 
 
         If My.Computer.FileSystem.FileExists(sFile) = False Then

@@ -1,0 +1,67 @@
+Imports System.IO
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>
+''' Sale-screen jobs in the till's own AppDomain, in a run folder laid out as StartTests does, with scripts/start's
+''' business date: the start, the login form's loading and the sale window that menu 1 opens (FrmShow.StartXs).
+''' </summary>
+Public Class SaleScreenJobsTests
+    Private Shared Function InTill(Of T)(ByVal fJob As Func(Of SaleScreenProbe, T)) As T
+        Dim sRun As String = Path.Combine(Path.GetTempPath(), "SaleScreenJobs" & Guid.NewGuid.ToString("N"))
+        Dim sApp As String = Path.Combine(sRun, "SeaPos", "Seascape")
+        Dim sBin As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar)
+        StartTests.CopyDir(Path.Combine(sBin, "..", "..", "..", "001_Seascape", "setup"), sRun)
+        StartTests.CopyDir(sBin, sApp)
+        Servers.SyncDelivery.Deliver(sRun)
+        smartOneLight.Tools.WIni(Path.Combine(sRun, "SeaPos", "Para.ini"), "XsUse", "Ny", Format(Date.Today, "yyyy-MM-dd"))
+        Dim oDomain As AppDomain = AppDomain.CreateDomain("Seascape", Nothing, New AppDomainSetup With {.ApplicationBase = sApp & Path.DirectorySeparatorChar})
+        Dim oProbe As SaleScreenProbe = CType(oDomain.CreateInstanceAndUnwrap(GetType(SaleScreenProbe).Assembly.FullName, GetType(SaleScreenProbe).FullName), SaleScreenProbe)
+        Try
+            oProbe.Open(Path.Combine(sRun, "Windows"))
+            Return fJob(oProbe)
+        Finally
+            oProbe.Close()
+            AppDomain.Unload(oDomain)
+            Directory.Delete(sRun, True)
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub Upgrade_reads_the_version_of_the_program_file()
+        Dim a() As String = InTill(Function(o) o.Version())
+        Assert.Equal(a(1), a(0))
+    End Sub
+End Class
+
+''' <summary>Runs in the till's AppDomain: the start's steps up to the open sale window, then one job on it.</summary>
+Public Class SaleScreenProbe
+    Inherits MarshalByRefObject
+    Const nAll As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static Or BindingFlags.Instance
+    Private tDim As Type
+    Private oSale As Form
+
+    Public Sub Open(ByVal sWindir As String)
+        Environment.SetEnvironmentVariable("windir", sWindir)
+        smartOneLight.Tools.Silent = True
+        tDim = GetType(Seascape.SaleMain).Assembly.GetType("Seascape.PublicDim")
+        tDim.GetMethod("InitApplication", nAll).Invoke(Nothing, Nothing)
+        tDim.GetField("VposWcf", nAll).SetValue(Nothing, New VposWcfClass.VposWcfClass())
+        Dim oLogin As New Seascape.frmLogin
+        oLogin.Show()
+        GetType(Seascape.SaleMain).Assembly.GetType("Seascape.FrmShow").GetMethod("StartXs").Invoke(Nothing, {oLogin})
+        Application.DoEvents()
+        oSale = CType(tDim.GetField("FrmXs").GetValue(Nothing), Form)
+    End Sub
+
+    Public Sub Close()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            f.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>What 333 reads as the till's version, and the product version of the program file.</summary>
+    Public Function Version() As String()
+        Return {Seascape.Tools.get_Seapos_ver(), FileVersionInfo.GetVersionInfo(GetType(Seascape.SaleMain).Assembly.Location).ProductVersion}
+    End Function
+End Class
