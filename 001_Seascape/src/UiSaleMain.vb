@@ -1384,10 +1384,15 @@ Partial Public Class UiSaleMain
 
     ''' <summary>
     ''' Flag 1 is FLAG_ICC_FORCE_CONNECTION. A nonzero result from InternetCheckConnection means the
-    ''' URL was reachable. An empty URL comes from a missing RemoteServer key.
+    ''' URL was reachable. An empty URL comes from a missing RemoteServer key. Where wininet cannot be
+    ''' loaded (not Windows) the till counts as offline.
     ''' </summary>
     Public Function IfOnline(ByVal sRul As String) As Boolean
-        Return InternetCheckConnection(sRul, 1, 0) <> 0
+        Try
+            Return InternetCheckConnection(sRul, 1, 0) <> 0
+        Catch ex As DllNotFoundException
+            Return False
+        End Try
     End Function
     Public Sub getKq()
         Dim aKq() As String = Tools.GetVipCardId("KQ")

@@ -1441,8 +1441,13 @@ Partial Public Class UiSaleMain_Touch
     Public Function IfOnline(ByVal sRul As String) As Boolean
 
 
-        ' Flag 1 asks wininet to force a connection. A nonzero result converts to True.
-        IfOnline = InternetCheckConnection(sRul, 1, 0)
+        ' Flag 1 asks wininet to force a connection. A nonzero result converts to True. Where wininet
+        ' cannot be loaded (not Windows) the till counts as offline.
+        Try
+            IfOnline = InternetCheckConnection(sRul, 1, 0)
+        Catch ex As DllNotFoundException
+            IfOnline = False
+        End Try
 
     End Function
 

@@ -32,6 +32,11 @@ Public Class SaleScreenJobsTests
         Dim a() As String = InTill(Function(o) o.Version())
         Assert.Equal(a(1), a(0))
     End Sub
+
+    <Fact>
+    Public Sub Attendance_punch_without_wininet_is_recorded_offline()
+        Assert.Equal({"E001 N", "E001 N"}, InTill(Function(o) o.Punch("E001")))
+    End Sub
 End Class
 
 ''' <summary>Runs in the till's AppDomain: the start's steps up to the open sale window, then one job on it.</summary>
@@ -63,5 +68,32 @@ Public Class SaleScreenProbe
     ''' <summary>What 333 reads as the till's version, and the product version of the program file.</summary>
     Public Function Version() As String()
         Return {Seascape.Tools.get_Seapos_ver(), FileVersionInfo.GetVersionInfo(GetType(Seascape.SaleMain).Assembly.Location).ProductVersion}
+    End Function
+
+    ''' <summary>考勤打卡 with the staff card sId: the attendanceMd rows (employeesid chgmode) of XsShared and Xs_Ny.</summary>
+    Public Function Punch(ByVal sId As String) As String()
+        Dim t As New Timer With {.Interval = 300}
+        ' Only shown dialogs: a closed one can stay listed a moment, and a tick that throws stops Mono's timer.
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso Not x.IsDisposed).ToList
+                                   If TypeOf f Is XsUi.frmScanVip Then
+                                       f.Controls.OfType(Of TextBox).First.Text = sId
+                                       f.AcceptButton.PerformClick()
+                                   ElseIf TypeOf f Is Seascape.frmMustShowUpdate Then
+                                       f.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Dim oUi As Object = oSale.GetType().GetField("UisaleMain", nAll).GetValue(oSale)
+        oUi.getKq()
+        t.Dispose()
+        Dim oAccXs As DbFactory.DbFactory = CType(tDim.GetField("AccXs").GetValue(Nothing), DbFactory.DbFactory)
+        Dim aRows As New List(Of String)
+        For Each eMode As IAccSqliteInterFace.E_SetMode In {IAccSqliteInterFace.E_SetMode.XsShared, IAccSqliteInterFace.E_SetMode.Xs_Ny}
+            oAccXs.SetMode(eMode)
+            aRows.AddRange(From r As DataRow In oAccXs.GetDataTable("select employeesid, chgmode from attendanceMd", "t").Rows Select CStr(r(0)) & " " & CStr(r(1)))
+        Next
+        Return aRows.ToArray
     End Function
 End Class
