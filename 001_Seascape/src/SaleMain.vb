@@ -976,6 +976,7 @@ Public Class SaleMain
             frmSl.Visible = False
             UisaleMain.oParaShow.frmQSV2.Visible = False
             meVer = XsSetInfo.AppVer.蓝海版
+            If Self_Sale_ Is Nothing Then Show_Self_Sale_Para()
             Me.Self_Sale_.BringToFront()
             paneKey.Enabled = False
         Else

@@ -37,6 +37,11 @@ Public Class SaleScreenJobsTests
     Public Sub Attendance_punch_without_wininet_is_recorded_offline()
         Assert.Equal({"E001 N", "E001 N"}, InTill(Function(o) o.Punch("E001")))
     End Sub
+
+    <Fact>
+    Public Sub Ctrl_Up_swaps_to_the_self_checkout_panel_and_back()
+        Assert.Equal({"蓝海版 True", "Normal False"}, InTill(Function(o) o.SwapSelf()))
+    End Sub
 End Class
 
 ''' <summary>Runs in the till's AppDomain: the start's steps up to the open sale window, then one job on it.</summary>
@@ -95,5 +100,19 @@ Public Class SaleScreenProbe
             aRows.AddRange(From r As DataRow In oAccXs.GetDataTable("select employeesid, chgmode from attendanceMd", "t").Rows Select CStr(r(0)) & " " & CStr(r(1)))
         Next
         Return aRows.ToArray
+    End Function
+
+    ''' <summary>Ctrl+Up in the input box twice (chg_SelfSale_Mode=Y): the edition and whether the self-checkout panel is in front, after each.</summary>
+    Public Function SwapSelf() As String()
+        Dim oUse As XsClass.XsUseInfo = CType(tDim.GetField("XsUse").GetValue(Nothing), XsClass.XsUseInfo)
+        oUse.Para.chg_SelfSale_Mode.Value = "Y"
+        Dim oBox As Control = oSale.Controls.Find("labm", True)(0)
+        Dim aShown As New List(Of String)
+        For i As Integer = 1 To 2
+            oSale.GetType().GetMethod("labm_KeyDown", nAll).Invoke(oSale, {oBox, New KeyEventArgs(Keys.Control Or Keys.Up)})
+            Dim oSelf As Control = CType(oSale.GetType().GetField("Self_Sale_", nAll).GetValue(oSale), Control)
+            aShown.Add(tDim.GetField("meVer").GetValue(Nothing).ToString & " " & (oSelf.Parent.Controls.GetChildIndex(oSelf) = 0).ToString)
+        Next
+        Return aShown.ToArray
     End Function
 End Class
