@@ -976,6 +976,7 @@ Public Class SaleMain
             frmSl.Visible = False
             UisaleMain.oParaShow.frmQSV2.Visible = False
             meVer = XsSetInfo.AppVer.蓝海版
+            If Self_Sale_ Is Nothing Then Show_Self_Sale_Para()
             Me.Self_Sale_.BringToFront()
             paneKey.Enabled = False
         Else
@@ -1790,7 +1791,7 @@ Public Class SaleMain
 
 
         sWcfPath = XsUse.Para.WcfPath.Value & "\MWCFhostService.exe"
-        sCodsPath = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".Exe"
+        sCodsPath = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe"
         Dim cods_Ver As String = ""
         oldVer = smartOneLight.Tools.RIni(XsUse.Para.WcfParaSetupFile, "Ver", "Ver", "")
         If oldVer.Trim = "" Then oldVer = "(无配置文件版本号)"

@@ -1,0 +1,107 @@
+Imports System.IO
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>
+''' Sale-screen jobs in the till's own AppDomain, in a run folder laid out as StartTests does, with scripts/start's
+''' business date: the start, the login form's loading and the sale window that menu 1 opens (FrmShow.StartXs).
+''' </summary>
+Public Class SaleScreenJobsTests
+    Private Shared Function InTill(Of T)(ByVal fJob As Func(Of SaleScreenProbe, T)) As T
+        Dim sRun As String = Path.Combine(Path.GetTempPath(), "SaleScreenJobs" & Guid.NewGuid.ToString("N"))
+        Dim oDomain As AppDomain = StartTests.TillDomain(sRun)
+        smartOneLight.Tools.WIni(Path.Combine(sRun, "SeaPos", "Para.ini"), "XsUse", "Ny", Format(Date.Today, "yyyy-MM-dd"))
+        Dim oProbe As SaleScreenProbe = CType(oDomain.CreateInstanceAndUnwrap(GetType(SaleScreenProbe).Assembly.FullName, GetType(SaleScreenProbe).FullName), SaleScreenProbe)
+        Try
+            oProbe.Open(Path.Combine(sRun, "Windows"))
+            Return fJob(oProbe)
+        Finally
+            oProbe.Close()
+            AppDomain.Unload(oDomain)
+            Directory.Delete(sRun, True)
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub Upgrade_reads_the_version_of_the_program_file()
+        Dim a() As String = InTill(Function(o) o.Version())
+        Assert.Equal(a(1), a(0))
+    End Sub
+
+    <Fact>
+    Public Sub Attendance_punch_without_wininet_is_recorded_offline()
+        Assert.Equal({"E001 N", "E001 N"}, InTill(Function(o) o.Punch("E001")))
+    End Sub
+
+    <Fact>
+    Public Sub Ctrl_Up_swaps_to_the_self_checkout_panel_and_back()
+        Assert.Equal({"蓝海版 True", "Normal False"}, InTill(Function(o) o.SwapSelf()))
+    End Sub
+End Class
+
+''' <summary>Runs in the till's AppDomain: the start's steps up to the open sale window, then one job on it.</summary>
+Public Class SaleScreenProbe
+    Inherits StartProbe
+    Private tDim As Type
+    Private oSale As Form
+
+    Public Sub Open(ByVal sWindir As String)
+        Dim oLogin As Form = Start(sWindir)
+        tDim = GetType(Seascape.SaleMain).Assembly.GetType("Seascape.PublicDim")
+        GetType(Seascape.SaleMain).Assembly.GetType("Seascape.FrmShow").GetMethod("StartXs").Invoke(Nothing, {oLogin})
+        Application.DoEvents()
+        oSale = CType(tDim.GetField("FrmXs").GetValue(Nothing), Form)
+    End Sub
+
+    Public Sub Close()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            f.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>What 333 reads as the till's version, and the product version of the program file.</summary>
+    Public Function Version() As String()
+        Return {Seascape.Tools.get_Seapos_ver(), FileVersionInfo.GetVersionInfo(GetType(Seascape.SaleMain).Assembly.Location).ProductVersion}
+    End Function
+
+    ''' <summary>考勤打卡 with the staff card sId: the attendanceMd rows (employeesid chgmode) of XsShared and Xs_Ny.</summary>
+    Public Function Punch(ByVal sId As String) As String()
+        Dim t As New Timer With {.Interval = 300}
+        ' Only shown dialogs: a closed one can stay listed a moment, and a tick that throws stops Mono's timer.
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso Not x.IsDisposed).ToList
+                                   If TypeOf f Is XsUi.frmScanVip Then
+                                       f.Controls.OfType(Of TextBox).First.Text = sId
+                                       f.AcceptButton.PerformClick()
+                                   ElseIf TypeOf f Is Seascape.frmMustShowUpdate Then
+                                       f.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Dim oUi As Object = oSale.GetType().GetField("UisaleMain", nAll).GetValue(oSale)
+        oUi.getKq()
+        t.Dispose()
+        Dim oAccXs As DbFactory.DbFactory = CType(tDim.GetField("AccXs").GetValue(Nothing), DbFactory.DbFactory)
+        Dim aRows As New List(Of String)
+        For Each eMode As IAccSqliteInterFace.E_SetMode In {IAccSqliteInterFace.E_SetMode.XsShared, IAccSqliteInterFace.E_SetMode.Xs_Ny}
+            oAccXs.SetMode(eMode)
+            aRows.AddRange(From r As DataRow In oAccXs.GetDataTable("select employeesid, chgmode from attendanceMd", "t").Rows Select CStr(r(0)) & " " & CStr(r(1)))
+        Next
+        Return aRows.ToArray
+    End Function
+
+    ''' <summary>Ctrl+Up in the input box twice (chg_SelfSale_Mode=Y): the edition and whether the self-checkout panel is in front, after each.</summary>
+    Public Function SwapSelf() As String()
+        Dim oUse As XsClass.XsUseInfo = CType(tDim.GetField("XsUse").GetValue(Nothing), XsClass.XsUseInfo)
+        oUse.Para.chg_SelfSale_Mode.Value = "Y"
+        Dim oBox As Control = oSale.Controls.Find("labm", True)(0)
+        Dim aShown As New List(Of String)
+        For i As Integer = 1 To 2
+            oSale.GetType().GetMethod("labm_KeyDown", nAll).Invoke(oSale, {oBox, New KeyEventArgs(Keys.Control Or Keys.Up)})
+            Dim oSelf As Control = CType(oSale.GetType().GetField("Self_Sale_", nAll).GetValue(oSale), Control)
+            aShown.Add(tDim.GetField("meVer").GetValue(Nothing).ToString & " " & (oSelf.Parent.Controls.GetChildIndex(oSelf) = 0).ToString)
+        Next
+        Return aShown.ToArray
+    End Function
+End Class
