@@ -247,6 +247,8 @@ Public Class SaleMain
 
         Finally
             isRun = False
+            ' A window the key opened and closed (running, 清理空间) leaves the keyboard to the main menu under Mono.
+            If Me.Visible AndAlso Form.ActiveForm IsNot Me Then Me.Activate()
         End Try
 
 

@@ -125,7 +125,10 @@ Namespace XsUi
                 For Each dr As DataRow In dGroup.Rows
                     Dim sId As String = dr("id").ToString
                     Dim b As New Button With {.Text = dr("mc").ToString, .Size = New Size(96, 34), .BackColor = ColorOf(dr("other1"), Color.Khaki)}
-                    AddHandler b.Click, Sub(s As Object, e As EventArgs) ShowGroup(sId)
+                    AddHandler b.Click, Sub(s As Object, e As EventArgs)
+                                            ShowGroup(sId)
+                                            FocusBox()
+                                        End Sub
                     pGroup.Controls.Add(b)
                 Next
                 If dGroup.Rows.Count > 0 Then ShowGroup(dGroup.Rows(0)("id").ToString)

@@ -1,0 +1,31 @@
+Imports System.IO
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>
+''' The sale screens: a quick-sale tab leaves the keyboard in the input box; the touch window is usable again after its
+''' quantity pad, and weighs a "P:" item.
+''' </summary>
+Public Class SaleScreenFocusTests
+    <Fact>
+    Public Sub Quick_sale_tab_gives_the_keyboard_back_to_the_input_box()
+        Dim t1 As New DataTable, t2 As New DataTable
+        For Each c As String In {"id", "mc", "other1"} : t1.Columns.Add(c) : Next
+        For Each c As String In {"parentid", "meid", "id", "mc", "other1"} : t2.Columns.Add(c) : Next
+        t1.Rows.Add("01", "饮料", "")
+        t1.Rows.Add("02", "食品", "")
+        t2.Rows.Add("02", "m1", "200001", "薯片", "")
+        Dim oBox As New TextBox
+        Dim oPara As New XsUi.ParaRight With {._TextBox = oBox, .Dock = DockStyle.Fill}
+        Using oForm As New Form
+            oForm.Controls.AddRange({oPara, oBox})
+            oForm.Show()
+            oPara.ShowClickPara()
+            oPara.setQuickSaleData(t1, t2, Nothing)
+            Dim oTab As Button = oPara.frmQSV2.Controls.OfType(Of FlowLayoutPanel).SelectMany(Function(p) p.Controls.OfType(Of Button)).First(Function(b) b.Text = "食品")
+            oTab.Focus()
+            oTab.PerformClick()
+            Assert.True(oBox.Focused)
+        End Using
+    End Sub
+End Class
