@@ -300,6 +300,8 @@ Public Module Tools
             f.Dispose()
         End If
 
+        ' The closed dialog hands the focus back first (under Mono the keys would go to it).
+        Application.DoEvents()
         If oText Is Nothing = False Then
             oText.Text = s
             SendKeys.Send("{enter}")
