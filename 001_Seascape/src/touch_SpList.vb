@@ -956,14 +956,15 @@ Public Class touch_SpList
 
     End Sub
     Private Sub R_Click()
-        ' Hiding the modal form ends ShowDialog.
-        frm_SN.Hide()
+        ' Closing the modal form ends ShowDialog and keeps the form for the next opening (under Mono
+        ' Hide left the sale window disabled).
+        frm_SN.Close()
     End Sub
     Private Sub O_Click()
         ' Zero, negative or non-numeric input (Val gives 0) keeps the dialog open and changes
         ' nothing.
         If Val(frm_SN.numValue) <= 0 Then Exit Sub
-        frm_SN.Hide()
+        frm_SN.Close()
         PublicDim.XsUse.Text = frm_SN.numValue
         PublicDim.Proc_Gm.CallMeSf(PublicDim.Kproc.GetItemById("XSBZ"))
     End Sub

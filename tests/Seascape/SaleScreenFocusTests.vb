@@ -28,4 +28,20 @@ Public Class SaleScreenFocusTests
             Assert.True(oBox.Focused)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Touch_quantity_pad_leaves_the_sale_window_usable_after_it_closes()
+        Const nAll As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Using oHost As New Form
+            Dim oList As New Seascape.touch_SpList(New TextBox)
+            oHost.Controls.Add(oList)
+            oHost.Show()
+            Dim oPad As Form = CType(GetType(Seascape.touch_SpList).GetField("frm_SN", nAll).GetValue(oList), Form)
+            ' The pad's 返回, once it is up.
+            AddHandler oPad.Shown, Sub() oPad.BeginInvoke(Sub() GetType(Seascape.frm_ShowNumControl).GetMethod("R_Click", nAll).Invoke(oPad, Nothing))
+            GetType(Seascape.touch_SpList).GetMethod("butt_Other_MouseUpOver", nAll).Invoke(oList, {Nothing})
+            Assert.False(oPad.Visible)
+            Assert.True(oHost.Enabled)
+        End Using
+    End Sub
 End Class
