@@ -21,6 +21,7 @@ Public Class SaleMainTouch
     Private pCard As New VipViewPanel With {.Dock = DockStyle.Top, .Visible = False}
     Private PTouch As New Panel
     Private isRun As Boolean = False
+    Private oScale As Aclas_Ps1_API.I_PC_Aclas
 
     Public Sub New()
         Dim PMain As New Panel With {.Dock = DockStyle.Fill}
@@ -73,7 +74,26 @@ Public Class SaleMainTouch
         SaleMain.SetXsSetDelegate(XsSet)
         FrmShow.JoinXsSetEvents(UisaleMain)
         XsSet.GetGlobalSelect = AddressOf UisaleMain.GetGlobalSelect
+        XsSet.GetPlatformValue = AddressOf GetWeight
     End Sub
+
+    ''' <summary>称重商品("P:编码", 快速查询的称重): 称重窗口读电子秤(参数 platform)或输入重量; 不启用电子秤时不卖</summary>
+    Private Function GetWeight(ByVal dr As DataRow) As DZCdata
+        If PPara.platform.Value = "不启用" Then Return Nothing
+        If oScale Is Nothing Then
+            oScale = Aclas_Ps1_API.Tools.getAclasByType(PPara.platform.Value)
+            oScale.CreateComm()
+            oScale.ComPro = Val(Replace(UCase(PPara.platformPort.Value), "COM", ""))
+            oScale.iBaud = Val(PPara.platformBaudRate.Value.Split(",")(0))
+            oScale.OpenPort()
+        End If
+        Using frm As New XsUi.frmPlat With {.Pform = oScale, .Spno = dr("spno").ToString, .Longmc = dr("longmc").ToString, .Lsj = Val(dr("lsj").ToString)}
+            oScale.setPrice(frm.Lsj)
+            frm.ShowDialog()
+            If frm.OkString = "" Then Return Nothing
+            Return New DZCdata With {.nJe = Val(frm.OkString.Split(";")(0)), .nSl = Val(frm.OkString.Split(";")(1))}
+        End Using
+    End Function
 
     ''' <summary>在点单的位置显示一个面板(功能、优惠、结账、键盘), 其它隐藏</summary>
     Private Sub ShowPanel(ByVal oShow As Control)

@@ -44,4 +44,52 @@ Public Class SaleScreenFocusTests
             Assert.True(oHost.Enabled)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Touch_window_sells_a_weighed_item_by_the_weight_typed_in_the_weigh_dialog()
+        Dim sRun As String = Path.Combine(Path.GetTempPath(), "SeascapeWeigh" & Guid.NewGuid.ToString("N"))
+        Dim sApp As String = Path.Combine(sRun, "SeaPos", "Seascape")
+        Dim sBin As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar)
+        StartTests.CopyDir(Path.Combine(sBin, "..", "..", "..", "001_Seascape", "setup"), sRun)
+        StartTests.CopyDir(sBin, sApp)
+        Servers.SyncDelivery.Deliver(sRun)
+        Dim oDomain As AppDomain = AppDomain.CreateDomain("Seascape", Nothing, New AppDomainSetup With {.ApplicationBase = sApp & Path.DirectorySeparatorChar})
+        Try
+            Dim oProbe As WeighProbe = CType(oDomain.CreateInstanceAndUnwrap(GetType(WeighProbe).Assembly.FullName, GetType(WeighProbe).FullName), WeighProbe)
+            Assert.Equal("0.5×8.80=4.40", oProbe.SellWeighed(Path.Combine(sRun, "Windows"), "300001", "0.5"))
+        Finally
+            AppDomain.Unload(oDomain)
+            Directory.Delete(sRun, True)
+        End Try
+    End Sub
+End Class
+
+''' <summary>Runs in the till's AppDomain: the touch sale window with a scale set up sells "P:code"; the weigh dialog gets sWeight.</summary>
+Public Class WeighProbe
+    Inherits MarshalByRefObject
+
+    Public Function SellWeighed(ByVal sWindir As String, ByVal sCode As String, ByVal sWeight As String) As String
+        Environment.SetEnvironmentVariable("windir", sWindir)
+        smartOneLight.Tools.Silent = True
+        Dim oAsm As Assembly = Assembly.Load("Seascape")
+        Dim tDim As Type = oAsm.GetType("Seascape.PublicDim")
+        Const nAll As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static
+        tDim.GetMethod("InitApplication", nAll).Invoke(Nothing, Nothing)
+        CType(tDim.GetField("PPara", nAll).GetValue(Nothing), ParaInfoClass.ParaInfo).platform.Value = "顶尖PS1"
+        Dim oSet As XsClass.XsSetInfo = CType(tDim.GetField("XsSet", nAll).GetValue(Nothing), XsClass.XsSetInfo)
+        Using oTouch As Form = CType(oAsm.CreateInstance("Seascape.SaleMainTouch"), Form), oTimer As New Timer With {.Interval = 100}
+            AddHandler oTimer.Tick, Sub()
+                                        Dim oPlat As Form = Application.OpenForms.OfType(Of XsUi.frmPlat).FirstOrDefault
+                                        If oPlat Is Nothing Then Exit Sub
+                                        oTimer.Stop()
+                                        oPlat.Controls.OfType(Of TextBox).First.Text = sWeight
+                                        oPlat.AcceptButton.PerformClick()
+                                    End Sub
+            oTimer.Start()
+            oSet.XsUse.Text = "P:" & sCode
+            oSet.AddSp("销售", True, False, Nothing, Nothing, True, True)
+        End Using
+        Dim oXs As seaPosTableInfo.xsInfo = oSet.NowXs.Xs
+        Return String.Format("{0:0.###}×{1:0.00}={2:0.00}", oXs.xssl.value, oXs.xsdj.value, oXs.xsje.value)
+    End Function
 End Class

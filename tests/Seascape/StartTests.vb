@@ -27,7 +27,7 @@ Public Class StartTests
         End Try
     End Sub
 
-    Private Shared Sub CopyDir(ByVal sFrom As String, ByVal sTo As String)
+    Friend Shared Sub CopyDir(ByVal sFrom As String, ByVal sTo As String)
         For Each sFile As String In Directory.GetFiles(sFrom, "*", SearchOption.AllDirectories)
             Dim sDest As String = Path.Combine(sTo, sFile.Substring(sFrom.Length).TrimStart(Path.DirectorySeparatorChar))
             Directory.CreateDirectory(Path.GetDirectoryName(sDest))
