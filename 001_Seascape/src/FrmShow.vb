@@ -29,9 +29,11 @@ Module FrmShow
 
             If FrmXs Is Nothing = False Then
                 FrmXs.Owner = oFrm_Login
-                ' Data is loaded into memory before showing.
+                ' Data is loaded into memory before showing. Maximized after each show: under Mono the window
+                ' manager drops the state of a hidden window, so a second opening came back small.
                 FrmXs.SetMemoryDataAll()
                 FrmXs.Show()
+                FrmXs.WindowState = FormWindowState.Maximized
                 FrmXs.Focus()
             Else
             End If
@@ -40,6 +42,7 @@ Module FrmShow
                 frmXs_Touch.Owner = oFrm_Login
                 frmXs_Touch.SetMemoryDataAll()
                 frmXs_Touch.Show()
+                frmXs_Touch.WindowState = FormWindowState.Maximized
                 frmXs_Touch.Focus()
             Else
             End If
