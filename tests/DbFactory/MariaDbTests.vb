@@ -50,24 +50,14 @@ Public Class MariaDbTests
 
     <Fact>
     Public Sub A_Lite_till_s_cash_sale_is_saved_on_the_server_once_and_read_back()
-        Dim sRun As String = Path.Combine(Path.GetTempPath(), "SeascapeLite" & Guid.NewGuid.ToString("N"))
-        Dim sApp As String = Path.Combine(sRun, "SeaPos", "Seascape")
-        StartTests.CopyDir(Path.GetFullPath(sSetup), sRun)
-        StartTests.CopyDir(AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar), sApp)
-        Dim sParaFile As String = Path.Combine(sRun, "SeaPos", "Para.ini")
-        smartOneLight.Tools.WIni(sParaFile, "App", "AppVer", "Lite")
-        smartOneLight.Tools.WIni(sParaFile, "App", "DbType", "MySql")
-        smartOneLight.Tools.WIni(sParaFile, "Para", "MainDbName_Lite", sDb)
-        smartOneLight.Tools.WIni(sParaFile, "XsUse", "Ny", "2024-05-01")
-        Servers.SyncDelivery.Deliver(sRun)
-        Dim oDomain As AppDomain = AppDomain.CreateDomain("SeascapeLite", Nothing, New AppDomainSetup With {.ApplicationBase = sApp & Path.DirectorySeparatorChar})
-        Try
-            Dim oProbe As LiteProbe = CType(oDomain.CreateInstanceAndUnwrap(GetType(LiteProbe).Assembly.FullName, GetType(LiteProbe).FullName), LiteProbe)
-            Assert.Equal({"OK", "2", "7.0000", "现金 7.0000"}, oProbe.Sell(Path.Combine(sRun, "Windows")))
-        Finally
-            AppDomain.Unload(oDomain)
-            Directory.Delete(sRun, True)
-        End Try
+        Dim aSold() As String = StartTests.InTill(Function(o As LiteProbe, sWindir As String) o.Sell(sWindir),
+                                                  Sub(sParaFile)
+                                                      smartOneLight.Tools.WIni(sParaFile, "App", "AppVer", "Lite")
+                                                      smartOneLight.Tools.WIni(sParaFile, "App", "DbType", "MySql")
+                                                      smartOneLight.Tools.WIni(sParaFile, "Para", "MainDbName_Lite", sDb)
+                                                      smartOneLight.Tools.WIni(sParaFile, "XsUse", "Ny", "2024-05-01")
+                                                  End Sub)
+        Assert.Equal({"OK", "2", "7.0000", "现金 7.0000"}, aSold)
     End Sub
 End Class
 

@@ -47,15 +47,7 @@ Public Class SaleScreenFocusTests
 
     <Fact>
     Public Sub Touch_window_sells_a_weighed_item_by_the_weight_typed_in_the_weigh_dialog()
-        Dim sRun As String = Path.Combine(Path.GetTempPath(), "SeascapeWeigh" & Guid.NewGuid.ToString("N"))
-        Dim oDomain As AppDomain = StartTests.TillDomain(sRun)
-        Try
-            Dim oProbe As WeighProbe = CType(oDomain.CreateInstanceAndUnwrap(GetType(WeighProbe).Assembly.FullName, GetType(WeighProbe).FullName), WeighProbe)
-            Assert.Equal("0.5×8.80=4.40", oProbe.SellWeighed(Path.Combine(sRun, "Windows"), "300001", "0.5"))
-        Finally
-            AppDomain.Unload(oDomain)
-            Directory.Delete(sRun, True)
-        End Try
+        Assert.Equal("0.5×8.80=4.40", StartTests.InTill(Function(o As WeighProbe, sWindir As String) o.SellWeighed(sWindir, "300001", "0.5")))
     End Sub
 End Class
 

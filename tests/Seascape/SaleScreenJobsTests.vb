@@ -8,18 +8,14 @@ Imports Xunit
 ''' </summary>
 Public Class SaleScreenJobsTests
     Private Shared Function InTill(Of T)(ByVal fJob As Func(Of SaleScreenProbe, T)) As T
-        Dim sRun As String = Path.Combine(Path.GetTempPath(), "SaleScreenJobs" & Guid.NewGuid.ToString("N"))
-        Dim oDomain As AppDomain = StartTests.TillDomain(sRun)
-        smartOneLight.Tools.WIni(Path.Combine(sRun, "SeaPos", "Para.ini"), "XsUse", "Ny", Format(Date.Today, "yyyy-MM-dd"))
-        Dim oProbe As SaleScreenProbe = CType(oDomain.CreateInstanceAndUnwrap(GetType(SaleScreenProbe).Assembly.FullName, GetType(SaleScreenProbe).FullName), SaleScreenProbe)
-        Try
-            oProbe.Open(Path.Combine(sRun, "Windows"))
-            Return fJob(oProbe)
-        Finally
-            oProbe.Close()
-            AppDomain.Unload(oDomain)
-            Directory.Delete(sRun, True)
-        End Try
+        Return StartTests.InTill(Function(o As SaleScreenProbe, sWindir As String)
+                                     o.Open(sWindir)
+                                     Try
+                                         Return fJob(o)
+                                     Finally
+                                         o.Close()
+                                     End Try
+                                 End Function, Sub(sPara) smartOneLight.Tools.WIni(sPara, "XsUse", "Ny", Format(Date.Today, "yyyy-MM-dd")))
     End Function
 
     <Fact>

@@ -9,30 +9,35 @@ Imports Xunit
 Public Class StartTests
     <Fact>
     Public Sub Start_shows_the_login_with_the_default_cashiers()
-        Dim sRun As String = Path.Combine(Path.GetTempPath(), "SeascapeStart" & Guid.NewGuid.ToString("N"))
-        Dim oDomain As AppDomain = TillDomain(sRun)
-        Try
-            Dim oProbe As StartProbe = CType(oDomain.CreateInstanceAndUnwrap(GetType(StartProbe).Assembly.FullName, GetType(StartProbe).FullName), StartProbe)
-            Dim aSky() As String = oProbe.Login(Path.Combine(sRun, "Windows"))
-            Assert.Equal(8, aSky.Length)
-            Assert.Equal("通用0001", aSky(0))
-        Finally
-            AppDomain.Unload(oDomain)
-            Directory.Delete(sRun, True)
-        End Try
+        Dim aSky() As String = InTill(Function(o As StartProbe, sWindir As String) o.Login(sWindir))
+        Assert.Equal(8, aSky.Length)
+        Assert.Equal("通用0001", aSky(0))
     End Sub
 
-    ''' <summary>Lays out sRun; the AppDomain's base is its program folder run/SeaPos/Seascape.</summary>
-    Friend Shared Function TillDomain(ByVal sRun As String) As AppDomain
+    ''' <summary>Lays out sRun (fPara edits its Para.ini before the sync delivery); the AppDomain's base is its program folder run/SeaPos/Seascape.</summary>
+    Friend Shared Function TillDomain(ByVal sRun As String, Optional ByVal fPara As Action(Of String) = Nothing) As AppDomain
         Dim sApp As String = Path.Combine(sRun, "SeaPos", "Seascape")
         Dim sBin As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar)
         CopyDir(Path.Combine(sBin, "..", "..", "..", "001_Seascape", "setup"), sRun)
         CopyDir(sBin, sApp)
+        If fPara IsNot Nothing Then fPara(Path.Combine(sRun, "SeaPos", "Para.ini"))
         Servers.SyncDelivery.Deliver(sRun)
         Return AppDomain.CreateDomain("Seascape", Nothing, New AppDomainSetup With {.ApplicationBase = sApp & Path.DirectorySeparatorChar})
     End Function
 
-    Friend Shared Sub CopyDir(ByVal sFrom As String, ByVal sTo As String)
+    ''' <summary>fJob(probe, windir) on a probe P made in the AppDomain of a till laid out by TillDomain; then both are removed.</summary>
+    Friend Shared Function InTill(Of P As MarshalByRefObject, T)(ByVal fJob As Func(Of P, String, T), Optional ByVal fPara As Action(Of String) = Nothing) As T
+        Dim sRun As String = Path.Combine(Path.GetTempPath(), "Seascape" & Guid.NewGuid.ToString("N"))
+        Dim oDomain As AppDomain = TillDomain(sRun, fPara)
+        Try
+            Return fJob(CType(oDomain.CreateInstanceAndUnwrap(GetType(P).Assembly.FullName, GetType(P).FullName), P), Path.Combine(sRun, "Windows"))
+        Finally
+            AppDomain.Unload(oDomain)
+            Directory.Delete(sRun, True)
+        End Try
+    End Function
+
+    Private Shared Sub CopyDir(ByVal sFrom As String, ByVal sTo As String)
         For Each sFile As String In Directory.GetFiles(sFrom, "*", SearchOption.AllDirectories)
             Dim sDest As String = Path.Combine(sTo, sFile.Substring(sFrom.Length).TrimStart(Path.DirectorySeparatorChar))
             Directory.CreateDirectory(Path.GetDirectoryName(sDest))
