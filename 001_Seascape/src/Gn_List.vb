@@ -38,8 +38,9 @@ Partial Class Gn_List
     End Sub
 
     Private Sub butt_FixXs_MouseUpOver(ByVal oItem As Sp_Touch_Item) Handles butt_BmFw.MouseUpOver
-        Dim obj_qsdt As New frmQdtSelect
-        obj_qsdt.ShowDialog()
+        Using obj_qsdt As New frmQdtSelect
+            obj_qsdt.ShowDialog()
+        End Using
     End Sub
 
     Private Sub butt_GetToday_MouseUpOver(ByVal oItem As Sp_Touch_Item) Handles butt_GetToday.MouseUpOver

@@ -1376,6 +1376,7 @@ Partial Public Class UiSaleMain
             Case "QDT"
                 Dim oFrm As New frmQdtSelect
                 oFrm.ShowDialog()
+                oFrm.Dispose()
             Case "QUICKSEEK"
                 Tools.ShowSeekQuick(oTextBox)
         End Select

@@ -1431,6 +1431,7 @@ Partial Public Class UiSaleMain_Touch
                 Dim oFrm As frmQdtSelect
                 oFrm = New frmQdtSelect
                 oFrm.ShowDialog()
+                oFrm.Dispose()
             Case "QUICKSEEK"
                 ShowSeekQuick(oTextBox)
 
