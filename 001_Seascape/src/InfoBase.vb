@@ -249,7 +249,7 @@ Public Class InfoBase
             If Me._isMustInput Then
                 ' The required check trims the value first, so input made only of spaces counts as
                 ' empty.
-                If HzLen(_value.ToString().Trim()) = 0 Then
+                If HzLen(value.ToString().Trim()) = 0 Then
                     setToControl("[" + Me._name + "]必须输入!!", disShowMessageBox, disFocus)
                     Return Me
                 End If
@@ -258,7 +258,7 @@ Public Class InfoBase
             If Me._maxLength > 0 Then
                 ' Length is counted untrimmed and in GB2312 bytes, so maxLength 4 allows "ab中"
                 ' (1+1+2 bytes) but not "ab中文".
-                If HzLen(_value) > Me._maxLength Then
+                If HzLen(value) > Me._maxLength Then
                     setToControl("[" + Me._name + "]输入太长,输入长度必须小于等于(" + Me._maxLength.ToString() + ")", disShowMessageBox, disFocus)
                     Return Me
                 End If
