@@ -3,7 +3,7 @@ Imports System.Runtime.InteropServices
 Public Class KeyBoard
 
     <DllImport("user32", CharSet:=CharSet.Ansi, SetLastError:=True, ExactSpelling:=True)> _
-    Private Shared Sub keybd_event(ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Long, ByVal dwExtraInfo As Long)
+    Private Shared Sub keybd_event(ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Integer, ByVal dwExtraInfo As IntPtr)
 
     End Sub
     Private Const KEYEVENTF_KEYDOWN As Integer = &H0
@@ -130,11 +130,11 @@ Public Class KeyBoard
         If System.Windows.Forms.Control.IsKeyLocked(Keys.NumLock) = True Then
             ' Virtual key &H90 is Num Lock; a down and up pair is one press, which toggles the
             ' lock.
-            keybd_event(&H90, 0, KEYEVENTF_KEYDOWN, 0)
-            keybd_event(&H90, 0, KEYEVENTF_KEYUP, 0)
+            keybd_event(&H90, 0, KEYEVENTF_KEYDOWN, IntPtr.Zero)
+            keybd_event(&H90, 0, KEYEVENTF_KEYUP, IntPtr.Zero)
         Else
-            keybd_event(&H90, 0, KEYEVENTF_KEYDOWN, &H1)
-            keybd_event(&H90, 0, KEYEVENTF_KEYUP, &H1)
+            keybd_event(&H90, 0, KEYEVENTF_KEYDOWN, New IntPtr(&H1))
+            keybd_event(&H90, 0, KEYEVENTF_KEYUP, New IntPtr(&H1))
         End If
 
     End Sub
@@ -142,11 +142,11 @@ Public Class KeyBoard
     Private Sub butt_Caps_MouseUpOver(oItem As Sp_Touch_Item) Handles butt_Caps.MouseUpOver
         If System.Windows.Forms.Control.IsKeyLocked(Keys.Capital) = True Then
             ' Virtual key &H14 is Caps Lock; one press toggles it.
-            keybd_event(&H14, 0, KEYEVENTF_KEYDOWN, 0)
-            keybd_event(&H14, 0, KEYEVENTF_KEYUP, 0)
+            keybd_event(&H14, 0, KEYEVENTF_KEYDOWN, IntPtr.Zero)
+            keybd_event(&H14, 0, KEYEVENTF_KEYUP, IntPtr.Zero)
         Else
-            keybd_event(&H14, 0, KEYEVENTF_KEYDOWN, &H1)
-            keybd_event(&H14, 0, KEYEVENTF_KEYUP, &H1)
+            keybd_event(&H14, 0, KEYEVENTF_KEYDOWN, New IntPtr(&H1))
+            keybd_event(&H14, 0, KEYEVENTF_KEYUP, New IntPtr(&H1))
         End If
     End Sub
 End Class
