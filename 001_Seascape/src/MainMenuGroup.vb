@@ -99,6 +99,7 @@ Public Class MainMenuGroup
         oItemC.text = "收款员交班系统"
         oItemC.Id = "OUT"
         oItem = New MenuItem(oItemC)
+        Additem(oItem)
         oItemC = New MenuItemClass
         oItemC.text = "切换收款员"
         oItemC.Id = "LOGOUT"
