@@ -37,8 +37,9 @@ Public Class PassWord
                     RaiseEvent EscKey()
                 End If
             Else
+                Dim sPass As String = txtPass.Text
                 Text = ""
-                RaiseEvent PasswordOk(txtPass.Text)
+                RaiseEvent PasswordOk(sPass)
             End If
         End If
     End Sub
