@@ -230,6 +230,7 @@ Public Class PspMenu
             gBuf.DrawImage(bmTitle, Maxx - 300, 3)
             ' The header height is the sum of both label lines, each line's height plus 3 px.
             meTitleHeight += bmTitle.Height + 3
+            bmTitle.Dispose()
             bmTitle = Tools.halotext(gBuf, Me.ClientSize, _
                    "收款员名称:" & PublicDim.CurrentSky.Skymc _
                    , fontTitle, Color.FromArgb(60, 0, 0, 0), Color.White, 4, 5)
@@ -261,7 +262,11 @@ Public Class PspMenu
             ' GetBm reads pixels from the desktop at the item's Rec, so it must run after the
             ' buffer has been copied to Gr. The pointer animation stays idle until this capture
             ' exists.
-            _ItemImage = _Items(Index).GetBm()
+            Dim newItemImage As Bitmap = _Items(Index).GetBm()
+            If Not _ItemImage Is Nothing Then
+                _ItemImage.Dispose()
+            End If
+            _ItemImage = newItemImage
         Catch ex As Exception
             XsClass.XsSetInfo.WriteError(ex, "")
         Finally
@@ -273,6 +278,9 @@ Public Class PspMenu
             End If
             If Not bmFoot Is Nothing Then
                 bmFoot.Dispose()
+            End If
+            If Not bmTitle Is Nothing Then
+                bmTitle.Dispose()
             End If
             If Not fontTitle Is Nothing Then
                 fontTitle.Dispose()
