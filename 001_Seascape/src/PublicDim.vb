@@ -542,9 +542,10 @@ Friend Module PublicDim
 			Acc.SetMode(E_SetMode.Select)
 			If Acc.CheckTableExist("spgroupmx") Then
 				Try
-					InitDataTable(dCxZdy)
 					' Ordered by parentid so each group's items are adjacent.
-					dCxZdy = Acc.GetDataTable("select parentid,spno from spgroupmx where parentbz='@CXGROUP' order by parentid", "SpCxGroup")
+					Dim dNewCxZdy As System.Data.DataTable = Acc.GetDataTable("select parentid,spno from spgroupmx where parentbz='@CXGROUP' order by parentid", "SpCxGroup")
+					InitDataTable(dCxZdy)
+					dCxZdy = dNewCxZdy
 					XsSet.spCxGroupTab = dCxZdy.Copy()
 				Catch ex As Exception
 					WriteError(ex, "【安装促销自定义组】")
@@ -624,16 +625,18 @@ Friend Module PublicDim
 			' cst0 and cst1 each have their own Try, so a failure in one does not stop the other.
 			If Acc.CheckTableExist("cst0") Then
 				Try
+					Dim dNewCx1 As System.Data.DataTable = Acc.GetDataTable("select * from cst0", "cst0")
 					InitDataTable(dCx1)
-					dCx1 = Acc.GetDataTable("select * from cst0", "cst0")
+					dCx1 = dNewCx1
 				Catch ex As Exception
 					WriteError(ex, "【安装促销1】")
 				End Try
 			End If
 			If Acc.CheckTableExist("cst1") Then
 				Try
+					Dim dNewCx2 As System.Data.DataTable = Acc.GetDataTable("select * from cst1", "cst1")
 					InitDataTable(dCx2)
-					dCx2 = Acc.GetDataTable("select * from cst1", "cst1")
+					dCx2 = dNewCx2
 				Catch ex As Exception
 					WriteError(ex, "【安装促销2】")
 				End Try
@@ -657,12 +660,14 @@ Friend Module PublicDim
 			Acc.SetMode(E_SetMode.Select)
 			' A single Try covers both tables, so a failure on csta0 skips csta1.
 			If Acc.CheckTableExist("csta0") Then
+				Dim dNewXjcx1 As System.Data.DataTable = Acc.GetDataTable("select * from csta0", "csta0")
 				InitDataTable(dXjcx1)
-				dXjcx1 = Acc.GetDataTable("select * from csta0", "csta0")
+				dXjcx1 = dNewXjcx1
 			End If
 			If Acc.CheckTableExist("csta1") Then
+				Dim dNewXjcx2 As System.Data.DataTable = Acc.GetDataTable("select * from csta1", "csta1")
 				InitDataTable(dXjcx2)
-				dXjcx2 = Acc.GetDataTable("select * from csta1", "csta1")
+				dXjcx2 = dNewXjcx2
 			End If
 		Catch ex As Exception
 			WriteError(ex, "【LoadXjcxData】")
