@@ -50,7 +50,7 @@ Public Class quickSaleItem
             Try
                 If Not Me.Parent Is Nothing Then
                     Dim oP As Point = Me.Parent.PointToScreen(Me.Bounds.Location)
-                    Dim oDc As Point = Me.Parent.PointToScreen(Me.butt_PC_Sale.Bounds.Location)
+                    Dim oDc As Point = Me.PointToScreen(Me.butt_PC_Sale.Bounds.Location)
                     Dim sP As Point = MousePosition()
                     If sP.X >= oP.X And sP.X <= oP.X + Me.Width _
                     And sP.Y >= oP.Y And sP.Y <= oP.Y + Me.Height Then
