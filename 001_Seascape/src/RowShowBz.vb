@@ -85,7 +85,7 @@ Public Class RowShowBz
         Dim spDel As New SpGroupBzInfo
 
         spDel.id.value = TextId.Text
-        spDel.onlyid.value = Labonlyid.Text
+        spDel.onlyid.value = oBz.onlyid.value
         spDel.mc.value = TextMc.Text
 
 
