@@ -75,6 +75,7 @@ Public Class RowShowGroup
 
 
             oGroup.AcceptChanges()
+            Labonlyid.Text = oGroup.onlyid.value
             ' After a successful save the row switches to "C". Later saves take the update path,
             ' and the number box locks through SetUi.
             Mode = "C"
