@@ -84,13 +84,13 @@ Public Class SeekSaleItem
     End Sub
 
     ''' <summary>
-    ''' Child controls receive presses over them; these handlers pass them to the base class.
+    ''' Child controls receive presses over them; these handlers pass them to the tile's own handlers.
     ''' </summary>
     Private Sub lab_longmc_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pic_Bottom.MouseDown, pic_Top.MouseDown, lab_Spno.MouseDown, lab_Spgg.MouseDown, lab_longmc.MouseDown, lab_Lsj.MouseDown
-        MyBase.OnMouseDown(e)
+        Me.OnMouseDown(e)
     End Sub
 
     Private Sub lab_longmc_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pic_Bottom.MouseUp, pic_Top.MouseUp, lab_Spno.MouseUp, lab_Spgg.MouseUp, lab_longmc.MouseUp, lab_Lsj.MouseUp
-        MyBase.OnMouseUp(e)
+        Me.OnMouseUp(e)
     End Sub
 End Class
