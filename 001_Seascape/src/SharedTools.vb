@@ -137,8 +137,11 @@ Public Class SharedTools
         If sWhereSql Is Nothing = False Then
             If UCase(s4).Contains("WHERE") = False And s4 <> "" Then
                 s4 = " Where " + s4
-            Else
-                s4 = s4
+            ElseIf s4 = "" Then
+                s4 = " " + sWhereSql
+                If UCase(sWhereSql).Contains("WHERE") = False And sWhereSql.Trim <> "" Then
+                    s4 = " Where " + sWhereSql
+                End If
             End If
         Else
             If s4 <> "" Then
@@ -197,7 +200,7 @@ Public Class SharedTools
         Dim sAllField As String = ""
         Dim aFieldList() As PropertyInfo = objInfo.GetType.GetProperties()
         For Each aField As PropertyInfo In aFieldList
-            If InStr(UCase(sOnlyidList), UCase(aField.Name)) <> 0 Then
+            If sOnlyidList Is Nothing = False AndAlso Array.Exists(sOnlyidList.Split(","c), Function(x As String) UCase(x.Trim) = UCase(aField.Name)) Then
                 vInfo = objInfo.getInfoBase(aField.Name)
                 sAllField += aField.Name + "=" + ReturnValueSql(vInfo) + " And "
             End If
@@ -327,8 +330,8 @@ Public Class SharedTools
         Dim a As Integer = 0
         Dim k As String() = Nothing
         Dim b As String = ""
-        Dim iss As String = Replace(CString, cen, "@")
-        k = iss.Split("@")
+        Dim iss As String = CString
+        k = iss.Split(New String() {cen}, StringSplitOptions.None)
         For Each j As String In k
             a += 1
             If a = ntime Then
