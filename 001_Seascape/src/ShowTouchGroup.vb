@@ -322,7 +322,7 @@ Public Class ShowTouchGroup
                 oItem.setValue()
                 For Each onode As TreeNode In oParentNode.Nodes
                     Dim oSpGroup As SpGroupInfo = onode.Tag
-                    If oSpGroup.id.value = oItem.oData.Id Then
+                    If oSpGroup.id.value = sId Then
                         oParentNode.Nodes.Remove(onode)
                         ' Leaving at once is required, because removing from Nodes while For Each
                         ' keeps going would throw.
