@@ -198,6 +198,7 @@ Public Class ShowTouchGroup
         ofrmTouchItem.oItem = oItem
         AddHandler ofrmTouchItem.SaveClick, AddressOf SaveClick
         ofrmTouchItem.ShowDialog()
+        ofrmTouchItem.Dispose()
     End Sub
 
     Private Sub SaveUpdate(ByVal oItem As TouchItem, ByRef dClose As Boolean)
@@ -301,6 +302,7 @@ Public Class ShowTouchGroup
         ofrmTouchItem.oItem = oItem
         AddHandler ofrmTouchItem.SaveClick, AddressOf SaveClick
         ofrmTouchItem.ShowDialog()
+        ofrmTouchItem.Dispose()
 
     End Sub
 

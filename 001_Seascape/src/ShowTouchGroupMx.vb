@@ -251,6 +251,7 @@ Public Class ShowTouchGroupMx
     AddHandler oAdd.SaveClick, AddressOf SaveClick
 
     oAdd.ShowDialog()
+    oAdd.Dispose()
   End Sub
 
   Private Sub SaveUpdate(ByVal oItem As TouchItem, ByRef dClose As Boolean)
@@ -320,6 +321,7 @@ Public Class ShowTouchGroupMx
     RemoveHandler oAdd.SaveClick, AddressOf SaveClick
     AddHandler oAdd.SaveClick, AddressOf SaveClick
     oAdd.ShowDialog()
+    oAdd.Dispose()
   End Sub
 
   '删除操作

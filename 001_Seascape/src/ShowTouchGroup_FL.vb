@@ -189,6 +189,7 @@ Public Class ShowTouchGroup_FL
         RemoveHandler frmA.SaveClick, AddressOf Me.SaveClick
         AddHandler frmA.SaveClick, AddressOf Me.SaveClick
         frmA.ShowDialog()
+        frmA.Dispose()
     End Sub
     Private Sub SaveUpdate(ByVal oItem As TouchItem, ByRef dClose As Boolean)
 
@@ -303,6 +304,7 @@ Public Class ShowTouchGroup_FL
         RemoveHandler frmA.SaveClick, AddressOf Me.SaveClick
         AddHandler frmA.SaveClick, AddressOf Me.SaveClick
         frmA.ShowDialog()
+        frmA.Dispose()
     End Sub
     Private Sub DeletItem(ByVal oItem As TouchItem)
         If GetMsg.YesNo("是否删除此组??", "NO", "系统提示") = "N" Then Exit Sub
