@@ -191,6 +191,7 @@ Public Class ShowTouchGroupMx_FL
         RemoveHandler frm.SaveClick, AddressOf SaveClick
         AddHandler frm.SaveClick, AddressOf SaveClick
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
     Private Sub SaveUpdate(ByVal oItem As TouchItem, ByRef dClose As Boolean)
         Dim oRuning As New running
@@ -267,6 +268,7 @@ Public Class ShowTouchGroupMx_FL
         RemoveHandler frm.SaveClick, AddressOf SaveClick
         AddHandler frm.SaveClick, AddressOf SaveClick
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     Private Sub DeletItem(ByVal oItem As TouchItem)
@@ -327,6 +329,7 @@ Public Class ShowTouchGroupMx_FL
         AddHandler frm.SaveClick, AddressOf SavePageClick
 
         frm.ShowDialog()
+        frm.Dispose()
         oItem.setValue()
     End Sub
     Private Sub TPP_itemChanged(ByVal oItem As TouchItem) Handles TPP.itemChanged
@@ -341,6 +344,7 @@ Public Class ShowTouchGroupMx_FL
         RemoveHandler frm.SaveClick, AddressOf SavePageClick
         AddHandler frm.SaveClick, AddressOf SavePageClick
         frm.ShowDialog()
+        frm.Dispose()
         oItem.setValue()
 
     End Sub
