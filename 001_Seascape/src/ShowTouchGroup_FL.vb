@@ -71,7 +71,7 @@ Public Class ShowTouchGroup_FL
             ' position, and its update is queued in dRunTable to run later as one batch.
             If Not sRowIndex.Contains("--") Then
                 sPageIndex = checkRowIndexInTable(dTab)
-                sRunsql = "update spGroup set RowIndex='" + sPageIndex + "',chgdate='" + sDate + "',chgtime='" + sTime + "' where bz='" + GroupBz + "' and id='" + dRow("id") + "'"
+                sRunsql = "update spGroup set RowIndex='" + sPageIndex + "',chgdate='" + sDate + "',chgtime='" + sTime + "' where bz='" + GroupBz + "' and id='" + SqlText(dRow("id").ToString) + "'"
                 dRunTable.Rows.Add(sRunsql)
                 If Not sPageIndex = "" Then
                     ' Writing the position back into the row lets the next checkRowIndexInTable
