@@ -39,8 +39,8 @@ Public Class SpGroupBzInfo
             Me.VChanged("ME_MODE", Me._me_Mode)
         End Set
     End Property
-    Public Event ValueChanging(ByVal FieldName As String, ByVal value As Object)
-    Public Event ValueChanged(ByVal FieldName As String, ByVal value As Object)
+    <NonSerialized()> Public Event ValueChanging(ByVal FieldName As String, ByVal value As Object)
+    <NonSerialized()> Public Event ValueChanged(ByVal FieldName As String, ByVal value As Object)
     ''' <summary>
     ''' Only InfoBase values present at construction get handlers. An InfoBase assigned later
     ''' through a property setter is not forwarded. me_Mode is skipped because its value is not an

@@ -35,8 +35,8 @@ Imports System.Runtime.Serialization.Formatters.Binary
         End Set
     End Property
 
-    Public Event ValueChanging(ByVal FieldName As String, ByVal value As Object)
-    Public Event ValueChanged(ByVal FieldName As String, ByVal value As Object)
+    <NonSerialized()> Public Event ValueChanging(ByVal FieldName As String, ByVal value As Object)
+    <NonSerialized()> Public Event ValueChanged(ByVal FieldName As String, ByVal value As Object)
     Private Sub AddEvent()
         Dim aInfoBase As InfoBase = Nothing
         For Each aProperty As System.Reflection.PropertyInfo In Me.GetType.GetProperties
@@ -458,9 +458,9 @@ Imports System.Runtime.Serialization.Formatters.Binary
         If Reader Is Nothing Then Return Nothing
         Dim dFind As Boolean = False
         For i As Integer = 0 To Reader.Count - 1
-            dFind = True
             Dim aproperty As System.Reflection.PropertyInfo = Me.GetType.GetProperty(LCase(Reader(i).name))
             If aproperty IsNot Nothing Then
+                dFind = True
                 Dim aInfoBase As InfoBase = aproperty.GetValue(Me, Nothing)
                 aInfoBase.value = Reader(i).value
                 aInfoBase.oldvalue = Reader(i).value
