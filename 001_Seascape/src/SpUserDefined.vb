@@ -20,8 +20,8 @@ Public Class SpUserDefined
                 ' DoEvents lets the progress window paint before the blocking query runs.
                 Application.DoEvents()
                 If PublicDim.myDbType = DbFactory.DbFactory.DbType.MySql Then
-                    sql = "select  * from spgroup order by id limit 0,-1;select * from spgroup order by id;" + _
-                    "select spno,longmc,bz,spgg,dw,bzbz1,mrcs,lsj,(select mc from zcs where mrcs=cno limit 0,0) as mrcsmc,flno,(select  mc from zsp where zsp0.flno=zsp.flno limit 0,0) as flnomc  from zsp0 order by spno"
+                    sql = "select  * from spgroup order by id limit 0;select * from spgroup order by id;" + _
+                    "select spno,longmc,bz,spgg,dw,bzbz1,mrcs,lsj,(select mc from zcs where mrcs=cno limit 1) as mrcsmc,flno,(select  mc from zsp where zsp0.flno=zsp.flno limit 1) as flnomc  from zsp0 order by spno"
                 Else
                     ' The first query returns only the spgroup columns and no rows; the second
                     ' returns every group row. The names "Bz", "Gr" and "zsp0" read below must
@@ -73,7 +73,7 @@ Public Class SpUserDefined
         dview.GroupBz = sGroupBz
         dview.oParentNode = oNode
 
-        PMain.Controls.Clear()
+        ClearPMain()
         Application.DoEvents()
         dview.Dock = DockStyle.Fill
         PMain.Controls.Add(dview)
@@ -87,7 +87,7 @@ Public Class SpUserDefined
         dview.GroupBz = sGroupBz
         dview.oParentNode = oNode
 
-        PMain.Controls.Clear()
+        ClearPMain()
         Application.DoEvents()
         dview.Dock = DockStyle.Fill
         PMain.Controls.Add(dview)
@@ -141,7 +141,7 @@ Public Class SpUserDefined
         dview.GroupBz = sGroupBz
         dview.oParentNode = oNode
 
-        PMain.Controls.Clear()
+        ClearPMain()
         Application.DoEvents()
         dview.Dock = DockStyle.Fill
         PMain.Controls.Add(dview)
@@ -154,7 +154,7 @@ Public Class SpUserDefined
         dview.GroupBz = sGroupBz
         dview.oParentNode = oNode
 
-        PMain.Controls.Clear()
+        ClearPMain()
         Application.DoEvents()
         dview.Dock = DockStyle.Fill
         PMain.Controls.Add(dview)
@@ -174,7 +174,7 @@ Public Class SpUserDefined
         dview.GroupBz = sGroupBz
         dview.oParentNode = oNode
 
-        PMain.Controls.Clear()
+        ClearPMain()
         Application.DoEvents()
         dview.Dock = DockStyle.Fill
         PMain.Controls.Add(dview)
@@ -194,6 +194,14 @@ Public Class SpUserDefined
             Return False
         End If
     End Function
+    Private Sub ClearPMain()
+        Dim oOld(PMain.Controls.Count - 1) As Control
+        PMain.Controls.CopyTo(oOld, 0)
+        PMain.Controls.Clear()
+        For Each oCtl As Control In oOld
+            oCtl.Dispose()
+        Next
+    End Sub
     Private Sub NewNode(ByVal oNode As TreeNode)
         ' A node must be selected. The new node goes under the selection, which is then expanded
         ' so the new node is visible.
