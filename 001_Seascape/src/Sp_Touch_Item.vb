@@ -236,6 +236,7 @@ Public Class Sp_Touch_Item
         Dim R As New Rectangle(New Point(0, 0), New Size(Width - 1, Height - 1))
         DrawArc(R, P)
         FillGradients(G, P)
+        P.Dispose()
     End Sub
 
     ''' <summary>
@@ -293,9 +294,10 @@ Public Class Sp_Touch_Item
         Dim rc As Rectangle = New Rectangle(New Point(-1, -1), New Size(Width + _radius, Height + _radius))
 
         If Not Size = Nothing Then
-            Dim p As GraphicsPath = New GraphicsPath
-            DrawArc(rc, p)
-            Region = New Region(p)
+            Using p As GraphicsPath = New GraphicsPath
+                DrawArc(rc, p)
+                Region = New Region(p)
+            End Using
         End If
         MyBase.OnResize(e)
     End Sub
@@ -517,6 +519,7 @@ Public Class Sp_Touch_Item
         ' Lighting Up
 
         re = New Rectangle(New Point(0, 0), New Size(Width, Height / 3))
+        pa.Dispose()
         pa = New GraphicsPath
 
         Dim prev As Integer = _radius
@@ -526,7 +529,9 @@ Public Class Sp_Touch_Item
         _radius = _radius - 1
 
         DrawArc(re, pa)
-        gr.FillPath(New SolidBrush(Color.FromArgb(60, 255, 255, 255)), pa)
+        Using hlBrush As New SolidBrush(Color.FromArgb(60, 255, 255, 255))
+            gr.FillPath(hlBrush, pa)
+        End Using
         _radius = prev
 
         ' Split Part
@@ -536,12 +541,14 @@ Public Class Sp_Touch_Item
         End If
         '' Lighting Down
 
+        pa.Dispose()
         If i_mode = 2 Then
             re = New Rectangle(1, 1, Width - 2, Height)
             pa = New GraphicsPath
             DrawShadow(re, pa)
             Dim sPen As Pen = New Pen(Color.FromArgb(50, 20, 20, 20), 2)
             gr.DrawPath(sPen, pa)
+            sPen.Dispose()
         Else
             re = New Rectangle(1, 1, Width - 2, Height - 1)
             pa = New GraphicsPath
@@ -551,36 +558,44 @@ Public Class Sp_Touch_Item
             If A0 > 80 Then
                 Dim sPen As Pen = New Pen(Color.FromArgb(100, 250, 250, 250), 3)
                 gr.DrawPath(sPen, pa)
+                sPen.Dispose()
             End If
         End If
 
         If _splitbutton = MB_SplitButton.Yes Then
-            If _splitlocation = MB_SplitLocation.Bottom Then
-                Select Case i_mode
-                    Case 1
-                        gr.DrawLine(New Pen(_nowDrawColor), New Point(1, Height - _splitdistance), New Point(Width - 1, Height - _splitdistance))
-                    Case 2
-                        gr.DrawLine(New Pen(_nowDrawColor), New Point(1, Height - _splitdistance), New Point(Width - 1, Height - _splitdistance))
-                End Select
-            ElseIf _splitlocation = MB_SplitLocation.Right Then
-                Select Case i_mode
-                    Case 1
-                        gr.DrawLine(New Pen(_nowDrawColor), New Point(Width - _splitdistance, 0), New Point(Width - _splitdistance, Height))
-                    Case 2
-                        gr.DrawLine(New Pen(_nowDrawColor), New Point(Width - _splitdistance, 0), New Point(Width - _splitdistance, Height))
-                End Select
-            End If
+            Using splitPen As New Pen(_nowDrawColor)
+                If _splitlocation = MB_SplitLocation.Bottom Then
+                    Select Case i_mode
+                        Case 1
+                            gr.DrawLine(splitPen, New Point(1, Height - _splitdistance), New Point(Width - 1, Height - _splitdistance))
+                        Case 2
+                            gr.DrawLine(splitPen, New Point(1, Height - _splitdistance), New Point(Width - 1, Height - _splitdistance))
+                    End Select
+                ElseIf _splitlocation = MB_SplitLocation.Right Then
+                    Select Case i_mode
+                        Case 1
+                            gr.DrawLine(splitPen, New Point(Width - _splitdistance, 0), New Point(Width - _splitdistance, Height))
+                        Case 2
+                            gr.DrawLine(splitPen, New Point(Width - _splitdistance, 0), New Point(Width - _splitdistance, Height))
+                    End Select
+                End If
+            End Using
         End If
         ' Border
         re = New Rectangle(New Point(0, 0), New Size(Width - 1, Height - 1))
+        pa.Dispose()
         pa = New GraphicsPath
         DrawArc(re, pa)
 
-        gr.DrawPath(New Pen(_nowDrawColor, 0.9), pa)
+        Using borderPen As New Pen(_nowDrawColor, 0.9)
+            gr.DrawPath(borderPen, pa)
+        End Using
 
         ' The checked outline is drawn over the normal border, in checkedColor and 3 pixels wide.
         If isChecked Then
-            gr.DrawPath(New Pen(_checkedColor, 3), pa)
+            Using checkedPen As New Pen(_checkedColor, 3)
+                gr.DrawPath(checkedPen, pa)
+            End Using
         End If
 
         pa.Dispose()
@@ -760,9 +775,10 @@ Public Class Sp_Touch_Item
         Dim rc As Rectangle = New Rectangle(New Point(-1, -1), New Size(Width + _radius, Height + _radius))
 
         If Not Size = Nothing Then
-            Dim p As GraphicsPath = New GraphicsPath
-            DrawArc(rc, p)
-            Region = New Region(p)
+            Using p As GraphicsPath = New GraphicsPath
+                DrawArc(rc, p)
+                Region = New Region(p)
+            End Using
         End If
     End Sub
 
