@@ -29,8 +29,8 @@ Imports System.Runtime.Serialization
             VChanged("ME_MODE", _me_Mode)
         End Set
     End Property
-    Public Event ValueChanging As ValueChangingEventHandler
-    Public Event ValueChanged As ValueChangedEventHandler
+    <NonSerialized()> Public Event ValueChanging As ValueChangingEventHandler
+    <NonSerialized()> Public Event ValueChanged As ValueChangedEventHandler
 
     Private Sub AddEvent()
         Dim FV As InfoBase = Nothing
