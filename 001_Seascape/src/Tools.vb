@@ -293,6 +293,7 @@ Public Module Tools
 
         f.ShowDialog()
         If f.DialogResult <> Windows.Forms.DialogResult.OK Then
+            f.Dispose()
             Return
         End If
         s = f.sSpno
