@@ -22,8 +22,8 @@ Public Class TouchOnePage_Page
             Dim findControls() As Control
             ' Find only searches direct children, so tiles must keep the names T0 to T9.
             findControls = Me.Controls.Find("T" + nIndex.ToString, False)
+            oData.Index = nIndex
             If findControls.Length > 0 Then
-                oData.Index = nIndex
                 CType(findControls(0), TouchItem).oData = oData
 
             End If
