@@ -1505,6 +1505,7 @@ Partial Public Class UiSaleMain
         oFrm.sShow = Replace(sShow, "@/", vbCrLf)
         oFrm.BackColor = cBcolor
         oFrm.ShowDialog()
+        oFrm.Dispose()
     End Sub
     Public Sub Show_Hide_ICVip(ByVal oIC As ICCard_APP.ICProperty)
         ' The IC card and the member card are never shown together. Setting one clears the other.

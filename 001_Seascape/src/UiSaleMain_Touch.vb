@@ -1590,6 +1590,7 @@ Partial Public Class UiSaleMain_Touch
         frm.sShow = Replace(sShow, "@/", vbCrLf)
         frm.BackColor = cBcolor
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     ''' <summary>
