@@ -21,7 +21,7 @@ Public Class frmAddDJMx
         frmSelect.Setfields = "spno:100,bz:90,longmc:180,spgg:80,dw:20,bzbz1:80,mrcs:60,mrcsmc:100,flno:50,flnomc:10,Lsj:60"
 
         frmSelect.SetFilterMode = "LIKE"
-        frmSelect.SetGetId = "1,2,3,4,5,6,7,8,9,10" '返回数据列
+        frmSelect.SetGetId = "1,2,3,4,5,6,7,8,9,10,11" '返回数据列
         ' The controls pair with GetValueNumber by position, so change both arrays together.
         frmSelect.SetValueControls = New Object() {text_Spno, text_Tm, text_longmc, text_Lsj}
         frmSelect.GetValueNumber = New Integer() {1, 2, 3, 11}

@@ -14,7 +14,7 @@ Public Class frmAddTouchMx
         frmSelect.SetPageShow = True
         frmSelect.Setfields = "spno:100,bz:90,longmc:180,spgg:80,dw:20,bzbz1:80,mrcs:60,mrcsmc:100,flno:50,flnomc:10,Lsj:60"
         frmSelect.SetFilterMode = "LIKE"
-        frmSelect.SetGetId = "1,2,3,4,5,6,7,8,9,10"
+        frmSelect.SetGetId = "1,2,3,4,5,6,7,8,9,10,11"
         frmSelect.SetValueControls = New Object() {Me.text_Spno, Me.text_Tm, Me.text_longmc, Me.text_Lsj}
         ' Keep these four numbers in the same order as SetValueControls. Counting Setfields from
         ' 1, 1 is spno, 2 is bz, 3 is longmc and 11 is Lsj.
