@@ -97,7 +97,6 @@ Public Class frmLogin
             rex.X = Me.Width / 2 - bTextMsg.Width / 2
             rex.Y = Me.Height / 2 - bTextMsg.Height / 2
             g.DrawImage(bTextMsg, rex)
-            bTextMsg = CType(Res.GetImage("LOGO"), Bitmap)
         Catch ex As Exception
             Debug.WriteLine(ex.Message)
         Finally
@@ -264,7 +263,9 @@ Public Class frmLogin
     Private Sub MoveToYes()
         Try
             Igroupskylist.Visible = False
-            Me.CreateGraphics().Clear(Me.BackColor)
+            Using gClear As Graphics = Me.CreateGraphics()
+                gClear.Clear(Me.BackColor)
+            End Using
             ShowMainMenuV2()
             ShowLiteMain()
             If meVer = XsClass.XsSetInfo.AppVer.AppLite Then
@@ -855,6 +856,7 @@ Public Class frmLogin
                                            Color.White, 4, 5)
         g.DrawImage(bTextMsg, rex)
         If Acc.meType = DbFactory.DbFactory.DbType.mdb Then
+            bTextMsg.Dispose()
             bTextMsg = Tools.halotext(g, Me.ClientSize, "如果不能正常收款按【F8】可修复数据库",
                                                New Font("幼圆", 20, FontStyle.Bold),
                                                Color.FromArgb(60, 0, 0, 0), Color.Red, 4, 5)
@@ -863,10 +865,11 @@ Public Class frmLogin
             rex.X = Me.Width / 2 - bTextMsg.Width / 2
             rex.Y = TxtPsd.Top + TxtPsd.Height + bTextMsg.Height + 10
             g.DrawImage(bTextMsg, rex)
-            g.Dispose()
-            bTextMsg.Dispose()
-            p.Dispose()
         End If
+        g.Dispose()
+        bTextMsg.Dispose()
+        p.Dispose()
+        s.Dispose()
     End Sub
 
     Private Sub ShowMainMenu()
