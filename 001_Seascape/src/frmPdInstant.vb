@@ -152,9 +152,9 @@ Public Class frmPdInstant
             labm.SelectAll()
             Exit Sub
         End If
-        ' IsNumeric has passed, so Val reads the whole entry. A negative entry is stored but then
+        ' IsNumeric has passed, so CDec reads the whole entry. A negative entry is stored but then
         ' refused by SetPd.
-        _Sl = Val(labm.Text)
+        _Sl = CDec(labm.Text)
         labSl.Text = labm.Text & " X "
         labm.Text = ""
     End Sub
