@@ -28,7 +28,7 @@ Public Class frmQuickSale
     Try
       If meVer = XsClass.XsSetInfo.AppVer.快客户端 Then
         If myDbType = DbFactory.DbFactory.DbType.AcessDb Then
-          sSql = "select spno,longmc,bz,spgg,dw,bzbz1,mrcs,lsj,flno,(select  mc from zsp where zsp0.flno=zsp.flno limit 0,0) as flnomc  from zsp0 where ifxs<>'N' order by spno"
+          sSql = "select spno,longmc,bz,spgg,dw,bzbz1,mrcs,lsj,flno,(select  mc from zsp where zsp0.flno=zsp.flno limit 0,1) as flnomc  from zsp0 where ifxs<>'N' order by spno"
         Else
           sSql = "select spno,longmc,bz,spgg,dw,bzbz1,mrcs,lsj,flno,(select  top 1 mc from zsp where zsp0.flno=zsp.flno  ) as flnomc  from zsp0 where ifxs<>'N' order by spno"
         End If
@@ -38,7 +38,7 @@ Public Class frmQuickSale
           sScTable = " Zsp0 "
         End If
         If myDbType = DbFactory.DbFactory.DbType.AcessDb Then
-          sSql = "select spno,longmc,bz,spgg,dw,bzbz1,mrcs,lsj,flno,(select  mc from zsp where {0}.flno=zsp.flno limit 0,0) as flnomc  from {0} where no1='" & Replace(XsUse.Para.Scno.Value, "'", "''") & "' and ifxs<>'N'  order by spno"
+          sSql = "select spno,longmc,bz,spgg,dw,bzbz1,mrcs,lsj,flno,(select  mc from zsp where {0}.flno=zsp.flno limit 0,1) as flnomc  from {0} where no1='" & Replace(XsUse.Para.Scno.Value, "'", "''") & "' and ifxs<>'N'  order by spno"
         Else
           sSql = "select spno,longmc,bz,spgg,dw,bzbz1,mrcs,lsj,flno,(select  top 1 mc from zsp where {0}.flno=zsp.flno  ) as flnomc  from {0} where no1='" & Replace(XsUse.Para.Scno.Value, "'", "''") & "' and ifxs<>'N' Order by spno"
         End If
