@@ -22,6 +22,7 @@ Public Class frmSeek
     Private _Len As Integer = XsUse.XpLen
     Private _CancKey As Integer = 0
     Private _Print As Esc_Print.PrintClass = New Esc_Print.PrintClass
+    Private _FillNy As String = ""
 #End Region
 
 #Region " 代码窗体 "
@@ -238,16 +239,20 @@ Public Class frmSeek
             Case SeekItem.E_mode.skj
 
                 lstr = "收款机报表"
-                ' Lists every cashier who has rows for this terminal, using AccXs rather than the
-                ' per-date database.
-                AccXs.SetMode(IAccSqliteInterFace.E_SetMode.DataDb)
-                dWhere = String.Format(" where jqh='{0}'", SqlText(XsUse.Jqh))
-                dTable = AccXs.GetDataTable("select sky from xs " & dWhere & " group by sky", "Table")
+                ' Lists every cashier who has rows for this terminal in the database for sNy.
+                Dim dDb As New DbFactory.DbFactory(myDbType)
+                ACC_MakeOhterPathByNy(dDb, sNy)
+                dDb.SetMode(IAccSqliteInterFace.E_SetMode.DataDb)
+                dWhere = String.Format(" where ny='{0}' and jqh='{1}'", SqlText(sNy), SqlText(XsUse.Jqh))
                 sStr = String.Format("收款人员:", "L")
                 Dim sSkys As String = ""
-                For Each dr As DataRow In dTable.Rows
-                    sSkys = sSkys + (dr.Item(0) + ",")
-                Next
+                If meVer = XsClass.XsSetInfo.AppVer.SCANPRO OrElse myDbType = DbFactory.DbFactory.DbType.MySql OrElse My.Computer.FileSystem.FileExists(dDb.DatabaseFullPath) Then
+                    dTable = dDb.GetDataTable("select sky from xs " & dWhere & " group by sky", "Table")
+                    For Each dr As DataRow In dTable.Rows
+                        sSkys = sSkys + (dr.Item(0) + ",")
+                    Next
+                End If
+                dDb.Close()
                 ' Drops the trailing comma, so "0001,0002," becomes "0001,0002".
                 If sSkys.Length > 0 Then sSkys = Mid(sSkys, 1, sSkys.Length - 1)
                 sStr = sStr & sSkys
@@ -483,8 +488,8 @@ Public Class frmSeek
             tStr = "充分:"
             tStr2 = "充分总额:"
         End If
-        ' The header uses the current settlement date XsUse.Ny, not the date chosen in the dialog.
-        MakeTitle(XsUse.Ny)
+        ' The header uses the date chosen in the dialog.
+        MakeTitle(_FillNy)
 
         uStr = MakeLenV2("-", _Len, "C", "-")
         sShow = sShow & uStr & vbCrLf
@@ -783,79 +788,84 @@ Public Class frmSeek
     Private Sub pSeek_Click(sender As System.Object, e As System.EventArgs) Handles pSeek.Click
         ' Each dated report asks for a date, defaulting to the current settlement date, and
         ' continues only on DialogResult.Yes. SaleMx opens ShowSeekMx instead and builds no sShow.
-        Dim dFrm As New frmSelectNy
+        Using dFrm As New frmSelectNy
 
-        If CType(IG.SelectItem, SeekItem).Mode = SeekItem.E_mode.SaleFlTxtMx Then
+            If CType(IG.SelectItem, SeekItem).Mode = SeekItem.E_mode.SaleFlTxtMx Then
+                dFrm.Title = "请调整查询日期"
+                dFrm.seekNy = XsUse.Ny
+                dFrm.ShowDialog()
+                If dFrm.DialogResult <> Windows.Forms.DialogResult.Yes Then Return
+                showFlxs(dFrm.seekNy)
+                Return
+            End If
+
+            If CType(IG.SelectItem, SeekItem).Mode = SeekItem.E_mode.SaleMx Then
+                ShowSeekMx()
+                Return
+            End If
+
+            If CType(IG.SelectItem, SeekItem).Mode = SeekItem.E_mode.SaleTxtMx Then
+                dFrm.Title = "请调整查询日期"
+                dFrm.seekNy = XsUse.Ny
+                dFrm.ShowDialog()
+                If dFrm.DialogResult <> Windows.Forms.DialogResult.Yes Then Return
+                LoadXsData(dFrm.seekNy)
+                Return
+            End If
+
+
+            If CType(IG.SelectItem, SeekItem).Mode = SeekItem.E_mode.FillSky Then
+                dFrm.Title = "请调整查询日期"
+                dFrm.seekNy = XsUse.Ny
+                dFrm.ShowDialog()
+                If dFrm.DialogResult <> Windows.Forms.DialogResult.Yes Then Return
+                Dim dTable As DataTable = XsSet.getFilldataTable(dFrm.seekNy, "SKY", "JE", XsUse.Jqh, XsUse.Sky)
+                _FillNy = dFrm.seekNy
+                showFillReport(dTable, "JE")
+                Return
+            End If
+            If CType(IG.SelectItem, SeekItem).Mode = SeekItem.E_mode.FillSkj Then
+                dFrm.Title = "请调整查询日期"
+                dFrm.seekNy = XsUse.Ny
+                dFrm.ShowDialog()
+                If dFrm.DialogResult <> Windows.Forms.DialogResult.Yes Then Return
+                Dim dTable As DataTable = XsSet.getFilldataTable(dFrm.seekNy, "SKJ", "JE", XsUse.Jqh, XsUse.Sky)
+                _FillNy = dFrm.seekNy
+                showFillReport(dTable, "JE")
+                Return
+            End If
+
+            If CType(IG.SelectItem, SeekItem).Mode = SeekItem.E_mode.FillJfSky Then
+                dFrm.Title = "请调整查询日期"
+                dFrm.seekNy = XsUse.Ny
+                dFrm.ShowDialog()
+                If dFrm.DialogResult <> Windows.Forms.DialogResult.Yes Then Return
+                Dim dTable As DataTable = XsSet.getFilldataTable(dFrm.seekNy, "SKY", "JF", XsUse.Jqh, XsUse.Sky)
+                _FillNy = dFrm.seekNy
+                showFillReport(dTable, "JF")
+                Return
+            End If
+            If CType(IG.SelectItem, SeekItem).Mode = SeekItem.E_mode.FillJfSkj Then
+                dFrm.Title = "请调整查询日期"
+                dFrm.seekNy = XsUse.Ny
+                dFrm.ShowDialog()
+                If dFrm.DialogResult <> Windows.Forms.DialogResult.Yes Then Return
+                Dim dTable As DataTable = XsSet.getFilldataTable(dFrm.seekNy, "SKJ", "JF", XsUse.Jqh, XsUse.Sky)
+                _FillNy = dFrm.seekNy
+                showFillReport(dTable, "JF")
+                Return
+            End If
+
+
             dFrm.Title = "请调整查询日期"
             dFrm.seekNy = XsUse.Ny
             dFrm.ShowDialog()
             If dFrm.DialogResult <> Windows.Forms.DialogResult.Yes Then Return
-            showFlxs(dFrm.seekNy)
-            Return
-        End If
-
-        If CType(IG.SelectItem, SeekItem).Mode = SeekItem.E_mode.SaleMx Then
-            ShowSeekMx()
-            Return
-        End If
-
-        If CType(IG.SelectItem, SeekItem).Mode = SeekItem.E_mode.SaleTxtMx Then
-            dFrm.Title = "请调整查询日期"
-            dFrm.seekNy = XsUse.Ny
-            dFrm.ShowDialog()
-            If dFrm.DialogResult <> Windows.Forms.DialogResult.Yes Then Return
-            LoadXsData(dFrm.seekNy)
-            Return
-        End If
-
-
-        If CType(IG.SelectItem, SeekItem).Mode = SeekItem.E_mode.FillSky Then
-            dFrm.Title = "请调整查询日期"
-            dFrm.seekNy = XsUse.Ny
-            dFrm.ShowDialog()
-            If dFrm.DialogResult <> Windows.Forms.DialogResult.Yes Then Return
-            Dim dTable As DataTable = XsSet.getFilldataTable(dFrm.seekNy, "SKY", "JE", XsUse.Jqh, XsUse.Sky)
-            showFillReport(dTable, "JE")
-            Return
-        End If
-        If CType(IG.SelectItem, SeekItem).Mode = SeekItem.E_mode.FillSkj Then
-            dFrm.Title = "请调整查询日期"
-            dFrm.seekNy = XsUse.Ny
-            dFrm.ShowDialog()
-            If dFrm.DialogResult <> Windows.Forms.DialogResult.Yes Then Return
-            Dim dTable As DataTable = XsSet.getFilldataTable(dFrm.seekNy, "SKJ", "JE", XsUse.Jqh, XsUse.Sky)
-            showFillReport(dTable, "JE")
-            Return
-        End If
-
-        If CType(IG.SelectItem, SeekItem).Mode = SeekItem.E_mode.FillJfSky Then
-            dFrm.Title = "请调整查询日期"
-            dFrm.seekNy = XsUse.Ny
-            dFrm.ShowDialog()
-            If dFrm.DialogResult <> Windows.Forms.DialogResult.Yes Then Return
-            Dim dTable As DataTable = XsSet.getFilldataTable(dFrm.seekNy, "SKY", "JF", XsUse.Jqh, XsUse.Sky)
-            showFillReport(dTable, "JF")
-            Return
-        End If
-        If CType(IG.SelectItem, SeekItem).Mode = SeekItem.E_mode.FillJfSkj Then
-            dFrm.Title = "请调整查询日期"
-            dFrm.seekNy = XsUse.Ny
-            dFrm.ShowDialog()
-            If dFrm.DialogResult <> Windows.Forms.DialogResult.Yes Then Return
-            Dim dTable As DataTable = XsSet.getFilldataTable(dFrm.seekNy, "SKJ", "JF", XsUse.Jqh, XsUse.Sky)
-            showFillReport(dTable, "JF")
-            Return
-        End If
-
-
-        dFrm.Title = "请调整查询日期"
-        dFrm.seekNy = XsUse.Ny
-        dFrm.ShowDialog()
-        If dFrm.DialogResult <> Windows.Forms.DialogResult.Yes Then Return
-        SkyReport(dFrm.seekNy)
-        ' SkyReport only builds sShow, so it is put on screen here. The other report methods set
-        ' labShow themselves.
-        labShow.Text = sShow
+            SkyReport(dFrm.seekNy)
+            ' SkyReport only builds sShow, so it is put on screen here. The other report methods set
+            ' labShow themselves.
+            labShow.Text = sShow
+        End Using
     End Sub
 
     Private Sub pPrint_Click(sender As System.Object, e As System.EventArgs) Handles pPrint.Click
