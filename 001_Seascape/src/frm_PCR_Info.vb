@@ -119,6 +119,7 @@ Public Class frm_PCR_Info
             Return "OK"
 
         Catch ex As Exception
+            Tools.ShowVipForm("【标签申请单】", "正在提交标签申请单...", "", True)
             Call ShowErr(ex)
             Return "ERR"
         Finally
