@@ -46,6 +46,7 @@ Public Class frm_PCR_Show
             dPCR_Tab = oR_Class.tag_DataSet.Tables(0).Copy()
             Return "OK"
         Catch ex As Exception
+            ShowVipForm("【标签申请单】", "正在获得标签申请单...", "", True)
             smartOneLight.Tools.ShowErr(ex, "")
             Me.Close()
             Return "ERR"
@@ -225,6 +226,7 @@ Public Class frm_PCR_Show
             End If
             Return "OK"
         Catch ex As Exception
+            ShowVipForm("【删除申请单】", "正在获得标签申请单...", "", True)
             smartOneLight.Tools.ShowErr(ex, "")
             Return "ERR"
         Finally
@@ -275,7 +277,7 @@ Public Class frm_PCR_Show
             e.Handled = True
             butt_Chg_mx_Click(Nothing, Nothing)
         End If
-        If e.KeyCode = Keys.Subtract Then   '-号键
+        If e.KeyCode = Keys.Subtract AndAlso butt_Delete_One.Visible Then   '-号键
             e.Handled = True
             butt_Delete_One_Click(Nothing, Nothing)
         End If
@@ -300,6 +302,7 @@ Public Class frm_PCR_Show
         If ofrm.DialogResult = Windows.Forms.DialogResult.OK Then
             Init_Data()
         End If
+        ofrm.Dispose()
     End Sub
 
     Private Sub butt_refresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butt_refresh.Click
@@ -350,6 +353,7 @@ Public Class frm_PCR_Show
         ofrm.ShowDialog()
         ' The list is reloaded only when the edit dialog reports that something changed.
         If ofrm.is_op Then Init_Data()
+        ofrm.Dispose()
     End Sub
 
     Private Sub butt_Print_Bjq_Click(sender As System.Object, e As System.EventArgs) Handles butt_Print_Bjq.Click
