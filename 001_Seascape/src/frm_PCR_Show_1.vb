@@ -184,6 +184,7 @@ Public Class frm_PCR_Show_1
             is_op = f.is_Op
             Init_Data()
         End If
+        f.Dispose()
 
     End Sub
 
@@ -194,7 +195,10 @@ Public Class frm_PCR_Show_1
     Public Sub ShowSeekQuick(ByVal oText As TextBox)
         Dim tmpF As New frmQuickSale
         tmpF.ShowDialog()
-        If tmpF.DialogResult <> Windows.Forms.DialogResult.OK Then Return
+        If tmpF.DialogResult <> Windows.Forms.DialogResult.OK Then
+            tmpF.Dispose()
+            Return
+        End If
         Dim sSpno As String = tmpF.sSpno
         If tmpF.IsDisposed = False Then tmpF.Dispose()
         If oText IsNot Nothing Then
