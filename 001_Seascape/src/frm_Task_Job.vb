@@ -345,6 +345,7 @@ Public Class frm_Task_Job
             Else
                 frx.ForcePrint()
             End If
+            Return True
 
 
         Catch ex As Exception
