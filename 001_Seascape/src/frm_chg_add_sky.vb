@@ -116,7 +116,7 @@ Public Class frm_Chg_Add_Sky
                 text_newPassword.Focus()
                 Return
             End If
-            Dim isExist As String = Acc.RunOneOne("SELECT 'Y' FROM sky  WHERE sc='" & SqlText(SkyInfo.Sc) & "' And skj ='" & SqlText(SkyInfo.Skj) & "' and sky='" & SqlText(text_Bh.Text) & "'", "V")
+            Dim isExist As String = Acc.RunOneOne("SELECT 'Y' FROM sky  WHERE sc='" & SqlText(SkyInfo.Sc) & "' And skj ='" & SqlText(SkyInfo.Skj) & "' and sky='" & SqlText(text_Bh.Text.Trim) & "'", "V")
             If isExist = "Y" Then
                 ShowVipFormFix("添加收款员", "收款员编号已经存在!!", "", False)
                 text_Bh.SelectAll()
