@@ -71,6 +71,10 @@ Public Class touch_SpList
             HideAllItem2()
             hideAllPage()
             InitData(oldFLPage)
+            If oldFLPage > GroupMaxPage Then
+                oldFLPage = 0
+                ShowItems(dTab, 0)
+            End If
             ' FindFirstFl reselects the remembered category through FLClick, which copies
             ' GroupNowPage while InitData still has it at 0. The lines below then restore the
             ' remembered page and NowFLPage.
