@@ -123,9 +123,6 @@ Public Module LordaTro_Tools
             If (My.Computer.FileSystem.DirectoryExists(sDirName) = False) Then
                 My.Computer.FileSystem.CreateDirectory(sDirName)
             End If
-            If (My.Computer.FileSystem.FileExists(sCertFileName) = True) Then
-                My.Computer.FileSystem.DeleteFile(sCertFileName)
-            End If
             WriteLog("是否使用私有证书--->" & dUse_owener_cert.ToString)
             If (dUse_owener_cert = True) Then
                 WriteLog("使用私有证书--->" & sOwenerCertName)
