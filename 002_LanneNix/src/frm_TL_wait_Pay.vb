@@ -132,8 +132,8 @@ Public Class frm_TL_wait_Pay
                     ' three characters.
                     If Mid(sReturn, 1, 3) = "CL:" Then
                         Me.text_TS.Text = "支付出现【错误】【5】秒钟关闭!!" & vbNewLine & sReturn
-                        System.Threading.Thread.Sleep(5000)
                         Application.DoEvents()
+                        System.Threading.Thread.Sleep(5000)
                         LordaTro_Tools.WriteTLPay("交易已经关闭可能是超时:OD:" & OD & " auth_code:" & auth_code & " UD:" & UD & " Je:" & Je.ToString & " Op_ID:" & Op_ID & " 返回" & sReturn)
                         Me.Close()
                     ElseIf Mid(sReturn, 1, 3) = "CA:" Then
@@ -164,9 +164,9 @@ Public Class frm_TL_wait_Pay
         Catch ex As Exception
             Me.text_TS.Text = ex.Message
         Finally
-            ' Polling resumes only while _SeekTime is below _MaxSeekTime. An exception skips the
+            ' Polling resumes only while _SeekTime does not exceed _MaxSeekTime. An exception skips the
             ' increment, so failed queries are retried without counting toward the limit.
-            If _SeekTime < _MaxSeekTime Then
+            If _SeekTime <= _MaxSeekTime Then
                 Timer1.Start()
             End If
         End Try
