@@ -48,6 +48,16 @@ Public Class LoginMenuReportTests
     End Sub
 
     <Fact>
+    Public Sub Terminal_report_lists_the_cashiers_of_the_chosen_day()
+        Assert.Contains("收款人员:0002" & vbCrLf, oProbe.TerminalReport())
+    End Sub
+
+    <Fact>
+    Public Sub Instant_stock_count_reads_the_whole_quantity()
+        Assert.Equal(1000D, oProbe.StockCountQuantity("1,000"))
+    End Sub
+
+    <Fact>
     Public Sub Sales_lines_come_from_the_chosen_day()
         Assert.Equal("销售总计:12.50", oProbe.SaleLines())
     End Sub
@@ -126,12 +136,12 @@ Public Class LoginMenuProbe
     End Function
 
     ''' <summary>One sales line of a day, in that day's sales file as the till lays it out.</summary>
-    Private Sub AddSale(ByVal sNy As String, ByVal sFlno As String, ByVal sXssl As String, ByVal sZkje As String, ByVal sXsje As String)
+    Private Sub AddSale(ByVal sNy As String, ByVal sFlno As String, ByVal sXssl As String, ByVal sZkje As String, ByVal sXsje As String, Optional ByVal sSky As String = "0001")
         Dim oDb As New DbFactory.DbFactory(DbFactory.DbFactory.DbType.Access)
         oDb.Stru_Index_File = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "Stru_Index", "SendXs_Stru_Index.Xml")
         tDim.GetMethod("ACC_MakeOhterPathByNy", nAll).Invoke(Nothing, New Object() {oDb, sNy})
         oDb.SetMode(IAccSqliteInterFace.E_SetMode.Xs_Ny)
-        oDb.RunSqlIud(String.Format("insert into xs (ny,sc,jqh,sky,spno,flno,xssl,zkje,xsje) values ('{0}','{1}','{2}','0001','100001','{3}',{4},{5},{6})", sNy, XsUse.Sc, XsUse.Jqh, sFlno, sXssl, sZkje, sXsje))
+        oDb.RunSqlIud(String.Format("insert into xs (ny,sc,jqh,sky,spno,flno,xssl,zkje,xsje) values ('{0}','{1}','{2}','{7}','100001','{3}',{4},{5},{6})", sNy, XsUse.Sc, XsUse.Jqh, sFlno, sXssl, sZkje, sXsje, sSky))
         oDb.Close()
     End Sub
 
@@ -146,6 +156,25 @@ Public Class LoginMenuProbe
         oList.SelectItem = oList.Items(4)
         Member(oSeek, "showFlxs", "2024-05-02")
         Return CType(Member(oSeek, "labShow"), Control).Text
+    End Function
+
+    ''' <summary>【收款机报表】 (the second report) of a past day with a sale by cashier 0002, who has none on the business date.</summary>
+    Public Function TerminalReport() As String
+        AddSale("2024-05-06", "01", "1", "0", "3.5", "0002")
+        Dim oSeek As Form = CType(oLogin.GetType.Assembly.CreateInstance("Seascape.frmSeek"), Form)
+        Member(oSeek, "LoadGn")
+        Dim oList As Object = Member(oSeek, "IG")
+        oList.SelectItem = oList.Items(1)
+        Member(oSeek, "SkyReport", "2024-05-06")
+        Return CStr(Member(oSeek, "sShow"))
+    End Function
+
+    ''' <summary>The quantity frmPdInstant keeps for an entry, as its quantity key sets it.</summary>
+    Public Function StockCountQuantity(ByVal sEntry As String) As Decimal
+        Dim oFrm As Form = CType(oLogin.GetType.Assembly.CreateInstance("Seascape.frmPdInstant"), Form)
+        CType(Member(oFrm, "labm"), Control).Text = sEntry
+        Member(oFrm, "SetPdSl")
+        Return CDec(Member(oFrm, "_Sl"))
     End Function
 
     ''' <summary>frmSeekSale on the day before the business date, both days having sales.</summary>
