@@ -85,6 +85,9 @@ Namespace SelecterTools
             DoFilter()
             If Not Me.Visible Then
                 If O_form IsNot Nothing Then Me.Show(O_form) Else Me.Show()
+                ' A window manager drops the stay-on-top state of a hidden window: it is set again at each showing.
+                Me.TopMost = False
+                Me.TopMost = True
             End If
             If FormFocus AndAlso _oText IsNot Nothing Then
                 If O_form IsNot Nothing Then O_form.Activate()
