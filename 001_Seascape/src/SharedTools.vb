@@ -330,8 +330,7 @@ Public Class SharedTools
         Dim a As Integer = 0
         Dim k As String() = Nothing
         Dim b As String = ""
-        Dim iss As String = CString
-        k = iss.Split(New String() {cen}, StringSplitOptions.None)
+        k = CString.Split(New String() {cen}, StringSplitOptions.None)
         For Each j As String In k
             a += 1
             If a = ntime Then
