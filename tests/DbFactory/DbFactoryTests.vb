@@ -11,7 +11,7 @@ Public Class DbFactoryTests
     ''' <summary>As PublicDim.ACC_MakeOhterPath joins it: AccData.Mdb in one folder, Xs&lt;Ny&gt;.Mdb and XsShared.Mdb in another.</summary>
     Private Function NewDb() As DbFactory.DbFactory
         Dim o As New DbFactory.DbFactory(DbFactory.DbFactory.DbType.Access)
-        o.Stru_Index_File = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..\..\..\001_Seascape\setup\Stru_Index\SendXs_Stru_Index.Xml")
+        o.Stru_Index_File = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..\..\..\Seascape\setup\Stru_Index\SendXs_Stru_Index.Xml")
         o.MakeOtherPath(sDir & "\Data", "AccData.Mdb", sDir & "\XsData", "Xs2024-05-01.Mdb")
         Return o
     End Function

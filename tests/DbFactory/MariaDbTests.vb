@@ -11,7 +11,7 @@ Imports IAccSqliteInterFace
 Public Class MariaDbTests
     Implements IDisposable
 
-    Private ReadOnly sSetup As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "001_Seascape", "setup")
+    Private ReadOnly sSetup As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "Seascape", "setup")
     Private ReadOnly oPara As New ParaInfoClass.ParaInfo(Path.Combine(sSetup, "SeaPos", "Seascape"))
     Private ReadOnly sDb As String = "SeaPos_" & Guid.NewGuid.ToString("N").Substring(0, 12)
 

@@ -41,7 +41,7 @@ Public Class SaleCoreTests
 
     Private Function NewDb() As DbFactory.DbFactory
         Dim o As New DbFactory.DbFactory(DbFactory.DbFactory.DbType.Access)
-        o.Stru_Index_File = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..\..\..\001_Seascape\setup\Stru_Index\SendXs_Stru_Index.Xml")
+        o.Stru_Index_File = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..\..\..\Seascape\setup\Stru_Index\SendXs_Stru_Index.Xml")
         o.MakeOtherPath(oUse.Para.WcfDpath, "AccData.Mdb", oUse.Para.XsDataPath, "Xs" & oUse.Ny & ".Mdb")
         Return o
     End Function

@@ -18,7 +18,7 @@ Public Class StartTests
     Friend Shared Function TillDomain(ByVal sRun As String, Optional ByVal fPara As Action(Of String) = Nothing) As AppDomain
         Dim sApp As String = Path.Combine(sRun, "SeaPos", "Seascape")
         Dim sBin As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar)
-        CopyDir(Path.Combine(sBin, "..", "..", "..", "001_Seascape", "setup"), sRun)
+        CopyDir(Path.Combine(sBin, "..", "..", "..", "Seascape", "setup"), sRun)
         CopyDir(sBin, sApp)
         If fPara IsNot Nothing Then fPara(Path.Combine(sRun, "SeaPos", "Para.ini"))
         Servers.SyncDelivery.Deliver(sRun)

@@ -15,7 +15,7 @@ Public Class VposWcfTests
     <Fact>
     Public Sub Status_shows_unsent_sales_and_reloads_run_when_asked()
         Dim oDb As New DbFactory.DbFactory(DbFactory.DbFactory.DbType.Access)
-        oDb.Stru_Index_File = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..\..\..\001_Seascape\setup\Stru_Index\SendXs_Stru_Index.Xml")
+        oDb.Stru_Index_File = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..\..\..\Seascape\setup\Stru_Index\SendXs_Stru_Index.Xml")
         oDb.MakeOtherPath(sDir, "AccData.Mdb", sDir, "")
         oDb.SetMode(E_SetMode.XsShared)
         oDb.RunSqlIud("insert into xs (ny,lsh,spno) values ('2024-05-01','1','000001'),('2024-05-01','1','000002'),('2024-05-01','2','000001')")

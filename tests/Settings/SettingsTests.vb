@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
 
-''' <summary>The settings, key and business-date files as they ship (001_Seascape/setup laid out as run/).</summary>
+''' <summary>The settings, key and business-date files as they ship (Seascape/setup laid out as run/).</summary>
 Public Class SettingsTests
     Implements IDisposable
 
@@ -10,7 +10,7 @@ Public Class SettingsTests
     Private ReadOnly sAppPath As String = Path.Combine(sRun, "SeaPos", "Seascape")
 
     Public Sub New()
-        Dim sSetup As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "001_Seascape", "setup"))
+        Dim sSetup As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "Seascape", "setup"))
         For Each sFile As String In Directory.GetFiles(sSetup, "*", SearchOption.AllDirectories)
             Dim sTo As String = Path.Combine(sRun, sFile.Substring(sSetup.Length + 1))
             Directory.CreateDirectory(Path.GetDirectoryName(sTo))
