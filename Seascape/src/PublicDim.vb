@@ -457,6 +457,13 @@ Friend Module PublicDim
 		End If
 	End Sub
 
+	''' <summary>Reads the new table before the old one is cleared, so a failed read leaves the old one in use.</summary>
+	Private Sub ReloadTable(ByRef oTab As DataTable, ByVal oAcc As DbFactory.DbFactory, ByVal sSql As String, ByVal sName As String)
+		Dim oNew As DataTable = oAcc.GetDataTable(sSql, sName)
+		InitDataTable(oTab)
+		oTab = oNew
+	End Sub
+
 	Public Sub LoadNotifyAccept_WData()
 		' Each loader uses its own connection; the Finally closes it on every path, including the
 		' early Return.
@@ -543,9 +550,7 @@ Friend Module PublicDim
 			If Acc.CheckTableExist("spgroupmx") Then
 				Try
 					' Ordered by parentid so each group's items are adjacent.
-					Dim dNewCxZdy As System.Data.DataTable = Acc.GetDataTable("select parentid,spno from spgroupmx where parentbz='@CXGROUP' order by parentid", "SpCxGroup")
-					InitDataTable(dCxZdy)
-					dCxZdy = dNewCxZdy
+					ReloadTable(dCxZdy, Acc, "select parentid,spno from spgroupmx where parentbz='@CXGROUP' order by parentid", "SpCxGroup")
 					XsSet.spCxGroupTab = dCxZdy.Copy()
 				Catch ex As Exception
 					WriteError(ex, "【安装促销自定义组】")
@@ -625,18 +630,14 @@ Friend Module PublicDim
 			' cst0 and cst1 each have their own Try, so a failure in one does not stop the other.
 			If Acc.CheckTableExist("cst0") Then
 				Try
-					Dim dNewCx1 As System.Data.DataTable = Acc.GetDataTable("select * from cst0", "cst0")
-					InitDataTable(dCx1)
-					dCx1 = dNewCx1
+					ReloadTable(dCx1, Acc, "select * from cst0", "cst0")
 				Catch ex As Exception
 					WriteError(ex, "【安装促销1】")
 				End Try
 			End If
 			If Acc.CheckTableExist("cst1") Then
 				Try
-					Dim dNewCx2 As System.Data.DataTable = Acc.GetDataTable("select * from cst1", "cst1")
-					InitDataTable(dCx2)
-					dCx2 = dNewCx2
+					ReloadTable(dCx2, Acc, "select * from cst1", "cst1")
 				Catch ex As Exception
 					WriteError(ex, "【安装促销2】")
 				End Try
@@ -660,14 +661,10 @@ Friend Module PublicDim
 			Acc.SetMode(E_SetMode.Select)
 			' A single Try covers both tables, so a failure on csta0 skips csta1.
 			If Acc.CheckTableExist("csta0") Then
-				Dim dNewXjcx1 As System.Data.DataTable = Acc.GetDataTable("select * from csta0", "csta0")
-				InitDataTable(dXjcx1)
-				dXjcx1 = dNewXjcx1
+				ReloadTable(dXjcx1, Acc, "select * from csta0", "csta0")
 			End If
 			If Acc.CheckTableExist("csta1") Then
-				Dim dNewXjcx2 As System.Data.DataTable = Acc.GetDataTable("select * from csta1", "csta1")
-				InitDataTable(dXjcx2)
-				dXjcx2 = dNewXjcx2
+				ReloadTable(dXjcx2, Acc, "select * from csta1", "csta1")
 			End If
 		Catch ex As Exception
 			WriteError(ex, "【LoadXjcxData】")
