@@ -212,10 +212,10 @@ Public Class DjTouchControl
                     wCell.SetRowHeightInch(n, dColH)
                 Next
                 iStart = 1
-                iEnd = 70 - 35
+                iEnd = 70 - 35 + 1
 
-                ' Fills 5 rows by 7 columns, 35 cells in all. Each cell pairs iStart with iEnd,
-                ' and both advance by one per cell in row order.
+                ' Fills 5 rows by 7 columns, 35 cells in all. Each cell pairs key iStart with key
+                ' iEnd = iStart + 35 (the same key pressed twice), and both advance by one per cell in row order.
                 For nRow = 1 To 5
                     For nCol = 1 To 7
                         wCell(nRow, nCol).PutValue(getShow(iStart, iEnd))
@@ -230,7 +230,7 @@ Public Class DjTouchControl
                 ' The counters are reset, so rows 9 to 13 repeat the same 35 cells and the sheet
                 ' holds two identical copies.
                 iStart = 1
-                iEnd = 70 - 35
+                iEnd = 70 - 35 + 1
 
 
                 For nRow = 9 To 13

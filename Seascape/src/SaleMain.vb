@@ -498,7 +498,7 @@ Public Class SaleMain
         isProcOk = False
 
         Dim skey As String = smartOneLight.Tools.RIni(XsUse.Para.WcfParaSetupFile, "JZ", "结账确认按键", "Enter")
-        Dim iKey As Keys
+        Dim iKey As Keys = Keys.Enter
         Try
             iKey = [Enum].Parse(GetType(Keys), skey)
         Catch ex As Exception

@@ -164,10 +164,10 @@ Public Module Server_POD
         If sFile.Contains("(当前)") Then Return True
         Return False
     End Function
-    Public Function Compare(ByVal x As Object, ByVal y As Object) As Boolean
+    Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer
         Dim i1 As Use_File_Item = x
         Dim i2 As Use_File_Item = y
-        Return i2.change_Date > i1.change_Date
+        Return String.CompareOrdinal(i2.change_Date, i1.change_Date)
 
     End Function
     Private Class Use_File_Item

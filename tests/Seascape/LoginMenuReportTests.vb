@@ -64,7 +64,8 @@ Public Class LoginMenuReportTests
 
     <Fact>
     Public Sub Scale_key_sheet_is_written_in_the_program_folder()
-        Assert.True(oProbe.KeySheet())
+        ' The last cell of a block is key 35 pressed once, then twice (key 70).
+        Assert.Equal("键35" & vbCrLf & "()" & vbCrLf & "键70" & vbCrLf & "()", oProbe.KeySheet())
     End Sub
 End Class
 
@@ -191,9 +192,14 @@ Public Class LoginMenuProbe
         Return sTotal
     End Function
 
-    ''' <summary>制作Excel版按键纸: the sheet is made and lies in the program folder.</summary>
-    Public Function KeySheet() As Boolean
+    ''' <summary>制作Excel版按键纸 with scale keys 35 and 70 named: the text of the first block's last cell in the sheet in the program folder.</summary>
+    Public Function KeySheet() As String
+        Dim oAcc As DbFactory.DbFactory = CType(tDim.GetField("Acc", nAll).GetValue(Nothing), DbFactory.DbFactory)
+        oAcc.RunSqlIud("insert into spgroup (id,mc,bz,other1) values ('35','1','@ACLAS','键35'),('70','2','@ACLAS','键70')")
         Dim oKey As Control = CType(oLogin.GetType.Assembly.CreateInstance("Seascape.DjTouchControl"), Control)
-        Return CBool(Member(oKey, "MakeExcelFile")) AndAlso File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "按键纸.Xls"))
+        If Not CBool(Member(oKey, "MakeExcelFile")) Then Return ""
+        Using oFile As New FileStream(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "按键纸.Xls"), FileMode.Open)
+            Return New NPOI.HSSF.UserModel.HSSFWorkbook(oFile).GetSheetAt(0).GetRow(5).GetCell(7).StringCellValue
+        End Using
     End Function
 End Class

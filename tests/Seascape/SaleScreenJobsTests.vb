@@ -33,6 +33,30 @@ Public Class SaleScreenJobsTests
     Public Sub Ctrl_Up_swaps_to_the_self_checkout_panel_and_back()
         Assert.Equal({"蓝海版 True", "Normal False"}, InTill(Function(o) o.SwapSelf()))
     End Sub
+
+    <Fact>
+    Public Sub Enter_confirms_the_checkout_when_the_set_confirm_key_is_no_key_name()
+        Assert.Equal("0 0", InTill(Function(o) o.CashSale("Bad")))
+    End Sub
+
+    <Fact>
+    Public Sub Help_and_key_packages_take_the_newest_marked_file()
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "SeascapePod" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(sDir)
+        Try
+            For Each s As String In {"(使用)a.txt", "(USE)b.txt", "(当前)c.txt"}
+                File.WriteAllText(Path.Combine(sDir, s), s)
+            Next
+            ' The newest is the one the folder lists last.
+            Dim aFiles() As String = Directory.GetFiles(sDir)
+            For i As Integer = 0 To 2
+                File.SetLastWriteTime(aFiles(i), Now.AddDays(i - 3))
+            Next
+            Assert.Equal(aFiles(2), Seascape.Server_POD.get_Use_File(sDir))
+        Finally
+            Directory.Delete(sDir, True)
+        End Try
+    End Sub
 End Class
 
 ''' <summary>Runs in the till's AppDomain: the start's steps up to the open sale window, then one job on it.</summary>
@@ -85,6 +109,21 @@ Public Class SaleScreenProbe
             aRows.AddRange(From r As DataRow In oAccXs.GetDataTable("select employeesid, chgmode from attendanceMd", "t").Rows Select CStr(r(0)) & " " & CStr(r(1)))
         Next
         Return aRows.ToArray
+    End Function
+
+    ''' <summary>A cash sale of 100001 by the sale window's keys (Enter, keypad +, 20 F1, Enter) with the checkout confirm key set to sKey: the mode (0 selling, 1 checkout) and the lines left.</summary>
+    Public Function CashSale(ByVal sKey As String) As String
+        Dim oUse As XsClass.XsUseInfo = CType(tDim.GetField("XsUse").GetValue(Nothing), XsClass.XsUseInfo)
+        Dim oSet As XsClass.XsSetInfo = CType(tDim.GetField("XsSet").GetValue(Nothing), XsClass.XsSetInfo)
+        smartOneLight.Tools.WIni(oUse.Para.WcfParaSetupFile, "JZ", "结账确认按键", sKey)
+        Dim oBox As Control = oSale.Controls.Find("labm", True)(0)
+        Dim aText() As String = {"100001", "", "20", ""}, aKey() As Keys = {Keys.Enter, Keys.Add, Keys.F1, Keys.Enter}
+        For i As Integer = 0 To 3
+            oBox.Text = aText(i)
+            oSale.GetType().GetMethod("labm_KeyDown", nAll).Invoke(oSale, {oBox, New KeyEventArgs(aKey(i))})
+            Application.DoEvents()
+        Next
+        Return CInt(oSet.XsMode) & " " & oSet.XsItems.Count
     End Function
 
     ''' <summary>Ctrl+Up in the input box twice (chg_SelfSale_Mode=Y): the edition and whether the self-checkout panel is in front, after each.</summary>
